@@ -1,0 +1,50 @@
+Partial Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MasterToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LogOutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents COA As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BarangToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SupplierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HargaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SyaratBayarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OutletToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MenuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TipePembayaranPOSToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DaftarPaymentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RecipeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MTabControl1 As ClassLibrary1.MTabControl
+    Friend WithEvents Splitter1 As System.Windows.Forms.Splitter
+    Friend WithEvents AktifitasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents JurnalToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents JurnalUmumToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetupToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PegawaiToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DatabaseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMSTab As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents CMSClose As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CMSCloseAll As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransaksiKasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DaftarNamaKasToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PurchaseOrderToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CreatePOToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TerimaBarangPOToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InvoiceSupplierToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents DownPaymentToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents PembayaranAPToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InventoryToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TransferKeOutletMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents LaporanToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BukuBesarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents BukuPembantuToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents JurnalToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NeracaSaldoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ChangePasswordToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SetupAccountingToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MappingCOAProsesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,474 @@
+Imports Dalnovel.mdlStart
+Imports Dalnovel.mdlFungsi
+
+Partial Public Class frmMainMenu
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Every handler below follows one pattern. It checks access for the screen name, then either
+    ''' focuses the open instance or creates a new MDI child. The screen name string is both the
+    ''' spCekAkses key and the frmCollection key, so renaming a form means changing both strings.
+    ''' </summary>
+    Private Sub TransferKeOutletMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TransferKeOutletMenuItem.Click
+
+        Try
+            ' Access is checked on every click, even for a screen that is already open, so a
+            ' denied permission also blocks switching back to its tab.
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTransferKeOutlet", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                ' Exit Sub inside Try still runs Finally, which resets the cursor even though it
+                ' was never changed on this path.
+                Exit Sub
+            End If
+
+            ' Set only after the access check, so the cursor stays normal while the access query
+            ' runs and while the denial message is shown.
+            Me.Cursor = Cursors.WaitCursor
+
+            ' The match is by type, not by instance, so this menu opens at most one window of each
+            ' screen type.
+            If Application.OpenForms.OfType(Of frmTransferKeOutlet).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTransferKeOutlet").Tag, TabPage))
+            Else
+                With New frmTransferKeOutlet
+                    ' Set before Show so the window opens inside this form. Windows Forms rejects
+                    ' this assignment unless this form is an MDI container.
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            ' Any failure, including a failed access query or a missing frmCollection entry, is
+            ' shown here instead of escaping the click event.
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            ' Runs on every path, including denial and errors.
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern as TransferKeOutletMenuItem_Click. "frmTransferPerlengkapan" is both the access
+    ''' key and the collection key.
+    ''' </summary>
+    Private Sub TransferPerlengkapanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TransferPerlengkapanToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTransferPerlengkapan", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmTransferPerlengkapan).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTransferPerlengkapan").Tag, TabPage))
+            Else
+                With New frmTransferPerlengkapan
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. The key is "frmAdjStok", the form's class name, not a name built from the menu
+    ''' item.
+    ''' </summary>
+    Private Sub AdjustmentStockToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles AdjustmentStockToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmAdjStok", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmAdjStok).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmAdjStok").Tag, TabPage))
+            Else
+                With New frmAdjStok
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmReceiveData" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub ReceiveDataToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ReceiveDataToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmReceiveData", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmReceiveData).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmReceiveData").Tag, TabPage))
+            Else
+                With New frmReceiveData
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmSendData" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub SendDataToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SendDataToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmSendData", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmSendData).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmSendData").Tag, TabPage))
+            Else
+                With New frmSendData
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmBukuBesar" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub BukuBesarToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles BukuBesarToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmBukuBesar", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmBukuBesar).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmBukuBesar").Tag, TabPage))
+            Else
+                With New frmBukuBesar
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmBukuPembantu" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub BukuPembantuToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles BukuPembantuToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmBukuPembantu", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmBukuPembantu).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmBukuPembantu").Tag, TabPage))
+            Else
+                With New frmBukuPembantu
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmListJurnal" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub ListJurnalToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListJurnalToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmListJurnal", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmListJurnal).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmListJurnal").Tag, TabPage))
+            Else
+                With New frmListJurnal
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmNeracaSaldo" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub NeracaSaldoToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NeracaSaldoToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmNeracaSaldo", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmNeracaSaldo).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmNeracaSaldo").Tag, TabPage))
+            Else
+                With New frmNeracaSaldo
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmNeracaOutlet" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub NeracaOutletToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles NeracaOutletToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmNeracaOutlet", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmNeracaOutlet).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmNeracaOutlet").Tag, TabPage))
+            Else
+                With New frmNeracaOutlet
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. The key is "frmRugiLaba", not a name built from the menu item.
+    ''' </summary>
+    Private Sub RugiLabaOutletToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RugiLabaOutletToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmRugiLaba", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmRugiLaba).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmRugiLaba").Tag, TabPage))
+            Else
+                With New frmRugiLaba
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. The key is "frmRugiLabaCompare", so permission for this item is separate from
+    ''' frmRugiLaba.
+    ''' </summary>
+    Private Sub KomparasiToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles KomparasiToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmRugiLabaCompare", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmRugiLabaCompare).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmRugiLabaCompare").Tag, TabPage))
+            Else
+                With New frmRugiLabaCompare
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. The key is "frmDaftarInventory", the form's class name, not a name built from
+    ''' the menu item.
+    ''' </summary>
+    Private Sub ListInventoryToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListInventoryToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmDaftarInventory", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmDaftarInventory).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmDaftarInventory").Tag, TabPage))
+            Else
+                With New frmDaftarInventory
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. The key is "frmKartuStok", spelled as the form class, not as the menu item.
+    ''' </summary>
+    Private Sub KartuStockToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles KartuStockToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmKartuStok", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmKartuStok).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmKartuStok").Tag, TabPage))
+            Else
+                With New frmKartuStok
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+End Class
