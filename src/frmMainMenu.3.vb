@@ -116,4 +116,35 @@ Partial Public Class frmMainMenu
     End Sub
 #End Region
 
+#Region "File dan Help"
+    Private Sub DatabaseToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles DatabaseToolStripMenuItem.Click
+        If New frmSetup().ShowDialog() = DialogResult.OK Then MainMenu_Load(Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub ChangePasswordToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ChangePasswordToolStripMenuItem.Click
+        Call New frmGantiPass().ShowWith(Me)
+    End Sub
+
+    Private Sub LogOutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles LogOutToolStripMenuItem.Click
+        CMSCloseAll_Click(sender, e)
+        Hide()
+        If FormLogin.ShowDialog() = DialogResult.OK Then
+            MainMenu_Load(Me, EventArgs.Empty)
+            Show()
+        Else
+            Close()
+        End If
+    End Sub
+
+    Private Sub ExitToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ExitToolStripMenuItem.Click
+        Close()
+    End Sub
+
+    Private Sub AboutToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+        With My.Application.Info
+            MessageBox.Show(.Title & vbCrLf & "Version " & .Version.ToString & vbCrLf & .Copyright, "About " & .Title, MessageBoxButtons.OK, MessageBoxIcon.Information)
+        End With
+    End Sub
+#End Region
+
 End Class

@@ -199,7 +199,7 @@ Module mdlFungsi
 
     Sub TdkBlhKutip1(ByVal KeyAscii As Integer)
         'Mencegah tanda kutip 1
-        Select Case Asc(UCase(Chr$(KeyAscii)))
+        Select Case Asc(UCase(Chr(KeyAscii)))
             Case 39
                 KeyAscii = 0
             Case 37
@@ -213,7 +213,7 @@ Module mdlFungsi
 
     Sub KetTdkBlhKutip1(ByVal KeyAscii As Integer)
         'Mencegah tanda kutip 1
-        Select Case Asc(Chr$(KeyAscii))
+        Select Case Asc(Chr(KeyAscii))
             Case 39
                 KeyAscii = 0
             Case 37
@@ -227,7 +227,7 @@ Module mdlFungsi
 
     Sub IsiMasterBrg(ByVal KeyAscii As Integer)
         'Mencegah tanda kutip 1
-        Select Case Asc(UCase(Chr$(KeyAscii)))
+        Select Case Asc(UCase(Chr(KeyAscii)))
             Case 39
                 KeyAscii = 0
             Case 37

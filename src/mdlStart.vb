@@ -23,6 +23,18 @@ Module mdlStart
     Public gObjDbAdapter As SqlDataAdapter
     Public gObjDbDataset As DataSet
 
+    ''' <summary>
+    ''' The start: connection from the settings, the splash (its Load shows the login), then the
+    ''' main menu for the user who logged in.
+    ''' </summary>
+    Public Sub Main()
+        Application.EnableVisualStyles()
+        LoadModulStart()
+        CheckConDB()
+        Call New frmSplashScreen().Show()
+        If gStrLoginID <> "" Then Application.Run(New frmMainMenu)
+    End Sub
+
     Public Sub LoadModulStart()
 
         gObjDbCommand = New SqlCommand

@@ -1,0 +1,34 @@
+''' <summary>
+''' Outlet data: transfers in (frmDataOutlet).
+''' </summary>
+Public Class rptDOTransferIn
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptDOTransferIn.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "Dalnovel.rptDOTransferIn.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class

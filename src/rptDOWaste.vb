@@ -1,0 +1,34 @@
+''' <summary>
+''' Outlet data: waste (frmDataOutlet).
+''' </summary>
+Public Class rptDOWaste
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptDOWaste.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "Dalnovel.rptDOWaste.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class

@@ -1,0 +1,35 @@
+''' <summary>
+''' Outlet sales report (frmPenjualan), with the subreports "Payment", "Diskon" and
+''' "Transaksi Void".
+''' </summary>
+Public Class rptPenjualan
+    Inherits CrystalDecisions.CrystalReports.Engine.ReportClass
+
+    Public Overrides Property ResourceName() As String
+        Get
+            Return "rptPenjualan.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property NewGenerator() As Boolean
+        Get
+            Return True
+        End Get
+        Set(ByVal value As Boolean)
+            ' Do nothing
+        End Set
+    End Property
+
+    Public Overrides Property FullResourceName() As String
+        Get
+            Return "Dalnovel.rptPenjualan.rpt"
+        End Get
+        Set(ByVal value As String)
+            ' Do nothing
+        End Set
+    End Property
+
+End Class

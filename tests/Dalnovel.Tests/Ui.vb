@@ -1,0 +1,38 @@
+Imports System.Reflection
+
+''' <summary>
+''' Drives the program's modal dialogs from a test: while an action runs, a timer on the same
+''' thread answers each message box (Yes, or OK where that is the only button) and records its
+''' text, and hands every other modal form to the test.
+''' </summary>
+Public Module Ui
+
+    Public Function Drive(ByVal act As Action, Optional ByVal onDialog As Action(Of Form) = Nothing) As List(Of String)
+        Dim texts As New List(Of String)
+        Dim seen As New HashSet(Of Form)
+        Using t As New Timer With {.Interval = 100}
+            AddHandler t.Tick, Sub()
+                                   For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                                       If Not f.Modal OrElse Not f.Visible OrElse Not seen.Add(f) Then Continue For
+                                       If f.GetType().Name = "MessageBoxForm" Then
+                                           texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
+                                           f.DialogResult = DialogResult.Yes
+                                       ElseIf onDialog IsNot Nothing Then
+                                           onDialog(f)
+                                       End If
+                                   Next
+                               End Sub
+            t.Start()
+            act()
+        End Using
+        Return texts
+    End Function
+
+    ''' <summary>Fills the login dialog and clicks Login.</summary>
+    Public Sub LogIn(ByVal f As Form, ByVal loginID As String, ByVal password As String)
+        Dim login As frmLogin = f
+        login.txtLoginID.Text = loginID
+        login.txtPassword.Text = password
+        login.btnLogin.PerformClick()
+    End Sub
+End Module
