@@ -65,7 +65,8 @@ Partial Public Class frmMainMenu
 
             Me.Cursor = Cursors.WaitCursor
 
-            If Application.OpenForms.OfType(Of frmTransferPerlengkapan).Any Then
+            ' By name: frmTransferKeOutlet is a frmTransferPerlengkapan too.
+            If frmCollection.Item("frmTransferPerlengkapan") IsNot Nothing Then
                 MTabControl1.SelectTab(CType(frmCollection.Item("frmTransferPerlengkapan").Tag, TabPage))
             Else
                 With New frmTransferPerlengkapan

@@ -3,7 +3,7 @@ Imports System.Windows.Forms
 
 Public NotInheritable Class frmSplashScreen
 
-    Private Sub frmSplashScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmSplashScreen_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Shown
         '  If application title is not set, use the assembly name for the splash screen title.
         If My.Application.Info.Title <> "" Then
             ApplicationTitle.Text = My.Application.Info.Title
@@ -14,6 +14,7 @@ Public NotInheritable Class frmSplashScreen
         ' 2.05".
         Version.Text = System.String.Format(Version.Text, My.Application.Info.Version.Major, My.Application.Info.Version.Minor)
         Copyright.Text = My.Application.Info.Copyright
+        Application.DoEvents()
         Call System.Threading.Thread.Sleep(3000)
         Me.Close()
         ' Login opens modally after the three-second pause, so Load returns only after login

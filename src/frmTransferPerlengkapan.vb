@@ -5,6 +5,9 @@ Public Class frmTransferPerlengkapan
 
     Dim strTypeEksekusi As String
     Dim strAplikasi As String
+    ' The kind of transfer and its list; frmTransferKeOutlet sets its own.
+    Protected strJenis As String = "PERLENGKAPAN"
+    Protected strView As String = "vwTransferPerlengkapan"
     Dim ComboOutletDS As New DataSet
     Dim bolChangeDetail As Boolean = False
 
@@ -59,7 +62,7 @@ Public Class frmTransferPerlengkapan
 
         ' READ hides New Data and Save All, and each other listed level shows them. A value not
         ' listed leaves both buttons as they are.
-        Dim strAction As String = GetAksesUser(gStrLoginID, "frmTransferPerlengkapan")
+        Dim strAction As String = GetAksesUser(gStrLoginID, Me.Name)
         Select Case strAction
             Case "READ"
                 btnNewPO.Visible = False
@@ -345,7 +348,7 @@ Public Class frmTransferPerlengkapan
         Dim ObjDbTable As New DataTable
         Dim strConString As String = gObjDbConString
         Using ObjDBCon As New SqlConnection(strConString)
-            Dim objDbCommand As New SqlCommand("select * from vwTransferPerlengkapan " & vbCrLf & _
+            Dim objDbCommand As New SqlCommand("select * from " & strView & " " & vbCrLf & _
                                                "where TglTrans >= @TglFrom " & vbCrLf & _
                                                "And LEFT(CONVERT(VARCHAR, TglTrans, 120),10) <= @TglTo ", ObjDBCon)
             objDbCommand.Parameters.Add("@TglFrom", SqlDbType.VarChar).Value = dtFrom.Value.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
@@ -672,14 +675,13 @@ Public Class frmTransferPerlengkapan
 
                             ' Create hashtable
                             Dim hashTable As New Hashtable(lastIndex)
-                            For i As Integer = 0 To lastIndex
+                            For i As Integer = 0 To dtAll.Rows.Count - 1
                                 hashTable.Add(dtAll.Rows.Item(i).Item("No"), i)
                             Next
 
                             ' Find index
                             If hashTable.ContainsKey(strKode) Then
                                 intLastRow = CInt(hashTable.Item(strKode))
-                            End If
 
                             ' Selecting the saved row and calling ClickGridHeader shows the
                             ' transfer locked, with Print enabled.
@@ -687,6 +689,7 @@ Public Class frmTransferPerlengkapan
                             DGVGrid.Rows(intLastRow).Selected = True
 
                             ClickGridHeader()
+                            End If
 
                         End If
                     Catch ex As SqlException
@@ -709,7 +712,7 @@ Public Class frmTransferPerlengkapan
     ''' </summary>
     Private Sub SaveData(ByVal strKode As String)
         Try
-            strAplikasi = "frmTransferPerlengkapan"
+            strAplikasi = Me.Name
             ' BeginTransaction needs gObjDbConnection to be open, so ConnectionStandard must run
             ' before it.
             ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
@@ -717,7 +720,7 @@ Public Class frmTransferPerlengkapan
             gObjDbTransaction = gObjDbConnection.BeginTransaction()
 
             '  execute master procedure
-            Using cmdHeader As New SqlCommand("EXEC spTransOutHeaderIU @Kode, @Tujuan, '', @Keterangan, @Tanggal, @LoginID, @Asal, @Tipe, 'PERLENGKAPAN' ", gObjDbConnection, gObjDbTransaction)
+            Using cmdHeader As New SqlCommand("EXEC spTransOutHeaderIU @Kode, @Tujuan, '', @Keterangan, @Tanggal, @LoginID, @Asal, @Tipe, '" & strJenis & "' ", gObjDbConnection, gObjDbTransaction)
                 With cmdHeader.Parameters
                     .Add("@Kode", SqlDbType.VarChar).Value = strKode
                     .Add("@Tujuan", SqlDbType.VarChar).Value = txtIDTujuan.Text

@@ -18,7 +18,8 @@ Public Module Ui
                                            texts.Add(CStr(f.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(f)))
                                            f.DialogResult = DialogResult.Yes
                                        ElseIf onDialog IsNot Nothing Then
-                                           onDialog(f)
+                                           ' Outside the tick, so that the message boxes it raises are answered by later ticks.
+                                           f.BeginInvoke(onDialog, f)
                                        End If
                                    Next
                                End Sub
