@@ -42,6 +42,7 @@ where a.ID_Karyawan = @param1 and b.PasswordEncrypt = @param2"
             gStrLoginID = dt.Rows(0).Item(0).ToString
             gStrLoginName = dt.Rows(0).Item(1).ToString
             gStrLoginDept = dt.Rows(0).Item(2).ToString
+            txtPassword.Text = ""
             DialogResult = DialogResult.OK
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Failed Login", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -1,8 +1,8 @@
 Namespace My
 
     ''' <summary>
-    ''' The connection settings and the key of the stored passwords. User-scoped, so that the
-    ''' connection dialog can change and save them.
+    ''' The connection settings (user-scoped, so that the connection dialog can change and save
+    ''' them) and the key of the stored passwords.
     ''' </summary>
     Partial Friend NotInheritable Class MySettings
         Inherits Global.System.Configuration.ApplicationSettingsBase
@@ -55,14 +55,12 @@ Namespace My
             End Set
         End Property
 
-        <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("DalnovelHO")>
-        Public Property KeyLogin() As String
+        ''' <summary>The key of the stored passwords: application-scoped, as changing it would lock out every login.</summary>
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Configuration.DefaultSettingValueAttribute("DalnovelHO")>
+        Public ReadOnly Property KeyLogin() As String
             Get
                 Return CType(Me("KeyLogin"), String)
             End Get
-            Set(value As String)
-                Me("KeyLogin") = value
-            End Set
         End Property
     End Class
 

@@ -67,4 +67,50 @@ Public Class StartTests
             End Using
         End Try
     End Sub
+    <Fact>
+    Public Sub ConnectionSettingRefusesWrongPasswordAndSavesRightOne()
+        Dim settings = Global.Dalnovel.My.MySettings.Default
+        Using setup As New frmSetup
+            setup.Show()
+            setup.txtPassword.Text = "wrong"
+            Assert.Equal({"Connection Not Valid, Please Setup!"}, Drive(Sub() setup.btnSave.PerformClick()))
+            setup.txtPassword.Text = settings.DBPass
+            Assert.Equal({"Connection Setting berhasil disimpan"}, Drive(Sub() setup.btnSave.PerformClick()))
+        End Using
+        settings.Reload()
+        LoadModulStart()
+        Using loginForm As New frmLogin
+            loginForm.Show()
+            Assert.Empty(Drive(Sub() LogIn(loginForm, "888", "admin")))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub LogOutClosesTheScreensAndLogsInAgain()
+        gStrLoginID = "888"
+        Using menu As New frmMainMenu
+            menu.Show()
+            menu.KartuStockToolStripMenuItem.PerformClick()
+            Assert.Single(menu.MdiChildren)
+            Drive(Sub() menu.LogOutToolStripMenuItem.PerformClick(), Sub(f) LogIn(f, "888", "admin"))
+            Assert.Empty(menu.MdiChildren)
+            Assert.True(menu.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AboutShowsTitleAndExitClosesTheMenu()
+        Using menu As New frmMainMenu
+            menu.Show()
+            Assert.StartsWith("Dalnovel HO" & vbCrLf & "Version 1.0", Drive(Sub() menu.AboutToolStripMenuItem.PerformClick()).Single())
+            menu.ExitToolStripMenuItem.PerformClick()
+            Assert.False(menu.Visible)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub AccessCheckPassesSeedLoginOnly()
+        Assert.True(SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", "888", "frmPO", ""))
+        Assert.False(SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", "777", "frmPO", ""))
+    End Sub
 End Class

@@ -36,4 +36,33 @@ Public Module Ui
         login.txtPassword.Text = password
         login.btnLogin.PerformClick()
     End Sub
+
+    ''' <summary>
+    ''' Answers the search boxes that open, in turn, with these codes: each picks the row whose first
+    ''' cell holds its code.
+    ''' </summary>
+    Public Function Pick(ByVal ParamArray codes() As String) As Action(Of Form)
+        Dim queue As New Queue(Of String)(codes)
+        Return Sub(f)
+                   Dim box As SearchBox = f
+                   Dim code As String = queue.Dequeue()
+                   box.DGVGrid.CurrentCell = box.DGVGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells(0).Value) = code).Cells(0)
+                   box.btnPick.PerformClick()
+               End Sub
+    End Function
+
+    ''' <summary>Types into a box and leaves it, as the user's Tab does.</summary>
+    Public Sub Fill(ByVal box As TextBox, ByVal text As String)
+        box.Text = text
+        GetType(Control).GetMethod("OnLeave", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>
+    ''' What a report viewer shows: its header lines (the report, then "name = value" of each
+    ''' parameter), and its first table in table.
+    ''' </summary>
+    Public Function Shown(ByVal viewer As Control, ByRef table As DataTable) As String()
+        table = viewer.Controls.OfType(Of TabControl).Single().TabPages(0).Controls.OfType(Of DataGridView).Single().DataSource
+        Return viewer.Controls.OfType(Of Label).Single().Text.Split({vbCrLf}, StringSplitOptions.None)
+    End Function
 End Module
