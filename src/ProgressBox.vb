@@ -4,7 +4,12 @@
 ''' from the UI thread, may come before the window exists, and StopMe may come more than once.
 ''' </summary>
 Public Class ProgressBox
-    Private ReadOnly mObjLock As New Object
+    Private Shared ReadOnly mObjLock As New Object
+    ''' <summary>
+    ''' Set by a StopMe that came before any window was shown: the callers' thread creates its box
+    ''' after that call when the job was quicker than the thread, and that box must not show.
+    ''' </summary>
+    Private Shared mBoolStopPending As Boolean
     Private mFrmBox As Form
     Private mLblText As Label
     Private mStrText As String = "Please wait..."
@@ -12,7 +17,10 @@ Public Class ProgressBox
 
     Public Sub ShowMe()
         SyncLock mObjLock
-            If mBoolStopped Then Exit Sub
+            If mBoolStopped OrElse mBoolStopPending Then
+                mBoolStopPending = False
+                Exit Sub
+            End If
             mFrmBox = New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .ControlBox = False, .TopMost = True,
                                      .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterScreen,
                                      .Size = New Size(320, 90), .Text = "Proses"}
@@ -42,8 +50,12 @@ Public Class ProgressBox
     ''' <summary>Closes the window (now, or as soon as it shows) and brings the parent form back to the front.</summary>
     Public Sub StopMe(ByVal pParent As Object)
         SyncLock mObjLock
-            If Not mBoolStopped AndAlso mFrmBox IsNot Nothing AndAlso mFrmBox.IsHandleCreated Then
-                mFrmBox.BeginInvoke(Sub() mFrmBox.Close())
+            If Not mBoolStopped Then
+                If mFrmBox Is Nothing Then
+                    mBoolStopPending = True
+                ElseIf mFrmBox.IsHandleCreated Then
+                    mFrmBox.BeginInvoke(Sub() mFrmBox.Close())
+                End If
             End If
             mBoolStopped = True
         End SyncLock

@@ -57,10 +57,11 @@ Partial Public Class frmMainMenu
             If Me.ActiveMdiChild.Tag Is Nothing Then
                 Dim tp As New TabPage(Me.ActiveMdiChild.Text)
                 tp.Tag = ActiveMdiChild
+                ' Marked before the tab is selected: selecting it activates the child again.
+                ActiveMdiChild.Tag = tp
                 tp.Parent = MTabControl1
                 MTabControl1.SelectedTab = tp
 
-                ActiveMdiChild.Tag = tp
                 ' The handler is attached only on the first activation, so a form re-selected
                 ' later never gets it twice.
                 AddHandler ActiveMdiChild.FormClosed, AddressOf ActiveMdiChild_FormClosed

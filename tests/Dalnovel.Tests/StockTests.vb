@@ -12,7 +12,6 @@ Public Class StockTests
 
     Public Sub New()
         LoadModulStart()
-        gStrLoginID = "888"
         gStrLoginName = "Administrator"
         Dispose()
         Sql("insert into Master_Outlet (Kd_Outlet, Nama_Outlet, Keterangan) values ('T9A', 'UJI', 'Outlet Uji')")
@@ -27,8 +26,12 @@ Public Class StockTests
         AddStock("001", "TSK02", 3, 5000, "ADJUSTMENT")
     End Sub
 
-    ''' <summary>Removes the test's outlet, items and mapping, and everything written about them.</summary>
+    ''' <summary>
+    ''' Removes the test's outlet, items and mapping, and everything written about them; the seed
+    ''' login is the one logged in again.
+    ''' </summary>
     Public Sub Dispose() Implements IDisposable.Dispose
+        gStrLoginID = "888"
         Const trans As String = "(select d.TransferOut_Num from TransferOut_Detail d where d.Kd_Barang like 'TSK0_')"
         Sql("delete from Jurnal_Detail where Kd_Jurnal in " & trans)
         Sql("delete from Jurnal_Header where Kd_Jurnal in " & trans)
