@@ -4,12 +4,7 @@
 ''' from the UI thread, may come before the window exists, and StopMe may come more than once.
 ''' </summary>
 Public Class ProgressBox
-    Private Shared ReadOnly mObjLock As New Object
-    ''' <summary>
-    ''' Set by a StopMe that came before any window was shown: the callers' thread creates its box
-    ''' after that call when the job was quicker than the thread, and that box must not show.
-    ''' </summary>
-    Private Shared mBoolStopPending As Boolean
+    Private ReadOnly mObjLock As New Object
     Private mFrmBox As Form
     Private mLblText As Label
     Private mStrText As String = "Please wait..."
@@ -17,10 +12,7 @@ Public Class ProgressBox
 
     Public Sub ShowMe()
         SyncLock mObjLock
-            If mBoolStopped OrElse mBoolStopPending Then
-                mBoolStopPending = False
-                Exit Sub
-            End If
+            If mBoolStopped Then Exit Sub
             mFrmBox = New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .ControlBox = False, .TopMost = True,
                                      .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterScreen,
                                      .Size = New Size(320, 90), .Text = "Proses"}
@@ -36,6 +28,10 @@ Public Class ProgressBox
             mLblText.Text = mStrText
             If mBoolStopped Then mFrmBox.Close()
         End SyncLock
+        ' The UI thread runs this once it is free again, that is when the job is over, even where
+        ' the job ended before this box was made and its StopMe went to the box before.
+        Dim parent As Form = TryCast(gParentForm, Form)
+        If parent IsNot Nothing AndAlso parent.IsHandleCreated Then parent.BeginInvoke(New Action(Sub() StopMe(Nothing)))
     End Sub
 
     Public Sub ProgressText(ByVal pStrText As String)
@@ -50,12 +46,8 @@ Public Class ProgressBox
     ''' <summary>Closes the window (now, or as soon as it shows) and brings the parent form back to the front.</summary>
     Public Sub StopMe(ByVal pParent As Object)
         SyncLock mObjLock
-            If Not mBoolStopped Then
-                If mFrmBox Is Nothing Then
-                    mBoolStopPending = True
-                ElseIf mFrmBox.IsHandleCreated Then
-                    mFrmBox.BeginInvoke(Sub() mFrmBox.Close())
-                End If
+            If Not mBoolStopped AndAlso mFrmBox IsNot Nothing AndAlso mFrmBox.IsHandleCreated Then
+                mFrmBox.BeginInvoke(Sub() mFrmBox.Close())
             End If
             mBoolStopped = True
         End SyncLock
