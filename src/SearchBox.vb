@@ -57,8 +57,8 @@ Public Class SearchBox
         End If
     End Sub
 
-    Sub BuildGrid(ByVal strQuery As String)
-        DGVGrid.DataSource = LoadData(strQuery)
+    Sub BuildGrid(ByVal strQuery As String, ByVal ParamArray values() As Object)
+        DGVGrid.DataSource = LoadData(strQuery, values)
         ' The query must return at least two columns, or this index throws.
         DGVGrid.Columns(1).AutoSizeMode = DataGridViewAutoSizeColumnMode.AllCells
         DGVGrid.GridColor = Color.SkyBlue
@@ -68,16 +68,19 @@ Public Class SearchBox
     End Sub
 
     ''' <summary>
-    ''' Runs the query text exactly as given and loads every row into memory before the connection
-    ''' is disposed. Connection and query errors are not caught here.
+    ''' Runs the query text exactly as given, with values bound to @p0, @p1, ..., and loads every row
+    ''' into memory before the connection is disposed. Connection and query errors are not caught here.
     ''' </summary>
-    Function LoadData(strQueryData As String) As DataTable
+    Function LoadData(strQueryData As String, ByVal ParamArray values() As Object) As DataTable
         Dim GetData As New DataTable
 
         Dim strConnection As String = mdlStart.gObjDbConString
 
         Using SQLConnection As New SqlClient.SqlConnection(strConnection)
             Using SQLCommand As New SqlClient.SqlCommand(strQueryData, SQLConnection)
+                For i As Integer = 0 To values.Length - 1
+                    SQLCommand.Parameters.AddWithValue("@p" & i, values(i))
+                Next
                 SQLConnection.Open()
                 Dim GetReader As SqlClient.SqlDataReader = SQLCommand.ExecuteReader()
                 ' Load must finish inside the Using blocks because the reader depends on the open

@@ -117,14 +117,13 @@ Public Class frmAdjStok
         End If
         Try
             Me.Cursor = Cursors.WaitCursor
-            Dim strSQL As String = "exec spBarangStockAll '" & txtIDOutlet.Text.Replace("'", "''") & "'"
             If Application.OpenForms().OfType(Of SearchBox).Any Then Exit Sub
             Dim frmSearch As New SearchBox
             With frmSearch
                 .Text = "Pilih Barang"
                 .ShowIcon = True
                 .Refresh()
-                .BuildGrid(strSQL)
+                .BuildGrid("exec spBarangStockAll @p0", txtIDOutlet.Text)
                 .ShowDialog()
             End With
 

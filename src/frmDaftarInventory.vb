@@ -37,7 +37,7 @@ Public Class frmDaftarInventory
 
     Private Sub btnBarangAkhir_Click(sender As Object, e As EventArgs) Handles btnBarangAkhir.Click
         Dim myForm As SearchBox = Cari("Search Barang", "select Kd_Barang as 'No',Nama_Barang as 'Name', Kd_Department as 'Desc'  from master_barang" +
-                                       " where Kd_Barang >= '" + txtKdBarangAwal.Text.Replace("'", "''") + "'")
+                                       " where Kd_Barang >= @p0", txtKdBarangAwal.Text)
         If myForm IsNot Nothing AndAlso myForm.bolPick Then
             txtKdBarangAkhir.Text = myForm.strValue1
             txtNamaBarangAkhir.Text = myForm.strValue2
@@ -49,7 +49,7 @@ Public Class frmDaftarInventory
     End Sub
 
     ''' <summary>Shows a SearchBox over strSQL; Nothing when one is already open or the query fails.</summary>
-    Private Function Cari(ByVal strJudul As String, ByVal strSQL As String) As SearchBox
+    Private Function Cari(ByVal strJudul As String, ByVal strSQL As String, ByVal ParamArray values() As Object) As SearchBox
         Try
             Cursor = Cursors.WaitCursor
             If Application.OpenForms.OfType(Of SearchBox)().Any() Then Return Nothing
@@ -58,7 +58,7 @@ Public Class frmDaftarInventory
                 .Text = strJudul
                 .ShowIcon = True
                 .Refresh()
-                .BuildGrid(strSQL)
+                .BuildGrid(strSQL, values)
                 .ShowDialog()
             End With
             Return myForm

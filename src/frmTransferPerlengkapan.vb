@@ -720,7 +720,7 @@ Public Class frmTransferPerlengkapan
             gObjDbTransaction = gObjDbConnection.BeginTransaction()
 
             '  execute master procedure
-            Using cmdHeader As New SqlCommand("EXEC spTransOutHeaderIU @Kode, @Tujuan, '', @Keterangan, @Tanggal, @LoginID, @Asal, @Tipe, '" & strJenis & "' ", gObjDbConnection, gObjDbTransaction)
+            Using cmdHeader As New SqlCommand("EXEC spTransOutHeaderIU @Kode, @Tujuan, '', @Keterangan, @Tanggal, @LoginID, @Asal, @Tipe, @Jenis ", gObjDbConnection, gObjDbTransaction)
                 With cmdHeader.Parameters
                     .Add("@Kode", SqlDbType.VarChar).Value = strKode
                     .Add("@Tujuan", SqlDbType.VarChar).Value = txtIDTujuan.Text
@@ -733,6 +733,7 @@ Public Class frmTransferPerlengkapan
                     .Add("@LoginID", SqlDbType.VarChar).Value = gStrLoginID
                     .Add("@Asal", SqlDbType.VarChar).Value = txtIDAsal.Text
                     .Add("@Tipe", SqlDbType.VarChar).Value = strTypeEksekusi
+                    .Add("@Jenis", SqlDbType.VarChar).Value = strJenis
                 End With
                 ' The reader is closed at once by the empty Using block. Without that, the next
                 ' command on the same connection would find an open reader and fail.
