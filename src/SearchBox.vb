@@ -57,6 +57,31 @@ Public Class SearchBox
         End If
     End Sub
 
+    ''' <summary>
+    ''' Shows a SearchBox titled strJudul over strSQL (values bound to @p0, @p1, ...) and returns it
+    ''' once closed; Nothing when one is already open or the query fails (the error is shown).
+    ''' </summary>
+    Public Shared Function Cari(ByVal strJudul As String, ByVal strSQL As String, ByVal ParamArray values() As Object) As SearchBox
+        If Application.OpenForms.OfType(Of SearchBox)().Any() Then Return Nothing
+        Try
+            Cursor.Current = Cursors.WaitCursor
+            Dim myForm As New SearchBox
+            With myForm
+                .Text = strJudul
+                .ShowIcon = True
+                .Refresh()
+                .BuildGrid(strSQL, values)
+                .ShowDialog()
+            End With
+            Return myForm
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Stop)
+            Return Nothing
+        Finally
+            Cursor.Current = Cursors.Default
+        End Try
+    End Function
+
     Sub BuildGrid(ByVal strQuery As String, ByVal ParamArray values() As Object)
         DGVGrid.DataSource = LoadData(strQuery, values)
         ' The query must return at least two columns, or this index throws.

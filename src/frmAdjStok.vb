@@ -81,32 +81,15 @@ Public Class frmAdjStok
     End Sub
 
     Private Sub btnOutlet_Click(sender As Object, e As EventArgs) Handles btnOutlet.Click
-        Try
-            Me.Cursor = Cursors.WaitCursor
-            Dim strSQL As String = "select top 50000 Kd_Outlet as 'No', Nama_Outlet as 'Name', Keterangan as 'Desc' from Master_Outlet " & vbCrLf & _
-                                   " where ActiveYN = 'Y' order by Kd_Outlet"
-            If Application.OpenForms().OfType(Of SearchBox).Any Then Exit Sub
-            Dim frmSearch As New SearchBox
-            With frmSearch
-                .Text = "Search Outlet"
-                .ShowIcon = True
-                .Refresh()
-                .BuildGrid(strSQL)
-                .ShowDialog()
-            End With
-
-            ' The stock shown for a picked item belongs to the outlet, so a new outlet clears it.
-            If frmSearch.bolPick Then
-                txtIDOutlet.Text = frmSearch.strValue1
-                txtNamaOutlet.Text = frmSearch.strValue2
-                txtKetOutlet.Text = frmSearch.strValue3
-                ClearDetail()
-            End If
-        Catch ex As Exception
-            MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Finally
-            Me.Cursor = Cursors.Default
-        End Try
+        Dim frmSearch As SearchBox = SearchBox.Cari("Search Outlet", "select top 50000 Kd_Outlet as 'No', Nama_Outlet as 'Name', Keterangan as 'Desc' from Master_Outlet " & vbCrLf & _
+                                                    " where ActiveYN = 'Y' order by Kd_Outlet")
+        ' The stock shown for a picked item belongs to the outlet, so a new outlet clears it.
+        If frmSearch IsNot Nothing AndAlso frmSearch.bolPick Then
+            txtIDOutlet.Text = frmSearch.strValue1
+            txtNamaOutlet.Text = frmSearch.strValue2
+            txtKetOutlet.Text = frmSearch.strValue3
+            ClearDetail()
+        End If
     End Sub
 
     ''' <summary>Every active item, with its stock at the outlet (spBarangStockAll).</summary>
@@ -115,34 +98,18 @@ Public Class frmAdjStok
             MessageBox.Show("Outlet belum dipilih!", "Failed Add Item", MessageBoxButtons.OK, MessageBoxIcon.Error)
             Exit Sub
         End If
-        Try
-            Me.Cursor = Cursors.WaitCursor
-            If Application.OpenForms().OfType(Of SearchBox).Any Then Exit Sub
-            Dim frmSearch As New SearchBox
-            With frmSearch
-                .Text = "Pilih Barang"
-                .ShowIcon = True
-                .Refresh()
-                .BuildGrid("exec spBarangStockAll @p0", txtIDOutlet.Text)
-                .ShowDialog()
-            End With
-
-            If frmSearch.bolPick Then
-                txtKdBarang.Text = frmSearch.strValue1
-                txtNamaBarang.Text = frmSearch.strValue2
-                lblSatuan1.Text = frmSearch.strValue5
-                decStockSaatIni = frmSearch.decValue6
-                lblSatuan3.Text = frmSearch.strValue7
-                decPembagi = frmSearch.decValue8
-                lblStok.Text = FormatCurrency2(decStockSaatIni) & " " & lblSatuan3.Text
-                txtQty1.Text = "1.0000"
-                ChangeQty3()
-            End If
-        Catch ex As Exception
-            MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
-        Finally
-            Me.Cursor = Cursors.Default
-        End Try
+        Dim frmSearch As SearchBox = SearchBox.Cari("Pilih Barang", "exec spBarangStockAll @p0", txtIDOutlet.Text)
+        If frmSearch IsNot Nothing AndAlso frmSearch.bolPick Then
+            txtKdBarang.Text = frmSearch.strValue1
+            txtNamaBarang.Text = frmSearch.strValue2
+            lblSatuan1.Text = frmSearch.strValue5
+            decStockSaatIni = frmSearch.decValue6
+            lblSatuan3.Text = frmSearch.strValue7
+            decPembagi = frmSearch.decValue8
+            lblStok.Text = FormatCurrency2(decStockSaatIni) & " " & lblSatuan3.Text
+            txtQty1.Text = "1.0000"
+            ChangeQty3()
+        End If
     End Sub
 
     ''' <summary>The box's number in the current culture, as FormatCurrency2 reads it; empty or not a number is 0.</summary>

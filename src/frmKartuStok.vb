@@ -16,7 +16,7 @@ Public Class frmKartuStok
     End Sub
 
     Private Sub btnOut_Click(sender As Object, e As EventArgs) Handles btnOut.Click
-        Dim myForm As SearchBox = Cari("Search Outlet", " select Kode as 'No', Nama_Outlet as 'Name', Keterangan as 'Desc' from vwoutlet")
+        Dim myForm As SearchBox = SearchBox.Cari("Search Outlet", " select Kode as 'No', Nama_Outlet as 'Name', Keterangan as 'Desc' from vwoutlet")
         If myForm IsNot Nothing AndAlso myForm.bolPick Then
             txtIDOut.Text = myForm.strValue1
             txtNamaOut.Text = myForm.strValue2
@@ -25,34 +25,12 @@ Public Class frmKartuStok
     End Sub
 
     Private Sub btnBarang_Click(sender As Object, e As EventArgs) Handles btnBarang.Click
-        Dim myForm As SearchBox = Cari("Search Barang", "select Kd_Barang as 'No',Nama_Barang as 'Name', Kd_Department as 'Desc'  from master_barang")
+        Dim myForm As SearchBox = SearchBox.Cari("Search Barang", "select Kd_Barang as 'No',Nama_Barang as 'Name', Kd_Department as 'Desc'  from master_barang")
         If myForm IsNot Nothing AndAlso myForm.bolPick Then
             txtKdBarang.Text = myForm.strValue1
             txtNamaBarang.Text = myForm.strValue2
         End If
     End Sub
-
-    ''' <summary>Shows a SearchBox over strSQL; Nothing when one is already open or the query fails.</summary>
-    Private Function Cari(ByVal strJudul As String, ByVal strSQL As String) As SearchBox
-        Try
-            Cursor = Cursors.WaitCursor
-            If Application.OpenForms.OfType(Of SearchBox)().Any() Then Return Nothing
-            Dim myForm As New SearchBox
-            With myForm
-                .Text = strJudul
-                .ShowIcon = True
-                .Refresh()
-                .BuildGrid(strSQL)
-                .ShowDialog()
-            End With
-            Return myForm
-        Catch ex As Exception
-            MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Stop)
-            Return Nothing
-        Finally
-            Cursor = Cursors.Default
-        End Try
-    End Function
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
         Dim mForm As String = "Kartu Stok"
