@@ -389,7 +389,7 @@ And LEFT(CONVERT(VARCHAR, Jurnal_DT, 120),10) <= @DateTo ", conn)
             cboOutlet.SelectedValue = DGVGridChild.Item(7, iRow).Value
             txtKetItem.Text = DGVGridChild.Item(8, iRow).Value
             txtKdSubJurnal.Text = "" & DGVGridChild.Item(12, iRow).Value
-            txtNmSubJurnal.Text = "" & DGVGridChild.Item(14, iRow).Value
+            txtNmSubJurnal.Text = "" & DGVGridChild.Item(13, iRow).Value
 
             ' Any type other than "D" is treated as credit.
             strTmp = DGVGridChild.Item(9, iRow).Value
@@ -552,7 +552,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
             Else
                 ' In edit mode the old row is removed and the replacement is appended, so edited
                 ' lines move to the bottom. Numbering is recomputed at save.
-                DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+                DGVGridChild.CurrentRow.DataBoundItem.Delete()
                 DGVGridChild.DataSource.Rows.Add(strNewLine)
             End If
 
@@ -839,7 +839,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+        DGVGridChild.CurrentRow.DataBoundItem.Delete()
         HitungDebetKredit()
 
         ' Deleting the row changes only the grid. The change reaches the database only when

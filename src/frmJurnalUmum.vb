@@ -401,7 +401,7 @@ Public Class frmJurnalUmum
             cboOutlet.SelectedValue = DGVGridChild(7, numrow).Value
             txtKetItem.Text = DGVGridChild(8, numrow).Value
             txtKdSubJurnal.Text = "" & DGVGridChild(12, numrow).Value
-            txtNmSubJurnal.Text = "" & DGVGridChild(14, numrow).Value
+            txtNmSubJurnal.Text = "" & DGVGridChild(13, numrow).Value
             ' Any type other than "D" is treated as credit, and the value is read from column 11.
             Select Case CStr(DGVGridChild(9, numrow).Value)
                 Case "D"
@@ -591,7 +591,7 @@ Public Class frmJurnalUmum
             Else
                 ' In edit mode the selected line is removed and the edited one appended, so it
                 ' moves to the end of the list.
-                DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+                DGVGridChild.CurrentRow.DataBoundItem.Delete()
                 DGVGridChild.DataSource.Rows.Add(aNew)
 
             End If
@@ -911,7 +911,7 @@ Public Class frmJurnalUmum
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+        DGVGridChild.CurrentRow.DataBoundItem.Delete()
         HitungDebetKredit()
 
         btnDelete.Enabled = False

@@ -472,4 +472,68 @@ Partial Public Class frmMainMenu
 
     End Sub
 
+    ''' <summary>
+    ''' Same pattern. The key is "frmJurnalUmum", the form's class name.
+    ''' </summary>
+    Private Sub JurnalUmumToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles JurnalUmumToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmJurnalUmum", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmJurnalUmum).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmJurnalUmum").Tag, TabPage))
+            Else
+                With New frmJurnalUmum
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. The key is "frmJurnalKas", the form's class name.
+    ''' </summary>
+    Private Sub TransaksiKasToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TransaksiKasToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmJurnalKas", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmJurnalKas).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmJurnalKas").Tag, TabPage))
+            Else
+                With New frmJurnalKas
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
 End Class
