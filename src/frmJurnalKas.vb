@@ -547,7 +547,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
             Dim strNewLine As String() = {iRows, "", "", dtTglJurnal.Value, "", strNoAccount, strNamaAccount, strNamaOutlet, strKetItem, _
                     strTipe, decDebet, decKredit, str_kdSubJurnal, str_nmSubJurnal}
 
-            If strTypeEksekusi = "NEW DETAIL" Then
+            If strTypeEksekusi <> "EDIT DETAIL" Then
                 DGVGridChild.DataSource.Rows.Add(strNewLine)
             Else
                 ' In edit mode the old row is removed and the replacement is appended, so edited

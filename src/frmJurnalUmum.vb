@@ -252,7 +252,7 @@ Public Class frmJurnalUmum
                 ' applied after the full date range has been loaded.
                 strFilter = String.Format(DGVGrid.Columns("Kd_Jurnal").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " _
                                           & DGVGrid.Columns("Nama_Payment").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " _
-                                          & DGVGrid.Columns("Ket_Jurnal").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                          & DGVGrid.Columns("Ket_Jurnal").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strFilter, "Kd_Jurnal")
 
             End If
@@ -583,7 +583,7 @@ Public Class frmJurnalUmum
             Dim aNew() As String = {i, "", "", dtTglJurnal.Value, "", strNoAccount, strNamaAccount, strNamaOutlet, strKetAcc, strTipe, decNilaiDebet, decNilaiKredit _
                                     , strKdSubJurnal, strNmSubJurnal}
 
-            If strTypeEksekusi = "NEW DETAIL" Then
+            If strTypeEksekusi <> "EDIT DETAIL" Then
 
                 ' DataSource is late bound here and resolves to the DataTable loaded by
                 ' LoadGridItem. Rows are added to that table, not to the grid.

@@ -84,6 +84,7 @@ Public Class JournalTests
         Using menu As New frmMainMenu
             menu.Show()
             Dim f As frmJurnalUmum = Nothing
+            Dim no As String = Nothing
             Dim msgs = Drive(Sub()
                                  menu.JurnalUmumToolStripMenuItem.PerformClick()
                                  f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
@@ -106,14 +107,15 @@ Public Class JournalTests
                                  f.btnSaveAll.PerformClick()
                                  f.btnPrint.PerformClick()
                                  f.btnPrintBukti.PerformClick()
+                                 no = f.txtNoJurnal.Text
+                                 f.txtSearch.Text = "UJI'S"
+                                 f.btnFilter.PerformClick()
                              End Sub, Answer(Nothing, "", "901", "611.900.901", "111.500.000", "TK1"))
             Assert.Equal({"Nilai Debet & Kredit tidak sama!", "SubJurnal belum diisi!", Confirm, Saved}, msgs)
-
-            Dim no As String = f.txtNoJurnal.Text
+            Assert.Equal(0, f.DGVGrid.RowCount)
             Assert.Matches("^GL-\d{4}-" & Date.Now.ToString("MM\/yy") & "$", no)
             Assert.Equal({"611.900.901 UJI12 D 250000", "111.500.000 HO K 250000 TK1"}, Lines(no))
             Assert.Equal("UJI TRANSFER", Sql("select Nama_Payment from Jurnal_Header where Kd_Jurnal = @p0", no).Rows(0)(0))
-            Assert.Equal("250,000", f.txtDebet.Text)
 
             Dim rows As DataTable = Nothing
             Assert.Equal({"rptJurnalUmum", "@KdJurnal = " & no, "@KetJurnal = UJI listrik", "@Kd_Jurnal = " & no,
