@@ -702,6 +702,8 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
 
             ' Get the DataTable from the grid. 
             Dim table As DataTable = DirectCast(DGVGrid.DataSource, DataTable)
+            ' A journal saved outside the listed days leaves no row to reselect.
+            If table.Rows.Count = 0 Then Exit Try
 
             ' Create a Hashtable so we can find a row index by primary key value. 
             Dim iLastRow As Integer = table.Rows.Count - 1

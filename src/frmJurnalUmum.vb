@@ -759,6 +759,8 @@ Public Class frmJurnalUmum
 
                 Dim dtGrid As DataTable
                 dtGrid = DGVGrid.DataSource
+                ' A journal saved outside the listed days leaves no row to reselect.
+                If dtGrid.Rows.Count = 0 Then Exit Try
                 Dim intLastRow As Integer = dtGrid.Rows.Count - 1
                 If intLastRow = -1 Then intLastRow = 0
                 ' The hashtable maps each journal code to its row index so the saved journal can

@@ -165,6 +165,32 @@ Public Class JournalTests
     End Sub
 
     <Fact>
+    Public Sub JurnalUmumSavedOutsideTheListedDaysIsSavedWithoutError()
+        Using menu As New frmMainMenu
+            menu.Show()
+            Dim f As frmJurnalUmum = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.JurnalUmumToolStripMenuItem.PerformClick()
+                                 f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
+                                 f.dtFrom.Value = Date.Now.AddYears(-1)
+                                 f.btnFilter.PerformClick()
+                                 f.txtKetJurnal.Text = "UJI di luar daftar"
+                                 f.btnNew.PerformClick()
+                                 For Each tipe In {f.rbDebet, f.rbKredit}
+                                     f.btnAcc.PerformClick()
+                                     tipe.Checked = True
+                                     Fill(f.txtNilai, "1000")
+                                     f.btnAdd.PerformClick()
+                                 Next
+                                 f.btnSaveAll.PerformClick()
+                             End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
+            Assert.Equal({Confirm, Saved}, msgs)
+            Assert.Equal(1, Sql("select count(*) from Jurnal_Header where Ket_Jurnal = 'UJI di luar daftar'").Rows(0)(0))
+            Assert.False(f.btnSaveAll.Enabled)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub JurnalKasSavesUnderKasCodeListedApartAndPrintsVoucher()
         Using menu As New frmMainMenu
             menu.Show()
