@@ -191,6 +191,37 @@ Public Class JournalTests
     End Sub
 
     <Fact>
+    Public Sub CustomAccessSavesNoJournalBeforeTheOpenMonths()
+        Sql("insert into Addition_DataKaryawan_Akses (intID_Karyawan, txtAplikasi, txtAkses) values (9912, 'frmJurnalUmum', 'CUSTOM')")
+        Try
+            gStrLoginID = "9912"
+            Using menu As New frmMainMenu
+                menu.Show()
+                Dim f As frmJurnalUmum = Nothing
+                Dim msgs = Drive(Sub()
+                                     menu.JurnalUmumToolStripMenuItem.PerformClick()
+                                     f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
+                                     f.txtKetJurnal.Text = "UJI custom"
+                                     f.dtTglJurnal.Value = Date.Now.AddMonths(-2)
+                                     f.btnNew.PerformClick()
+                                     For Each tipe In {f.rbDebet, f.rbKredit}
+                                         f.btnAcc.PerformClick()
+                                         tipe.Checked = True
+                                         Fill(f.txtNilai, "1000")
+                                         f.btnAdd.PerformClick()
+                                     Next
+                                     f.btnSaveAll.PerformClick()
+                                 End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
+                Assert.Single(msgs)
+                Assert.StartsWith("Akses dibatasi", msgs(0))
+                Assert.Empty(Sql("select 1 from Jurnal_Header where Ket_Jurnal = 'UJI custom'").Rows)
+            End Using
+        Finally
+            Sql("delete from Addition_DataKaryawan_Akses where intID_Karyawan = 9912")
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub JurnalKasSavesUnderKasCodeListedApartAndPrintsVoucher()
         Using menu As New frmMainMenu
             menu.Show()
