@@ -37,7 +37,7 @@ SELECT d.Kd_Jurnal, d.No_Urut, d.Kd_Acc, d.Nama_Acc, d.Nama_Outlet, d.Ket_Acc, d
        CAST(IF(d.Tipe_Jurnal = 'D', 0, d.Nilai_Jurnal) AS DECIMAL(18,2)) AS Kredit,
        d.Sub_Jurnal, COALESCE(IF(d.Kd_Acc LIKE '111.%', k.Nama_Kas, s.Supplier_Name), '') AS Nama_SubJurnal
 FROM Jurnal_Detail d
-LEFT JOIN Daftar_NmKas k ON d.Sub_Jurnal <> '' AND k.No_Kas = d.Sub_Jurnal
+LEFT JOIN Daftar_NmKas k ON d.Sub_Jurnal <> '' AND CAST(k.No_Kas AS CHAR) = d.Sub_Jurnal
 LEFT JOIN master_supplier s ON d.Sub_Jurnal <> '' AND s.Supplier_ID = d.Sub_Jurnal;
 
 DELIMITER //
@@ -137,7 +137,7 @@ END //
 CREATE OR REPLACE PROCEDURE spAccountSubJurnal(IN Tipe VARCHAR(20))
 BEGIN
   IF Tipe = 'KAS' THEN
-    SELECT k.No_Kas AS `No`, k.Nama_Kas AS `Name`, '' AS `Desc` FROM Daftar_NmKas k ORDER BY k.Nama_Kas;
+    SELECT CAST(k.No_Kas AS CHAR) AS `No`, k.Nama_Kas AS `Name`, '' AS `Desc` FROM Daftar_NmKas k ORDER BY k.Nama_Kas;
   ELSE
     SELECT s.Supplier_ID AS `No`, s.Supplier_Name AS `Name`, '' AS `Desc` FROM master_supplier s ORDER BY s.Supplier_Name;
   END IF;

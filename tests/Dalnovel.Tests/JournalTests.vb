@@ -5,7 +5,7 @@ Imports System.Reflection
 ''' The journal screens as the main menu opens them: Jurnal Umum, Jurnal Transaksi Kas and List
 ''' Jurnal, with their prints and downloads. The test's own accounts (611.900.901 kept per outlet,
 ''' 612.900.901 at the head office, and the two sub-journal accounts the screens name), outlet
-''' T12, cash name TK1, supplier TS1 and payment 901; its journals are those whose remark starts
+''' T12, cash name 9912, supplier TS1 and payment 901; its journals are those whose remark starts
 ''' with "UJI". All of it is removed again afterwards.
 ''' </summary>
 Public Class JournalTests
@@ -19,7 +19,7 @@ Public Class JournalTests
             "('612.900.901', 'UJI KANTOR', 'D', 'HO'), ('111.500.000', 'UJI BANK', 'D', 'KAS'), ('111.400.000', 'UJI KAS', 'D', 'KAS') " &
             "on duplicate key update Kd_Acc = Kd_Acc")
         Sql("insert into Master_Outlet (Kd_Outlet, Nama_Outlet, Keterangan) values ('T12', 'UJI12', 'Outlet Uji')")
-        Sql("insert into Daftar_NmKas (No_Kas, Nama_Kas) values ('TK1', 'UJI KAS KECIL')")
+        Sql("insert into Daftar_NmKas (No_Kas, Nama_Kas) values (9912, 'UJI KAS KECIL')")
         Sql("insert into master_supplier (Supplier_ID, Supplier_Name) values ('TS1', 'UJI SUPPLIER')")
         Sql("insert into Daftar_Payment (No_Payment, Nama_Payment) values (901, 'UJI TRANSFER')")
     End Sub
@@ -30,7 +30,7 @@ Public Class JournalTests
         Sql("delete from Jurnal_Header where Ket_Jurnal like 'UJI%'")
         Sql("delete from Master_COA where Kd_Acc in ('611.900.901', '612.900.901') or Nama_Acc in ('UJI BANK', 'UJI KAS')")
         Sql("delete from Master_Outlet where Kd_Outlet = 'T12'")
-        Sql("delete from Daftar_NmKas where No_Kas = 'TK1'")
+        Sql("delete from Daftar_NmKas where No_Kas = 9912")
         Sql("delete from master_supplier where Supplier_ID = 'TS1'")
         Sql("delete from Daftar_Payment where No_Payment = 901")
     End Sub
@@ -110,11 +110,11 @@ Public Class JournalTests
                                  no = f.txtNoJurnal.Text
                                  f.txtSearch.Text = "UJI'S"
                                  f.btnFilter.PerformClick()
-                             End Sub, Answer(Nothing, "", "901", "611.900.901", "111.500.000", "TK1"))
+                             End Sub, Answer(Nothing, "", "901", "611.900.901", "111.500.000", "9912"))
             Assert.Equal({"Nilai Debet & Kredit tidak sama!", "SubJurnal belum diisi!", Confirm, Saved}, msgs)
             Assert.Equal(0, f.DGVGrid.RowCount)
             Assert.Matches("^GL-\d{4}-" & Date.Now.ToString("MM\/yy") & "$", no)
-            Assert.Equal({"611.900.901 UJI12 D 250000", "111.500.000 HO K 250000 TK1"}, Lines(no))
+            Assert.Equal({"611.900.901 UJI12 D 250000", "111.500.000 HO K 250000 9912"}, Lines(no))
             Assert.Equal("UJI TRANSFER", Sql("select Nama_Payment from Jurnal_Header where Kd_Jurnal = @p0", no).Rows(0)(0))
 
             Dim rows As DataTable = Nothing
@@ -157,9 +157,9 @@ Public Class JournalTests
                                  f.btnSaveAll.PerformClick()
                                  f.dtTglJurnal.Value = Date.Now
                                  f.btnSaveAll.PerformClick()
-                             End Sub, Answer(Nothing, "", "612.900.901", "111.500.000", "TK1"))
+                             End Sub, Answer(Nothing, "", "612.900.901", "111.500.000", "9912"))
             Assert.Equal({Confirm, Saved, "Tgl Jurnal harus sama dengan No Jurnal!", Confirm, Saved}, msgs)
-            Assert.Equal({"111.500.000 HO K 40000 TK1", "612.900.901 HO D 40000"}, Lines(f.txtNoJurnal.Text))
+            Assert.Equal({"111.500.000 HO K 40000 9912", "612.900.901 HO D 40000"}, Lines(f.txtNoJurnal.Text))
             Assert.Equal(40000D, CDec(Sql("select Nilai from vwJurnalUmum where Kd_Jurnal = @p0", f.txtNoJurnal.Text).Rows(0)(0)))
         End Using
     End Sub
@@ -243,12 +243,12 @@ Public Class JournalTests
                                  f.btnSaveAll.PerformClick()
                                  f.btnPrintBukti.PerformClick()
                                  f.btnExport.PerformClick()
-                             End Sub, Answer(Function() f.SaveFileDialog1, file, "612.900.901", "111.400.000", "TK1"))
+                             End Sub, Answer(Function() f.SaveFileDialog1, file, "612.900.901", "111.400.000", "9912"))
             Assert.Equal({"Keterangan Jurnal tidak boleh kosong!", Confirm, Saved, "Export To Excel selesai"}, msgs)
 
             Dim no As String = f.txtNoJurnal.Text
             Assert.Matches("^KAS-\d{4}-" & Date.Now.ToString("MM\/yy") & "$", no)
-            Assert.Equal({"612.900.901 HO D 75000", "111.400.000 HO K 75000 TK1"}, Lines(no))
+            Assert.Equal({"612.900.901 HO D 75000", "111.400.000 HO K 75000 9912"}, Lines(no))
             Assert.Empty(Sql("select 1 from vwJurnalUmum where Kd_Jurnal = @p0", no).Rows)
             Assert.Contains(no, IO.File.ReadAllText(file))
             Dim rows As DataTable = Nothing
@@ -263,7 +263,7 @@ Public Class JournalTests
                        New With {.No = "GL-9903-" & Date.Now.AddDays(-40).ToString("MM\/yy"), .Days = -40}}
             Sql("exec spJurnalHeaderIU @p0, @p1, @p2, '', '888', 'BARU', @p0", j.No, "UJI list " & j.No, Date.Now.AddDays(j.Days))
             Sql("exec spJurnalDetailIU 1, @p0, '612.900.901', 'UJI KANTOR', 'HO', '', 'D', 1000, '', '888', 'x'", j.No)
-            Sql("exec spJurnalDetailIU 2, @p0, '111.400.000', 'UJI KAS', 'HO', '', 'K', 1000, 'TK1', '888', 'x'", j.No)
+            Sql("exec spJurnalDetailIU 2, @p0, '111.400.000', 'UJI KAS', 'HO', '', 'K', 1000, '9912', '888', 'x'", j.No)
         Next
         Using menu As New frmMainMenu
             menu.Show()
