@@ -6,7 +6,7 @@ Imports System.Reflection
 ''' Jurnal, with their prints and downloads. The test's own accounts (611.900.901 kept per outlet,
 ''' 612.900.901 at the head office, and the two sub-journal accounts the screens name), outlet
 ''' T12, cash name 9912, supplier TS1 and payment 901; its journals are those whose remark starts
-''' with "UJI". All of it is removed again afterwards.
+''' with "UJI12 ". All of it is removed again afterwards.
 ''' </summary>
 Public Class JournalTests
     Implements IDisposable
@@ -26,8 +26,8 @@ Public Class JournalTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         gStrLoginID = "888"
-        Sql("delete from Jurnal_Detail where Kd_Jurnal in (select h.Kd_Jurnal from Jurnal_Header h where h.Ket_Jurnal like 'UJI%')")
-        Sql("delete from Jurnal_Header where Ket_Jurnal like 'UJI%'")
+        Sql("delete from Jurnal_Detail where Kd_Jurnal in (select h.Kd_Jurnal from Jurnal_Header h where h.Ket_Jurnal like 'UJI12 %')")
+        Sql("delete from Jurnal_Header where Ket_Jurnal like 'UJI12 %'")
         Sql("delete from Master_COA where Kd_Acc in ('611.900.901', '612.900.901') or Nama_Acc in ('UJI BANK', 'UJI KAS')")
         Sql("delete from Master_Outlet where Kd_Outlet = 'T12'")
         Sql("delete from Daftar_NmKas where No_Kas = 9912")
@@ -88,7 +88,7 @@ Public Class JournalTests
             Dim msgs = Drive(Sub()
                                  menu.JurnalUmumToolStripMenuItem.PerformClick()
                                  f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
-                                 f.txtKetJurnal.Text = "UJI listrik"
+                                 f.txtKetJurnal.Text = "UJI12 listrik"
                                  f.btnPayment.PerformClick()
                                  f.btnNew.PerformClick()
                                  f.btnAcc.PerformClick()
@@ -118,7 +118,7 @@ Public Class JournalTests
             Assert.Equal("UJI TRANSFER", Sql("select Nama_Payment from Jurnal_Header where Kd_Jurnal = @p0", no).Rows(0)(0))
 
             Dim rows As DataTable = Nothing
-            Assert.Equal({"rptJurnalUmum", "@KdJurnal = " & no, "@KetJurnal = UJI listrik", "@Kd_Jurnal = " & no,
+            Assert.Equal({"rptJurnalUmum", "@KdJurnal = " & no, "@KetJurnal = UJI12 listrik", "@Kd_Jurnal = " & no,
                           "@DebetTotal = 250,000", "@KreditTotal = 250,000", "@TglJurnal = " & Date.Now.ToString("yyyy-MM-dd")},
                          Viewer(menu, "Report Jurnal VOC", rows))
             Assert.Equal("UJI KAS KECIL", rows.Rows(1)("Nama_SubJurnal"))
@@ -135,7 +135,7 @@ Public Class JournalTests
             Dim msgs = Drive(Sub()
                                  menu.JurnalUmumToolStripMenuItem.PerformClick()
                                  f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
-                                 f.txtKetJurnal.Text = "UJI kantor"
+                                 f.txtKetJurnal.Text = "UJI12 kantor"
                                  f.btnNew.PerformClick()
                                  For Each acc In {"612.900.901", "111.500.000"}
                                      f.btnAcc.PerformClick()
@@ -174,7 +174,7 @@ Public Class JournalTests
                                  f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
                                  f.dtFrom.Value = Date.Now.AddYears(-1)
                                  f.btnFilter.PerformClick()
-                                 f.txtKetJurnal.Text = "UJI di luar daftar"
+                                 f.txtKetJurnal.Text = "UJI12 di luar daftar"
                                  f.btnNew.PerformClick()
                                  For Each tipe In {f.rbDebet, f.rbKredit}
                                      f.btnAcc.PerformClick()
@@ -185,7 +185,7 @@ Public Class JournalTests
                                  f.btnSaveAll.PerformClick()
                              End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
             Assert.Equal({Confirm, Saved}, msgs)
-            Assert.Equal(1, Sql("select count(*) from Jurnal_Header where Ket_Jurnal = 'UJI di luar daftar'").Rows(0)(0))
+            Assert.Equal(1, Sql("select count(*) from Jurnal_Header where Ket_Jurnal = 'UJI12 di luar daftar'").Rows(0)(0))
             Assert.False(f.btnSaveAll.Enabled)
         End Using
     End Sub
@@ -201,7 +201,7 @@ Public Class JournalTests
                 Dim msgs = Drive(Sub()
                                      menu.JurnalUmumToolStripMenuItem.PerformClick()
                                      f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
-                                     f.txtKetJurnal.Text = "UJI custom"
+                                     f.txtKetJurnal.Text = "UJI12 custom"
                                      f.dtTglJurnal.Value = Date.Now.AddMonths(-2)
                                      f.btnNew.PerformClick()
                                      For Each tipe In {f.rbDebet, f.rbKredit}
@@ -214,7 +214,7 @@ Public Class JournalTests
                                  End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
                 Assert.Single(msgs)
                 Assert.StartsWith("Akses dibatasi", msgs(0))
-                Assert.Empty(Sql("select 1 from Jurnal_Header where Ket_Jurnal = 'UJI custom'").Rows)
+                Assert.Empty(Sql("select 1 from Jurnal_Header where Ket_Jurnal = 'UJI12 custom'").Rows)
             End Using
         Finally
             Sql("delete from Addition_DataKaryawan_Akses where intID_Karyawan = 9912")
@@ -232,7 +232,7 @@ Public Class JournalTests
                                  f = menu.MdiChildren.OfType(Of frmJurnalKas).Single()
                                  f.btnNewAll.PerformClick()
                                  f.btnSaveAll.PerformClick()
-                                 f.txtKetJurnal.Text = "UJI kas keluar"
+                                 f.txtKetJurnal.Text = "UJI12 kas keluar"
                                  f.btnNew.PerformClick()
                                  For Each acc In {"612.900.901", "111.400.000"}
                                      f.btnAcc.PerformClick()
@@ -261,7 +261,7 @@ Public Class JournalTests
     Public Sub ListJurnalFiltersThePeriodShowsLinesAndDownloadsThem()
         For Each j In {New With {.No = "GL-9901-" & Date.Now.ToString("MM\/yy"), .Days = 0}, New With {.No = "KAS-9902-" & Date.Now.ToString("MM\/yy"), .Days = 0},
                        New With {.No = "GL-9903-" & Date.Now.AddDays(-40).ToString("MM\/yy"), .Days = -40}}
-            Sql("exec spJurnalHeaderIU @p0, @p1, @p2, '', '888', 'BARU', @p0", j.No, "UJI list " & j.No, Date.Now.AddDays(j.Days))
+            Sql("exec spJurnalHeaderIU @p0, @p1, @p2, '', '888', 'BARU', @p0", j.No, "UJI12 list " & j.No, Date.Now.AddDays(j.Days))
             Sql("exec spJurnalDetailIU 1, @p0, '612.900.901', 'UJI KANTOR', 'HO', '', 'D', 1000, '', '888', 'x'", j.No)
             Sql("exec spJurnalDetailIU 2, @p0, '111.400.000', 'UJI KAS', 'HO', '', 'K', 1000, '9912', '888', 'x'", j.No)
         Next
@@ -272,7 +272,7 @@ Public Class JournalTests
             Dim msgs = Drive(Sub()
                                  menu.ListJurnalToolStripMenuItem.PerformClick()
                                  f = menu.MdiChildren.OfType(Of frmListJurnal).Single()
-                                 f.txtSearch.Text = "UJI LIST"
+                                 f.txtSearch.Text = "UJI12 LIST"
                                  f.btnFilter.PerformClick()
                                  ClickRow(f.DGVGrid, 1)
                                  f.btnDownload.PerformClick()
@@ -287,7 +287,7 @@ Public Class JournalTests
             Assert.Equal("UJI KAS KECIL", f.DGVGridChild.Rows(1).Cells("Nama_SubJurnal").Value)
             Assert.Equal({"1,000", "1,000"}, {f.txtDebet.Text, f.txtKredit.Text})
             Dim download = IO.File.ReadAllLines(file)
-            Assert.Equal(4, download.Count(Function(l) l.Contains("UJI list")))
+            Assert.Equal(4, download.Count(Function(l) l.Contains("UJI12 list")))
         End Using
     End Sub
 End Class
