@@ -97,7 +97,7 @@ CREATE TABLE IF NOT EXISTS Jurnal_Detail (
 );
 
 -- Transfers out of an outlet: HO transfers (Jenis 'PERLENGKAPAN' or 'TRANSFER OUT') and the
--- outlets' own, imported by Receive Data (Jenis NULL).
+-- outlets' own, imported by Receive Data (Jenis NULL; Proses_YN 'N' until its day's journal refresh).
 CREATE TABLE IF NOT EXISTS TransferOut_Header (
   TransferOut_Num  VARCHAR(17)  NOT NULL,
   Kd_Outlet        VARCHAR(3)   NOT NULL,   -- source
@@ -106,6 +106,7 @@ CREATE TABLE IF NOT EXISTS TransferOut_Header (
   Keterangan       VARCHAR(100) NOT NULL DEFAULT '',
   TransferOut_Date DATETIME     NOT NULL,
   Jenis            VARCHAR(20)  NULL,
+  Proses_YN        VARCHAR(1)   NULL,
   ID_Karyawan      VARCHAR(50)  NULL,
   UpdateTime       DATETIME     NULL,
   PRIMARY KEY (TransferOut_Num, Kd_Outlet)
