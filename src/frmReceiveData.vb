@@ -229,7 +229,7 @@ Public Class frmReceiveData
                     InsertFileName(DGVGrid.Rows(i).Cells(3).Value & ".zip")
 
 
-                    Dim tenger As String = "Proses Data ke " & Format(i, "#,###") & " dari " & Format(RowCount, "#,###")
+                    Dim tenger As String = "Proses Data ke " & Format(i + 1, "#,###") & " dari " & Format(RowCount, "#,###")
                     Progressbar.ProgressText(tenger & vbCrLf & strNama_Outlet & " - " & strNamaFile)
 
                     timeAwal = DateTime.Now
