@@ -105,6 +105,10 @@ Public Class SyncReceiveTests
                       menu.ReceiveDataToolStripMenuItem.PerformClick()
                       f = menu.MdiChildren.OfType(Of frmReceiveData).Single()
                   End Sub)
+            ' Counted on top of what the database held already.
+            Dim b = Sql("exec spINS_Detail_Total").Rows(0).ItemArray.Select(Function(v) CInt(v)).ToArray()
+            Dim outstanding = Function(sales As Integer, rog As Integer, petty As Integer) "Data Outstanding saat ini :" & vbCrLf & " " & vbCrLf &
+                                  "Sales = " & sales & vbCrLf & "TerimaROG = " & rog & vbCrLf & "PettyCash = " & petty
             Receive(f)
             f.dtJurnal.Value = New Date(2026, 12, 14, 23, 30, 0)
             Dim msgs = Drive(Sub()
@@ -113,10 +117,10 @@ Public Class SyncReceiveTests
                                  f.btnJurnal.PerformClick()
                                  f.btnStok.PerformClick()
                              End Sub)
-            Assert.Equal({"Data Outstanding saat ini :" & vbCrLf & " " & vbCrLf & "Sales = 3" & vbCrLf & "TerimaROG = 1" & vbCrLf & "PettyCash = 1",
+            Assert.Equal({outstanding(b(0) + 3, b(1) + 1, b(2) + 1),
                           "Yakin akan Re-Calculate Jurnal pada tanggal 14 Dec 2026..?", "Re-Calculate Jurnal selesai diproses",
                           "Yakin akan Re-Calculate Jurnal pada tanggal 14 Dec 2026..?", "Re-Calculate Jurnal selesai diproses",
-                          "Tidak ada data baru..."}, msgs)
+                          If(b.Sum() = 0, "Tidak ada data baru...", outstanding(b(0), b(1), b(2)))}, msgs)
             Assert.Contains(" -----> Re-Calculate Jurnal: SUCCESS", f.LB.Items.Cast(Of String))
             Assert.Equal({"TRC01 0.0000", "TRC02 4000.0000", "TRC03 3.0000", "TRC04 1500.0000"},
                          Sql("select Kd_Barang, sum(Qty_3) from Stok_Barang where Kd_Outlet = 'T5R' group by Kd_Barang order by Kd_Barang").
