@@ -517,6 +517,22 @@ BEGIN
   VALUES (Kd_Outlet, Waste_Num, No_Urut, Kd_Barang, Nama_Barang, Qty1, Satuan1, Qty3, Satuan3);
 END //
 
+-- spINS_Detail_TerimaROG @ID_Karyawan: posts the receipts not posted yet into the stock of their
+-- outlet (Stok_Barang, Jenis 'TERIMAROG', unit 3) and marks them processed (the HO screen
+-- "Terima Barang" calls it after writing a receipt).
+CREATE OR REPLACE PROCEDURE spINS_Detail_TerimaROG(IN ID_Karyawan SMALLINT)
+BEGIN
+  REPLACE INTO Stok_Barang (Kd_Outlet, Nama_Outlet, Tanggal, Kode_Trans, Kd_Barang, Qty_Barang, Satuan1, Qty_3, Satuan3, Jenis, UpdateTime)
+  SELECT h.Kd_Outlet, COALESCE(o.Nama_Outlet, ''), h.TerimaROG_Date, h.TerimaROG_Num, d.Kd_Barang, SUM(d.Qty1), MAX(d.Satuan1),
+         SUM(d.Qty3), MAX(d.Satuan3), 'TERIMAROG', NOW()
+  FROM TerimaROG_Header h
+  JOIN TerimaROG_Detail d ON d.Kd_Outlet = h.Kd_Outlet AND d.TerimaROG_Num = h.TerimaROG_Num
+  LEFT JOIN Master_Outlet o ON o.Kd_Outlet = h.Kd_Outlet
+  WHERE h.Proses_YN = 'N'
+  GROUP BY h.Kd_Outlet, o.Nama_Outlet, h.TerimaROG_Date, h.TerimaROG_Num, d.Kd_Barang;
+  UPDATE TerimaROG_Header h SET h.Proses_YN = 'Y' WHERE h.Proses_YN = 'N';
+END //
+
 -- exec spINS_Detail_Total: the received documents the journal refresh has not taken yet, in the
 -- order frmReceiveData reads them: sales, TerimaROG, petty cash, transfers in, transfers out,
 -- production, waste.
