@@ -52,8 +52,12 @@ Public Class SyncReceiveTests
         Return table
     End Function
 
-    ''' <summary>Picks tests/data/receive with Cari Folder, then saves it to HO; returns the messages.</summary>
+    ''' <summary>
+    ''' Picks tests/data/receive with Cari Folder, then saves it to HO; returns the messages. The working
+    ''' copy goes beside the tests (not beside the shared test runner), so runs of other checkouts don't meet it.
+    ''' </summary>
     Private Shared Function Receive(ByVal f As frmReceiveData) As List(Of String)
+        GetType(frmReceiveData).GetField("pathinduk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReceiveData"))
         f.FolderBrowserDialog1.SelectedPath = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "data", "receive"))
         Return Drive(Sub()
                          f.btnFolder.PerformClick()
