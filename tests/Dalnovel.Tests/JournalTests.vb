@@ -12,6 +12,10 @@ Public Class JournalTests
     Implements IDisposable
 
     Public Sub New()
+        ' A progress box left open by an earlier export (its menu gone) would hold up the screens.
+        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Text = "Proses").ToArray()
+            box.BeginInvoke(New Action(AddressOf box.Close))
+        Next
         LoadModulStart()
         gStrLoginName = "Administrator"
         Dispose()
@@ -33,6 +37,7 @@ Public Class JournalTests
         Sql("delete from Daftar_NmKas where No_Kas = 9912")
         Sql("delete from master_supplier where Supplier_ID = 'TS1'")
         Sql("delete from Daftar_Payment where No_Payment = 901")
+        Sql("delete from Addition_DataKaryawan_Akses where intID_Karyawan = 9912")
     End Sub
 
     Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
@@ -59,18 +64,26 @@ Public Class JournalTests
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, row)})
     End Sub
 
-    ''' <summary>Answers the search boxes with these codes, and a save dialog with the file.</summary>
+    ''' <summary>Answers the search boxes with these codes, and a save dialog with the file (other modal forms, e.g. a progress box, are left alone).</summary>
     Private Shared Function Answer(ByVal dialog As Func(Of SaveFileDialog), ByVal file As String, ByVal ParamArray codes() As String) As Action(Of Form)
         Dim pick = Ui.Pick(codes)
         Return Sub(f)
                    If TypeOf f Is SearchBox Then
                        pick(f)
-                   Else
+                   ElseIf f.GetType().Name = "DialogForm" Then
                        dialog().FileName = file
                        f.DialogResult = DialogResult.OK
                    End If
                End Sub
     End Function
+
+    ''' <summary>Lets the UI thread close an export's progress box before the menu goes.</summary>
+    Private Shared Sub Settle()
+        For i = 1 To 10
+            Threading.Thread.Sleep(100)
+            Application.DoEvents()
+        Next
+    End Sub
 
     Private Shared Function Viewer(ByVal menu As frmMainMenu, ByVal title As String, ByRef rows As DataTable) As String()
         Return Shown(menu.MdiChildren.OfType(Of frmPrint).Last(Function(p) p.Label1.Text = title).CrystalReportViewer1, rows)
@@ -193,32 +206,28 @@ Public Class JournalTests
     <Fact>
     Public Sub CustomAccessSavesNoJournalBeforeTheOpenMonths()
         Sql("insert into Addition_DataKaryawan_Akses (intID_Karyawan, txtAplikasi, txtAkses) values (9912, 'frmJurnalUmum', 'CUSTOM')")
-        Try
-            gStrLoginID = "9912"
-            Using menu As New frmMainMenu
-                menu.Show()
-                Dim f As frmJurnalUmum = Nothing
-                Dim msgs = Drive(Sub()
-                                     menu.JurnalUmumToolStripMenuItem.PerformClick()
-                                     f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
-                                     f.txtKetJurnal.Text = "UJI12 custom"
-                                     f.dtTglJurnal.Value = Date.Now.AddMonths(-2)
-                                     f.btnNew.PerformClick()
-                                     For Each tipe In {f.rbDebet, f.rbKredit}
-                                         f.btnAcc.PerformClick()
-                                         tipe.Checked = True
-                                         Fill(f.txtNilai, "1000")
-                                         f.btnAdd.PerformClick()
-                                     Next
-                                     f.btnSaveAll.PerformClick()
-                                 End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
-                Assert.Single(msgs)
-                Assert.StartsWith("Akses dibatasi", msgs(0))
-                Assert.Empty(Sql("select 1 from Jurnal_Header where Ket_Jurnal = 'UJI12 custom'").Rows)
-            End Using
-        Finally
-            Sql("delete from Addition_DataKaryawan_Akses where intID_Karyawan = 9912")
-        End Try
+        gStrLoginID = "9912"
+        Using menu As New frmMainMenu
+            menu.Show()
+            Dim f As frmJurnalUmum = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.JurnalUmumToolStripMenuItem.PerformClick()
+                                 f = menu.MdiChildren.OfType(Of frmJurnalUmum).Single()
+                                 f.txtKetJurnal.Text = "UJI12 custom"
+                                 f.dtTglJurnal.Value = Date.Now.AddMonths(-2)
+                                 f.btnNew.PerformClick()
+                                 For Each tipe In {f.rbDebet, f.rbKredit}
+                                     f.btnAcc.PerformClick()
+                                     tipe.Checked = True
+                                     Fill(f.txtNilai, "1000")
+                                     f.btnAdd.PerformClick()
+                                 Next
+                                 f.btnSaveAll.PerformClick()
+                             End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
+            Assert.Single(msgs)
+            Assert.StartsWith("Akses dibatasi", msgs(0))
+            Assert.Empty(Sql("select 1 from Jurnal_Header where Ket_Jurnal = 'UJI12 custom'").Rows)
+        End Using
     End Sub
 
     <Fact>
@@ -244,6 +253,7 @@ Public Class JournalTests
                                  f.btnPrintBukti.PerformClick()
                                  f.btnExport.PerformClick()
                              End Sub, Answer(Function() f.SaveFileDialog1, file, "612.900.901", "111.400.000", "9912"))
+            Settle()
             Assert.Equal({"Keterangan Jurnal tidak boleh kosong!", Confirm, Saved, "Export To Excel selesai"}, msgs)
 
             Dim no As String = f.txtNoJurnal.Text
@@ -277,6 +287,7 @@ Public Class JournalTests
                                  ClickRow(f.DGVGrid, 1)
                                  f.btnDownload.PerformClick()
                              End Sub, Answer(Function() f.SaveFileDialog1, file))
+            Settle()
             Assert.Equal(2, msgs.Count)
             Assert.Equal("Export To Excel selesai", msgs(1))
 
