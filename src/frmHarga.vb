@@ -319,9 +319,9 @@ Public Class frmHarga
             ' Cells are read by position, so this depends on the column order of vwHarga.
             ' Reordering the view changes what lands in these boxes.
             txtKdBarang.Text = DGVGrid.Item(0, iRow).Value
-            txtNamaBarang.Text = DGVGrid.Item(0, iRow).Value
+            txtNamaBarang.Text = DGVGrid.Item(1, iRow).Value
             txtKdSupplier.Text = DGVGrid.Item(3, iRow).Value
-            txtNamaSupplier.Text = DGVGrid.Item(3, iRow).Value
+            txtNamaSupplier.Text = DGVGrid.Item(4, iRow).Value
 
             ' Prefixing with "" turns a DBNull cell into an empty string before formatting.
             txtHarga.Text = FormatCurrency("" & DGVGrid.Item(5, iRow).Value)

@@ -472,4 +472,228 @@ Partial Public Class frmMainMenu
 
     End Sub
 
+    ''' <summary>
+    ''' Same pattern. "frmKaryawan" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub PegawaiToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PegawaiToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmKaryawan", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmKaryawan).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmKaryawan").Tag, TabPage))
+            Else
+                With New frmKaryawan
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmMasterCOA" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub COA_Click(sender As System.Object, e As System.EventArgs) Handles COA.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmMasterCOA", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmMasterCOA).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmMasterCOA").Tag, TabPage))
+            Else
+                With New frmMasterCOA
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmDaftarNamaKas" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub DaftarNamaKasToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DaftarNamaKasToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmDaftarNamaKas", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmDaftarNamaKas).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmDaftarNamaKas").Tag, TabPage))
+            Else
+                With New frmDaftarNamaKas
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmHarga" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub HargaToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HargaToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmHarga", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmHarga).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmHarga").Tag, TabPage))
+            Else
+                With New frmHarga
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmSupplier" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub SupplierToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles SupplierToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmSupplier", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmSupplier).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmSupplier").Tag, TabPage))
+            Else
+                With New frmSupplier
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmTipePembayaranPOS" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub TipePembayaranPOSToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles TipePembayaranPOSToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTipePembayaranPOS", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmTipePembayaranPOS).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTipePembayaranPOS").Tag, TabPage))
+            Else
+                With New frmTipePembayaranPOS
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmOutlet" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub OutletToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles OutletToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmOutlet", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmOutlet).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmOutlet").Tag, TabPage))
+            Else
+                With New frmOutlet
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
 End Class

@@ -446,9 +446,9 @@ Public Class frmOutlet
             ' number, account name, balance. SaveData reads positions 0, 2 and 4.
             Dim arrValue() As String = {txtKode.Text, txtNama.Text, strNoAcc, strNmAcc, decSaldo}
 
-            ' The selected balance row is removed and an edited copy is appended, so a changed
-            ' account moves to the end of the grid.
-            DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+            ' The selected balance row is removed from the table (Mono's Rows.Remove of a bound row
+            ' leaves it there) and an edited copy is appended, so a changed account moves to the end.
+            DGVGridChild.DataSource.Rows.Remove(DGVGridChild.CurrentRow.DataBoundItem.Row)
 
             DGVGridChild.DataSource.Rows.Add(arrValue)
 

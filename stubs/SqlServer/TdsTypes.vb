@@ -98,7 +98,9 @@ Public Module TdsTypes
                 Case TypeCode.Byte : kind(i) = &H26 : size(i) = 1
                 Case TypeCode.SByte, TypeCode.Int16 : kind(i) = &H26 : size(i) = 2
                 Case TypeCode.UInt16, TypeCode.Int32 : kind(i) = &H26 : size(i) = 4
-                Case TypeCode.UInt32, TypeCode.Int64, TypeCode.UInt64 : kind(i) = &H26 : size(i) = 8
+                Case TypeCode.UInt32, TypeCode.Int64, TypeCode.UInt64
+                    ' a signed one of an INT's width (CAST(int AS SIGNED), i.e. CONVERT(INT, x)) is an int, as in T-SQL
+                    kind(i) = &H26 : size(i) = If(r.GetFieldType(i) Is GetType(Long) AndAlso colSize > 0 AndAlso colSize <= 11, 4, 8)
                 Case TypeCode.Single, TypeCode.Double : kind(i) = &H6D : size(i) = 8
                 Case TypeCode.Decimal : kind(i) = &H6A : size(i) = 17
                 Case TypeCode.DateTime
