@@ -472,4 +472,196 @@ Partial Public Class frmMainMenu
 
     End Sub
 
+    ''' <summary>
+    ''' Same pattern. "frmMasterMenu" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub HeaderMenuToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles HeaderMenuToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmMasterMenu", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmMasterMenu).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmMasterMenu").Tag, TabPage))
+            Else
+                With New frmMasterMenu
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmMasterMenuItem" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub ItemMenuToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ItemMenuToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmMasterMenuItem", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmMasterMenuItem).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmMasterMenuItem").Tag, TabPage))
+            Else
+                With New frmMasterMenuItem
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmMasterProduksi" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub MasterProduksiToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MasterProduksiToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmMasterProduksi", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmMasterProduksi).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmMasterProduksi").Tag, TabPage))
+            Else
+                With New frmMasterProduksi
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmRecipe" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub RecipeToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles RecipeToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmRecipe", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmRecipe).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmRecipe").Tag, TabPage))
+            Else
+                With New frmRecipe
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmMapCOAProses" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub MappingCOAProsesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MappingCOAProsesToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmMapCOAProses", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmMapCOAProses).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmMapCOAProses").Tag, TabPage))
+            Else
+                With New frmMapCOAProses
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmMapCOADept" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub MappingCOABrgMenuToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles MappingCOABrgMenuToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmMapCOADept", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmMapCOADept).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmMapCOADept").Tag, TabPage))
+            Else
+                With New frmMapCOADept
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
 End Class
