@@ -737,7 +737,7 @@ Public Class frmMasterProduksi
         Try
             Me.Cursor = System.Windows.Forms.Cursors.WaitCursor
 
-            Dim strQuery As String = "select Kd_Barang as 'No', Nama_Barang as 'Nama', Satuan3 as 'Desc' from Master_Barang"
+            Dim strQuery As String = "select Kd_Barang as 'No', Nama_Barang as 'Name', Satuan3 as 'Desc' from Master_Barang"
             If Application.OpenForms().OfType(Of ListBox).Any Then
             Else
                 Dim diagSearch As New SearchBox
