@@ -2,7 +2,6 @@
 -- (frmMasterMenu, frmMasterMenuItem), recipes (frmRecipe), production recipes (frmMasterProduksi),
 -- and the COA mappings of the processes (frmMapCOAProses) and of the departments (frmMapCOADept).
 -- Re-runnable: loaded on every start; the seed never overwrites rows already there.
--- Category_Item (issue 11, db/05_items.sql) must exist before this file loads (the menu views read it).
 
 -- Menu departments: written by the COA mapping of a MENU department (spMappingCOA_BrgMenuIU).
 CREATE TABLE IF NOT EXISTS Department_Menu (
