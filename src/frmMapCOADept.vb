@@ -446,7 +446,7 @@ Public Class frmMapCOADept
             Else
                 ' An edited line is removed and re-added with the same code. It therefore moves to
                 ' the end of the table.
-                DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+                DGVGridChild.CurrentRow.DataBoundItem.Delete()
                 DGVGridChild.DataSource.Rows.Add(aRow)
             End If
 

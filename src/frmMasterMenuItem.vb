@@ -430,7 +430,7 @@ Public Class frmMasterMenuItem
             If strTypeEksekusi = "INSERT" Then
                 DGVItem.DataSource.Rows.Add(row)
             Else
-                DGVItem.Rows.Remove(DGVItem.CurrentRow)
+                DGVItem.CurrentRow.DataBoundItem.Delete()
                 DGVItem.DataSource.Rows.Add(row)
             End If
 
@@ -447,7 +447,7 @@ Public Class frmMasterMenuItem
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         ' Removes the row from the grid only; the database changes on Save Item.
-        DGVItem.Rows.Remove(DGVItem.CurrentRow)
+        DGVItem.CurrentRow.DataBoundItem.Delete()
         btnNew.PerformClick()
     End Sub
 #End Region

@@ -684,7 +684,7 @@ Public Class frmMasterProduksi
             Else
                 ' Replace mode removes the clicked row and appends the new one, so an edited line
                 ' moves to the end of the grid.
-                DGVGridBahan.Rows.Remove(DGVGridBahan.CurrentRow)
+                DGVGridBahan.CurrentRow.DataBoundItem.Delete()
                 DGVGridBahan.DataSource.Rows.Add(row1)
             End If
             ' Selects the row just appended (always the last one) and marks it yellow as changed
@@ -709,7 +709,7 @@ Public Class frmMasterProduksi
         If MessageBox.Show("Yakin item akan dihapus...?", "Konfirmasi", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
             ' Only the grid row is removed. The database changes when the recipe is saved.
-            DGVGridBahan.Rows.Remove(DGVGridBahan.CurrentRow)
+            DGVGridBahan.CurrentRow.DataBoundItem.Delete()
             ClearBahan()
             btnNewBahan.PerformClick()
         End If
@@ -803,7 +803,7 @@ Public Class frmMasterProduksi
             Else
                 ' Replace mode works as for Bahan: the clicked row is removed and the new one
                 ' appended.
-                DGVGridHasil.Rows.Remove(DGVGridHasil.CurrentRow)
+                DGVGridHasil.CurrentRow.DataBoundItem.Delete()
                 DGVGridHasil.DataSource.Rows.Add(rowHsl)
             End If
 
@@ -825,7 +825,7 @@ Public Class frmMasterProduksi
     Private Sub btnDeleteHasil_Click(sender As Object, e As EventArgs) Handles btnDeleteHasil.Click
         If MessageBox.Show("Yakin item akan dihapus...?", "Konfirmasi", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
 
-            DGVGridHasil.Rows.Remove(DGVGridHasil.CurrentRow)
+            DGVGridHasil.CurrentRow.DataBoundItem.Delete()
             ClearHasil()
             btnNewHasil.PerformClick()
         End If

@@ -678,7 +678,7 @@ Public Class frmRecipe
             Else
                 ' Update removes the current row and appends the new one, so an edited item moves
                 ' to the bottom of the grid.
-                DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+                DGVGridChild.CurrentRow.DataBoundItem.Delete()
                 DGVGridChild.DataSource.Rows.Add(rowSingle)
             End If
 
