@@ -47,13 +47,15 @@ Public Class SearchBox
     Private Sub txtSearch_KeyUp(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyUp
         If txtSearch.TextLength > 1 Then
             ' Filtering starts at two characters. Single quotes are doubled so the text stays
-            ' inside the quoted literal of the DataView expression. The result set must have
-            ' columns named No, Name and Desc.
-            TryCast(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = String.Format("No like '%{0}%' OR Name like '%{0}%' OR Desc like '%{0}%'", txtSearch.Text.Replace("'", "''"))
+            ' inside the quoted literal of the DataView expression. It matches the first three
+            ' columns (No, Name and Desc of most lookups), each read as text: the payment-term
+            ' lookup of frmSupplier names them otherwise and holds numbers.
+            Dim dt As DataTable = TryCast(DGVGrid.DataSource, DataTable)
+            dt.DefaultView.RowFilter = String.Join(" OR ", dt.Columns.Cast(Of DataColumn).Take(3).Select(
+                Function(c) String.Format("Convert([{0}], 'System.String') like '%{1}%'", c.ColumnName, txtSearch.Text.Replace("'", "''"))))
         Else
-            ' This pattern matches any value, so it works as a cleared filter when the box holds
-            ' zero or one character.
-            TryCast(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = String.Format("No like '%%'")
+            ' Zero or one character: no filter.
+            TryCast(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = ""
         End If
     End Sub
 

@@ -244,7 +244,7 @@ Public Class frmDaftarNamaKas
 
             DGVOpr.Columns("No_Kas").Visible = False
             DGVOpr.Columns("Nama_Kas").Visible = False
-            DGVFin.Columns("Nilai").Visible = False
+            DGVOpr.Columns("Nilai").Visible = False
             SetupGrid(DGVOpr, "D")
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Pesan Error", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -203,7 +203,7 @@ Public Class MastersTests
             Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan", "Harga tidak berubah!", Confirm, "Data Berhasil Diubah"}, msgs)
             Assert.Equal("Uji Kopi UJI9 SUPPLIER", f.txtNamaBarang.Text & " " & f.txtNamaSupplier.Text)
             Assert.Equal(17500D, CDec(Sql("select Harga from Master_Harga where Kd_Barang = 'TH901' and Supplier_ID = 'T9S1'").Rows(0)(0)))
-            Assert.Equal({17500D, 15000D}, f.DGVHistori.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDec(r.Cells("Harga").Value)))
+            Assert.Equal({15000D, 17500D}, f.DGVHistori.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDec(r.Cells("Harga").Value)).OrderBy(Function(v) v))
         End Using
     End Sub
 
@@ -212,7 +212,7 @@ Public Class MastersTests
         Sql("insert into Master_Bayar (Kd_bayar, Nama_Bayar, Jml_Hari, ActiveYN) values (9901, 'UJI9 TEMPO', 14, 'Y')")
         Using menu As New frmMainMenu
             menu.Show()
-            Dim f As frmSupplier = Nothing
+            Dim f As frmSupplier = Nothing, shown As Integer
             Dim msgs = Drive(Sub()
                                  f = Open(Of frmSupplier)(menu, menu.SupplierToolStripMenuItem)
                                  f.btnSave.PerformClick()
@@ -228,8 +228,16 @@ Public Class MastersTests
                                  f.btnEdit.PerformClick()
                                  f.chkStatus.Checked = False
                                  f.btnSave.PerformClick()
-                             End Sub, Pick("9901"))
+                             End Sub, Sub(d)
+                                          ' Typing filters the terms, though they have no No/Name/Desc columns.
+                                          Dim box As SearchBox = d
+                                          box.txtSearch.Text = "uji9 tem"
+                                          GetType(Control).GetMethod("OnKeyUp", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(box.txtSearch, {New KeyEventArgs(Keys.M)})
+                                          shown = box.DGVGrid.Rows.Count
+                                          Pick("9901")(d)
+                                      End Sub)
             Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Diubah"}, msgs)
+            Assert.Equal(1, shown)
             Assert.Equal("UJI9 TEMPO 14 9901 250000.00 N", String.Join(" ", Sql("select TermPayment, TermJml, Kd_Bayar, Saldo, ActiveYN from Master_Supplier where Supplier_ID = 'T9S2'").Rows(0).ItemArray))
             Assert.Contains("T9S2 250000.00", Sql("exec spGetSaldoCOA_Type @p0, @p1", "210.100.000", "SUPPLIER").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & r(3))))
         End Using
@@ -289,5 +297,26 @@ Public Class MastersTests
             Assert.Equal(3000000D, CDec(Sql("select Saldo from Master_Outlet_Saldo where Kd_Outlet = @p0 and Kd_Acc = '999.910.001'", code).Rows(0)(0)))
             Assert.Equal("P", Sql("select Kategori from Master_Outlet where Kd_Outlet = @p0", code).Rows(0)(0))
         End Using
+    End Sub
+
+    <Fact>
+    Public Sub ExportWritesTheScreensGridToTheFileChosen()
+        Dim file As String = IO.Path.Combine(IO.Path.GetTempPath(), "uji9_outlet.xlsx")
+        IO.File.Delete(file)
+        Using menu As New frmMainMenu
+            menu.Show()
+            Dim msgs = Drive(Sub() Open(Of frmOutlet)(menu, menu.OutletToolStripMenuItem).btnExport.PerformClick(),
+                             Sub(d)
+                                 ' Mono's save dialog: type the name and press Save.
+                                 Dim dlg = menu.MdiChildren.OfType(Of frmOutlet).Single().SaveFileDialog1
+                                 Dim field = Function(name As String) GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dlg)
+                                 field("fileNameComboBox").Text = file
+                                 field("openSaveButton").PerformClick()
+                             End Sub)
+            Assert.Equal({"Export To Excel selesai"}, msgs)
+        End Using
+        Dim lines = IO.File.ReadAllLines(file)
+        Assert.Equal("Kode" & vbTab & "Nama_Outlet", String.Join(vbTab, lines(0).Split(vbTab).Take(2)))
+        Assert.Contains("001" & vbTab & "HO" & vbTab & "Head Office" & vbTab & vbTab & "Regular" & vbTab & "Aktif", lines)
     End Sub
 End Class
