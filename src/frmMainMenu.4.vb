@@ -472,4 +472,228 @@ Partial Public Class frmMainMenu
 
     End Sub
 
+    ''' <summary>
+    ''' Same pattern. "frmPO" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub CreatePOToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles CreatePOToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmPO", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmPO).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmPO").Tag, TabPage))
+            Else
+                With New frmPO
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmTerimaROG" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub TerimaBarangPOToolStripMenuItem1_Click(sender As System.Object, e As System.EventArgs) Handles TerimaBarangPOToolStripMenuItem1.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTerimaROG", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmTerimaROG).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTerimaROG").Tag, TabPage))
+            Else
+                With New frmTerimaROG
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmTransInvoice" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub InvoiceSupplierToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles InvoiceSupplierToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTransInvoice", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmTransInvoice).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTransInvoice").Tag, TabPage))
+            Else
+                With New frmTransInvoice
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmDownPayment" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub DownPaymentToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DownPaymentToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmDownPayment", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmDownPayment).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmDownPayment").Tag, TabPage))
+            Else
+                With New frmDownPayment
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmTransAP" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub PembayaranAPToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PembayaranAPToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTransAP", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmTransAP).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTransAP").Tag, TabPage))
+            Else
+                With New frmTransAP
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmListPenerimaanPO" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub DaftarPenerimaanPOToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DaftarPenerimaanPOToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmListPenerimaanPO", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmListPenerimaanPO).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmListPenerimaanPO").Tag, TabPage))
+            Else
+                With New frmListPenerimaanPO
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmPOActive" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub POBelumSelesaiToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles POBelumSelesaiToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmPOActive", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmPOActive).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmPOActive").Tag, TabPage))
+            Else
+                With New frmPOActive
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
 End Class

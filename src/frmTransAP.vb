@@ -967,9 +967,7 @@ Public Class frmTransAP
                         .Add("@Nama_Acc", SqlDbType.VarChar, 11).Value = txtNmACC.Text
 
 
-                        ' @Tgl_Bayar is filled from the invoice date in column 3 of the row, not
-                        ' from dtTglBayar.
-                        .Add("@Tgl_Bayar", SqlDbType.DateTime).Value = DGVGridChild.Rows(i).Cells(3).Value.ToString
+                        .Add("@Tgl_Bayar", SqlDbType.DateTime).Value = dtTglBayar.Value
                         .Add("@TotalPAY", SqlDbType.Decimal).Value = decTotalPAYAP
                         .Add("@Bayar", SqlDbType.Decimal).Value = decPembayaran
 

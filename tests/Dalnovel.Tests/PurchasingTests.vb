@@ -1,0 +1,221 @@
+Imports System.Data.SqlClient
+
+''' <summary>
+''' The purchasing screens as the main menu opens them: Purchase Order, Terima Barang, Invoice
+''' Supplier, Down Payment, Pembayaran AP and the two purchase reports. Each test starts from the
+''' test's own supplier T13 (prices for items TPB01, 12 PCS a BOX, and TPB02), outlet TPA and cash
+''' account 111.100.913; all of it, and everything written about it, is removed again afterwards.
+''' </summary>
+Public Class PurchasingTests
+    Implements IDisposable
+
+    Public Sub New()
+        LoadModulStart()
+        gStrLoginName = "Administrator"
+        Dispose()
+        Sql("insert into Master_Supplier (Supplier_ID, Supplier_Name, TermPayment, TermJml, ActiveYN) values ('T13', 'Uji Supplier', '30 HARI', 30, 'Y')")
+        Sql("insert into Master_Outlet (Kd_Outlet, Nama_Outlet, Keterangan) values ('TPA', 'UJIPO', 'Outlet Uji PO')")
+        Sql("insert into Master_Barang (Kd_Barang, Nama_Barang, Satuan1, Satuan3, Pembagi) values " &
+            "('TPB01', 'Uji Tisu', 'BOX', 'PCS', 12), ('TPB02', 'Uji Gula', 'KG', 'GR', 1000)")
+        Sql("insert into Master_Harga (Kd_Barang, Supplier_ID, Harga) values ('TPB01', 'T13', 60000), ('TPB02', 'T13', 15000)")
+        Sql("insert into Master_COA (Kd_Acc, Nama_Acc) values ('111.100.913', 'UJI KAS')")
+    End Sub
+
+    ''' <summary>Removes the test's masters and everything written about them.</summary>
+    Public Sub Dispose() Implements IDisposable.Dispose
+        gStrLoginID = "888"
+        Const po As String = "(select PO_Num from PO_Header where Supplier_ID = 'T13')"
+        Const ap As String = "(select Kode_AP from TransAP_Header where Supplier_ID = 'T13')"
+        Sql("delete from Jurnal_Detail where Kd_Jurnal in " & ap)
+        Sql("delete from Jurnal_Header where Kd_Jurnal in " & ap)
+        Sql("delete from Stok_Barang where Kd_Outlet = 'TPA'")
+        Sql("delete from TerimaROG_Detail where Kd_Outlet = 'TPA'")
+        Sql("delete from TerimaROG_Header where Kd_Outlet = 'TPA'")
+        Sql("delete from PO_Detail where PO_Num in " & po)
+        For Each table In {"TransAP_Detail", "TransAP_Header", "Invoice_Detail", "Invoice_Header", "Down_Payment", "PO_Header", "Master_Harga", "Master_Supplier"}
+            Sql("delete from " & table & " where Supplier_ID = 'T13'")
+        Next
+        Sql("delete from Master_Barang where Kd_Barang like 'TPB0_'")
+        Sql("delete from Master_Outlet where Kd_Outlet = 'TPA'")
+        Sql("delete from Master_COA where Kd_Acc = '111.100.913'")
+    End Sub
+
+    ''' <summary>Runs one statement with @p0, @p1, ... bound to args, and returns its rows.</summary>
+    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
+        Dim table As New DataTable
+        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
+            For i As Integer = 0 To args.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, args(i))
+            Next
+            con.Open()
+            table.Load(cmd.ExecuteReader())
+        End Using
+        Return table
+    End Function
+
+    Private Shared Function NewMenu() As frmMainMenu
+        Dim menu As New frmMainMenu
+        menu.Show()
+        Return menu
+    End Function
+
+    ''' <summary>Picks these codes in the search boxes, as Ui.Pick, and confirms each input box with its defaults.</summary>
+    Private Shared Function Answer(ByVal ParamArray codes() As String) As Action(Of Form)
+        Dim pick = Ui.Pick(codes)
+        Return Sub(f)
+                   If TypeOf f Is InputTextBox Then CType(f, InputTextBox).btnSave.PerformClick() Else pick(f)
+               End Sub
+    End Function
+
+    ''' <summary>A PO of supplier T13 for outlet TPA over the items and quantities (unit 1), saved through frmPO; returns its number.</summary>
+    Private Shared Function NewPO(ByVal menu As frmMainMenu, ByVal ParamArray lines() As String) As String
+        Dim f As frmPO = Nothing
+        Dim codes As New List(Of String) From {"T13", "TPA"}
+        For i As Integer = 0 To lines.Length - 1 Step 2
+            codes.Add(lines(i))
+        Next
+        Drive(Sub()
+                  menu.CreatePOToolStripMenuItem.PerformClick()
+                  f = menu.MdiChildren.OfType(Of frmPO).Single()
+                  f.btnNewPO.PerformClick()
+                  f.btnSupplier.PerformClick()
+                  f.btnOutlet.PerformClick()
+                  For i As Integer = 0 To lines.Length - 1 Step 2
+                      f.btnNew.PerformClick()
+                      f.btnBarang.PerformClick()
+                      Fill(f.txtQty1, lines(i + 1))
+                      f.btnSave.PerformClick()
+                  Next
+                  f.btnSavePO.PerformClick()
+              End Sub, Answer(codes.ToArray))
+        Return f.txtNoPO.Text
+    End Function
+
+    ''' <summary>Receives the quantities (unit 1, by line) of the PO through Terima Barang; returns the receipt's number.</summary>
+    Private Shared Function Receive(ByVal menu As frmMainMenu, ByVal po As String, ByVal ParamArray qty1() As Decimal) As String
+        Dim f As frmTerimaROG = Nothing
+        Drive(Sub()
+                  menu.TerimaBarangPOToolStripMenuItem1.PerformClick()
+                  f = menu.MdiChildren.OfType(Of frmTerimaROG).Single()
+                  f.btnNew.PerformClick()
+                  f.btnPO.PerformClick()
+                  For i As Integer = 0 To qty1.Length - 1
+                      f.DGVGridChild.CurrentCell = f.DGVGridChild.Rows(i).Cells(0)
+                      Fill(f.txtQty1, qty1(i))
+                  Next
+                  f.btnSave.PerformClick()
+              End Sub, Answer(po))
+        Return f.txtNoROG.Text
+    End Function
+
+    <Fact>
+    Public Sub PurchaseEndToEndOrderReceiveInvoicePayAndJournal()
+        Using menu = NewMenu()
+            ' Purchase Order: the empty supplier is refused, then 2 BOX of TPB01 and 1.5 KG of TPB02.
+            Dim po As frmPO = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.CreatePOToolStripMenuItem.PerformClick()
+                                 po = menu.MdiChildren.OfType(Of frmPO).Single()
+                                 po.btnSavePO.PerformClick()
+                                 po.btnSupplier.PerformClick()
+                                 po.btnOutlet.PerformClick()
+                                 po.btnNew.PerformClick()
+                                 po.btnBarang.PerformClick()
+                                 Fill(po.txtQty1, "2")
+                                 po.btnSave.PerformClick()
+                                 po.btnNew.PerformClick()
+                                 po.btnBarang.PerformClick()
+                                 Fill(po.txtQty1, "1.5")
+                                 po.btnSave.PerformClick()
+                                 po.btnSavePO.PerformClick()
+                             End Sub, Answer("T13", "TPA", "TPB01", "TPB02"))
+            Assert.Equal({"Supplier belum dipilih!", "Yakin Purchase Order akan disimpan...?" & vbCrLf & "Data tidak akan bisa diubah kembali..!",
+                          "Purchase Order Berhasil Disimpan"}, msgs)
+            Dim noPO As String = po.txtNoPO.Text
+            Assert.StartsWith("PO-" & Date.Now.ToString("yyMMdd") & "-", noPO)
+            Assert.Equal("Active", po.lblStatusPO.Text)
+            Assert.Equal("142500.00 T13 TPA A", CStr(Sql("select concat(Total_PO, ' ', Supplier_ID, ' ', Kd_Outlet, ' ', Status) from PO_Header where PO_Num = @p0", noPO).Rows(0)(0)))
+            Assert.Equal({"TPB01 2.0000 24.0000 120000.00", "TPB02 1.5000 1500.0000 22500.00"},
+                         Sql("select concat(Kd_Barang, ' ', Qty_Barang, ' ', Qty_3, ' ', Total_Harga) from PO_Detail where PO_Num = @p0 order by No_Urut", noPO).
+                         Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+
+            ' Terima Barang: no PO is refused; then 1 BOX of TPB01 only, which comes into the outlet's stock, and its print.
+            Dim rog As frmTerimaROG = Nothing
+            msgs = Drive(Sub()
+                             menu.TerimaBarangPOToolStripMenuItem1.PerformClick()
+                             rog = menu.MdiChildren.OfType(Of frmTerimaROG).Single()
+                             rog.btnSave.PerformClick()
+                             rog.btnPO.PerformClick()
+                             Assert.Equal({"2.0000", "1.5000"}, rog.DGVGridChild.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDec(r.Cells("Qty1").Value).ToString("0.0000")))
+                             Fill(rog.txtQty1, "1")
+                             rog.DGVGridChild.CurrentCell = rog.DGVGridChild.Rows(1).Cells(0)
+                             Fill(rog.txtQty1, "0")
+                             rog.btnSave.PerformClick()
+                             rog.btnPrint.PerformClick()
+                         End Sub, Answer(noPO))
+            Dim noROG As String = rog.txtNoROG.Text
+            Assert.Equal({"PO belum dipilih!", "Yakin Terima Barang akan disimpan...?" & vbCrLf & "Data tidak akan bisa diubah kembali..!",
+                          "Terima Barang Berhasil" & vbCrLf & "No : " & noROG}, msgs)
+            Assert.Equal("TPA TPB01 1.0000 12.0000", CStr(Sql("select concat(Kd_Outlet, ' ', Kd_Barang, ' ', Qty1, ' ', Qty3) from TerimaROG_Detail where TerimaROG_Num = @p0", noROG).Rows(0)(0)))
+            Assert.Equal(12D, CDec(Sql("select sum(Qty_3) from Stok_Barang where Kd_Outlet = 'TPA' and Kd_Barang = 'TPB01'").Rows(0)(0)))
+            Dim note As DataTable = Nothing
+            Dim header = Shown(menu.MdiChildren.OfType(Of frmPrint).Single().CrystalReportViewer1, note)
+            Assert.Equal("rptTerimaROG", header(0))
+            Assert.Contains("@Terima_Num = " & noROG, header)
+            Assert.Equal({"TPB01 60000.00"}, note.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kd_Barang") & " " & r("Nilai"))))
+
+            ' Invoice Supplier: the receipt (1 BOX at 60000) is invoiced, and printed.
+            Dim inv As frmTransInvoice = Nothing
+            msgs = Drive(Sub()
+                             menu.InvoiceSupplierToolStripMenuItem.PerformClick()
+                             inv = menu.MdiChildren.OfType(Of frmTransInvoice).Single()
+                             inv.btnSupplier.PerformClick()
+                             inv.btnNew.PerformClick()
+                             inv.btnOutlet.PerformClick()
+                             inv.btnROG.PerformClick()
+                             inv.btnAdd.PerformClick()
+                             inv.dtTglINV.Value = Date.Today.AddDays(-3)
+                             inv.txtNoINV.Text = "INV-T13-01"
+                             inv.txtNoTerima.Text = "TT-01"
+                             inv.txtKeterangan.Text = "UJI INVOICE"
+                             inv.btnSaveINV.PerformClick()
+                             inv.btnPrint.PerformClick()
+                         End Sub, Answer("T13", "TPA", noPO))
+            Assert.Equal({"Yakin Invoice akan disimpan...?" & vbCrLf & "No.Invoice tidak bisa diubah kembali..!", "Dokumen Invoice Berhasil Disimpan"}, msgs)
+            Assert.Equal("60000.00 NO", CStr(Sql("select concat(Total_Invoice, ' ', Lunas) from Invoice_Header where Invoice_Num = 'INV-T13-01' and Supplier_ID = 'T13'").Rows(0)(0)))
+            Assert.Equal("ACTIVE", inv.lblStatusPO.Text)
+            Dim invRows As DataTable = Nothing
+            Assert.Equal("rptInvoice", Shown(menu.MdiChildren.OfType(Of frmPrint).Last().CrystalReportViewer1, invRows)(0))
+            Assert.Equal({noROG}, invRows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Terima_Num"))))
+            Assert.Empty(Sql("exec spSearchROGforInvoice 'TPA', 'T13', ''").Rows)
+
+            ' Pembayaran AP: the invoice paid in full from the cash account; the payable is settled and journalled on the day paid.
+            Dim ap As frmTransAP = Nothing
+            msgs = Drive(Sub()
+                             menu.PembayaranAPToolStripMenuItem.PerformClick()
+                             ap = menu.MdiChildren.OfType(Of frmTransAP).Single()
+                             ap.btnNewINV.PerformClick()
+                             ap.btnSupplier.PerformClick()
+                             ap.btnNew.PerformClick()
+                             ap.btnINV.PerformClick()
+                             ap.btnAdd.PerformClick()
+                             ap.chkBayar.CheckState = CheckState.Checked
+                             ap.btnACC.PerformClick()
+                             ap.txtNoMIB.Text = "TRF-01"
+                             ap.btnCopyTagihan.PerformClick()
+                             ap.btnSaveAP.PerformClick()
+                         End Sub, Answer("T13", "INV-T13-01", "111.100.913"))
+            Assert.Equal("Dokumen Pembayaran AP Berhasil Disimpan", msgs.Last())
+            Dim noAP As String = ap.txtNoAP.Text
+            Assert.StartsWith("AP-", noAP)
+            Assert.Equal("FINISH", ap.lblStatusPO.Text)
+            Assert.Equal("60000.00 YES", CStr(Sql("select concat(Total_Bayar, ' ', Lunas) from Invoice_Header where Invoice_Num = 'INV-T13-01'").Rows(0)(0)))
+            Assert.Empty(Sql("exec spInvoiceOutstanding 'T13'").Rows)
+            Assert.Equal({"D 210.100.000 60000.00 T13", "K 111.100.913 60000.00 "},
+                         Sql("select Tipe_Jurnal, Kd_Acc, Nilai_Jurnal, Sub_Jurnal from Jurnal_Detail where Kd_Jurnal = @p0 order by No_Urut", noAP).
+                         Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & r(1) & " " & CDec(r(2)).ToString("0.00") & " " & r(3))))
+            Assert.Equal(Date.Today, CDate(Sql("select Jurnal_DT from Jurnal_Header where Kd_Jurnal = @p0", noAP).Rows(0)(0)).Date)
+        End Using
+    End Sub
+
+End Class
