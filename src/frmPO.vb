@@ -669,7 +669,7 @@ Public Class frmPO
                     Else
                         ' An edit removes the current row and appends the new one, so the item
                         ' moves to the end of the list but keeps its number.
-                        DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+                        DGVGridChild.CurrentRow.DataBoundItem.Delete()
                         DGVGridChild.DataSource.Rows.Add(aryNewRow)
                     End If
                 End If
@@ -690,7 +690,7 @@ Public Class frmPO
     Private Sub btnDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         ' The remaining rows keep their No values; SaveData renumbers them in display order
         ' anyway.
-        DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+        DGVGridChild.CurrentRow.DataBoundItem.Delete()
         HitungTotalHarga()
     End Sub
 

@@ -645,7 +645,7 @@ Public Class frmTransAP
     Private Sub btnDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnDelete.Click
         ' Removes the row from the bound table and recomputes the total. Line numbers are not
         ' renumbered here but are reassigned when saving.
-        DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+        DGVGridChild.CurrentRow.DataBoundItem.Delete()
         HitungTotalINV()
         btnDelete.Enabled = False
     End Sub

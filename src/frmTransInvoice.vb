@@ -642,7 +642,7 @@ Public Class frmTransInvoice
     End Sub
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
         If DGVGridChild.Rows.Count > 0 Then
-            DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+            DGVGridChild.CurrentRow.DataBoundItem.Delete()
         End If
 
         HitungTotalROG()

@@ -108,6 +108,33 @@ Public Class PurchasingTests
         Return f.txtNoROG.Text
     End Function
 
+    ''' <summary>Clicks a row of the grid, as the user's mouse does.</summary>
+    Private Shared Sub ClickRow(ByVal grid As DataGridView, ByVal row As Integer)
+        grid.CurrentCell = grid.Rows(row).Cells(1)
+        GetType(DataGridView).GetMethod("OnCellClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+            Invoke(grid, {New DataGridViewCellEventArgs(1, row)})
+    End Sub
+
+    ''' <summary>Pays the invoice (or down payment) of T13 in full from cash account 111.100.913 through Pembayaran AP; returns the AP's number.</summary>
+    Private Shared Function Pay(ByVal menu As frmMainMenu, ByVal inv As String) As String
+        Dim ap As frmTransAP = Nothing
+        Drive(Sub()
+                  menu.PembayaranAPToolStripMenuItem.PerformClick()
+                  ap = menu.MdiChildren.OfType(Of frmTransAP).Single()
+                  ap.btnNewINV.PerformClick()
+                  ap.btnSupplier.PerformClick()
+                  ap.btnNew.PerformClick()
+                  ap.btnINV.PerformClick()
+                  ap.btnAdd.PerformClick()
+                  ap.chkBayar.CheckState = CheckState.Checked
+                  ap.btnACC.PerformClick()
+                  ap.txtNoMIB.Text = "TRF-" & inv
+                  ap.btnCopyTagihan.PerformClick()
+                  ap.btnSaveAP.PerformClick()
+              End Sub, Answer("T13", inv, "111.100.913"))
+        Return ap.txtNoAP.Text
+    End Function
+
     <Fact>
     Public Sub PurchaseEndToEndOrderReceiveInvoicePayAndJournal()
         Using menu = NewMenu()
@@ -215,6 +242,173 @@ Public Class PurchasingTests
                          Sql("select Tipe_Jurnal, Kd_Acc, Nilai_Jurnal, Sub_Jurnal from Jurnal_Detail where Kd_Jurnal = @p0 order by No_Urut", noAP).
                          Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & r(1) & " " & CDec(r(2)).ToString("0.00") & " " & r(3))))
             Assert.Equal(Date.Today, CDate(Sql("select Jurnal_DT from Jurnal_Header where Kd_Jurnal = @p0", noAP).Rows(0)(0)).Date)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub DownPaymentBelowThePOIsPaidThenDeductedFromTheInvoiceOfTheFinishedPO()
+        Using menu = NewMenu()
+            Dim noPO As String = NewPO(menu, "TPB01", "2")
+            Dim dp As frmDownPayment = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.DownPaymentToolStripMenuItem.PerformClick()
+                                 dp = menu.MdiChildren.OfType(Of frmDownPayment).Single()
+                                 dp.btnSave.PerformClick()
+                                 dp.txtNoInvoice.Text = "DP-T13-01"
+                                 dp.btnSupplier.PerformClick()
+                                 dp.btnPO.PerformClick()
+                                 dp.txtKet.Text = "UANG MUKA"
+                                 Fill(dp.txtDP, "120000")
+                                 dp.btnSave.PerformClick()
+                                 Fill(dp.txtDP, "20000")
+                                 dp.btnSave.PerformClick()
+                             End Sub, Answer("T13", noPO))
+            Assert.Equal({"No Invoice belum diisi!", "Jumlah DP tidak boleh lebih atau sama dengan Total PO, " & vbNewLine & "Kurangi Jumlah DP untuk melanjutkan!",
+                          "Yakin Data akan disimpan...?", "Data Berhasil Ditambahkan"}, msgs)
+            Assert.Equal("ACTIVE", dp.lblStatusPO.Text)
+            Assert.Equal("20000.00 N 112.200.000", CStr(Sql("select concat(Jml_DP, ' ', Lunas, ' ', Acc_DP) from Down_Payment where Invoice_Num = 'DP-T13-01'").Rows(0)(0)))
+
+            ' The down payment is paid through AP: its account is debited, and it is paid off.
+            Dim noAP As String = Pay(menu, "DP-T13-01")
+            Assert.Equal("Y", Sql("select Lunas from Down_Payment where Invoice_Num = 'DP-T13-01'").Rows(0)(0))
+            Assert.Equal("D 112.200.000 20000.00", CStr(Sql("select concat(Tipe_Jurnal, ' ', Kd_Acc, ' ', Nilai_Jurnal) from Jurnal_Detail where Kd_Jurnal = @p0 and No_Urut = 1", noAP).Rows(0)(0)))
+
+            ' All received, the PO finished, then invoiced with the down payment deducted.
+            Receive(menu, noPO, 2D)
+            Dim po As frmPO = menu.MdiChildren.OfType(Of frmPO).Single()
+            Dim inv As frmTransInvoice = Nothing
+            msgs = Drive(Sub()
+                             po.btnFilter.PerformClick()
+                             ClickRow(po.DGVGrid, po.DGVGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("No_PO").Value) = noPO).Index)
+                             Assert.False(po.btnCancelPO.Enabled)
+                             po.btnFinishPO.PerformClick()
+                             menu.InvoiceSupplierToolStripMenuItem.PerformClick()
+                             inv = menu.MdiChildren.OfType(Of frmTransInvoice).Single()
+                             inv.btnSupplier.PerformClick()
+                             inv.btnNew.PerformClick()
+                             inv.btnOutlet.PerformClick()
+                             inv.btnROG.PerformClick()
+                             inv.btnAdd.PerformClick()
+                             inv.txtNoINV.Text = "INV-T13-02"
+                             inv.txtNoTerima.Text = "TT-02"
+                             inv.txtKeterangan.Text = "UJI DP"
+                             inv.btnSaveINV.PerformClick()
+                         End Sub, Answer("T13", "TPA", noPO))
+            Assert.Equal({"Purchase Order berhasil di-Closed", "Yakin Invoice akan disimpan...?" & vbCrLf & "No.Invoice tidak bisa diubah kembali..!",
+                          "Dokumen Invoice Berhasil Disimpan"}, msgs)
+            Assert.Equal("Closed", Sql("select Status from vwPO where No_PO = @p0", noPO).Rows(0)(0))
+            Assert.Equal("20000.00 100000.00", CStr(Sql("select concat(Total_DP, ' ', Total_Invoice) from Invoice_Header where Invoice_Num = 'INV-T13-02'").Rows(0)(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PODeletedLineStaysDeletedAndAPOWithoutReceiptIsCancelled()
+        Using menu = NewMenu()
+            Dim po As frmPO = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.CreatePOToolStripMenuItem.PerformClick()
+                                 po = menu.MdiChildren.OfType(Of frmPO).Single()
+                                 po.btnSupplier.PerformClick()
+                                 po.btnOutlet.PerformClick()
+                                 For Each item In {"TPB01", "TPB02"}
+                                     po.btnNew.PerformClick()
+                                     po.btnBarang.PerformClick()
+                                     Fill(po.txtQty1, "1")
+                                     po.btnSave.PerformClick()
+                                 Next
+                                 ClickRow(po.DGVGridChild, 1)
+                                 po.btnEdit.PerformClick()
+                                 po.btnDelete.PerformClick()
+                                 po.btnNew.PerformClick()
+                                 po.btnBarang.PerformClick()
+                                 Fill(po.txtQty1, "3")
+                                 po.btnSave.PerformClick()
+                                 po.btnSavePO.PerformClick()
+                                 po.btnCancelPO.PerformClick()
+                             End Sub, Answer("T13", "TPA", "TPB01", "TPB02", "TPB02"))
+            Assert.Equal("Purchase Order berhasil di-Cancel", msgs.Last())
+            Dim noPO As String = po.txtNoPO.Text
+            Assert.Equal({"TPB01 1.0000", "TPB02 3.0000"}, Sql("select concat(Kd_Barang, ' ', Qty_Barang) from PO_Detail where PO_Num = @p0 order by No_Urut", noPO).
+                         Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0))))
+            Assert.Equal("Batal", po.lblStatusPO.Text)
+            Assert.Equal("C CANCEL PO", CStr(Sql("select concat(Status, ' ', Alasan) from PO_Header where PO_Num = @p0", noPO).Rows(0)(0)))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub PrintPOOneOrSeveralOfOneSupplier()
+        Using menu = NewMenu()
+            Dim first As String = NewPO(menu, "TPB01", "1")
+            Dim second As String = NewPO(menu, "TPB02", "2")
+            Dim po As frmPO = menu.MdiChildren.OfType(Of frmPO).Single()
+            Dim tick = Sub(ByVal nos As String())
+                           For Each r As DataGridViewRow In po.DGVGrid.Rows
+                               r.Cells("Print").Value = nos.Contains(CStr(r.Cells("No_PO").Value))
+                           Next
+                       End Sub
+            Drive(Sub()
+                      tick({first})
+                      po.btnPrint.PerformClick()
+                      tick({first, second})
+                      po.btnPrint.PerformClick()
+                  End Sub, Answer())
+            Dim prints = menu.MdiChildren.OfType(Of frmPrint).ToArray()
+            Dim rows As DataTable = Nothing
+            Dim header = Shown(prints(0).CrystalReportViewer1, rows)
+            Assert.Equal("rptPOSingle", header(0))
+            Assert.Contains("@Terbilang = ## " & KonversiNilai(60000) & " Rupiah ##", header)
+            Assert.Equal({"TPB01"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kd_Barang"))))
+            header = Shown(prints(1).CrystalReportViewer1, rows)
+            Assert.Equal("rptPOMulti", header(0))
+            Assert.Equal({first, second}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PO_Num"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReportsPenerimaanPOAndPurchaseOrderNeedTheirChoices()
+        Using menu = NewMenu()
+            Dim noPO As String = NewPO(menu, "TPB01", "2", "TPB02", "1")
+            Dim noROG As String = Receive(menu, noPO, 1D, 0D)
+            Dim rog As frmListPenerimaanPO = Nothing
+            Dim act As frmPOActive = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.DaftarPenerimaanPOToolStripMenuItem.PerformClick()
+                                 rog = menu.MdiChildren.OfType(Of frmListPenerimaanPO).Single()
+                                 rog.btnPrint.PerformClick()
+                                 rog.btnSupplier.PerformClick()
+                                 rog.btnBarangAwal.PerformClick()
+                                 rog.btnPrint.PerformClick()
+                                 menu.POBelumSelesaiToolStripMenuItem.PerformClick()
+                                 act = menu.MdiChildren.OfType(Of frmPOActive).Single()
+                                 act.btnPrint.PerformClick()
+                                 act.btnOut.PerformClick()
+                                 act.cboStatus.Text = "ACTIVE"
+                                 act.btnPrint.PerformClick()
+                             End Sub, Answer("T13", "TPB01", "TPA"))
+            Assert.Equal({"Item Awal Barang harus dipilih!", "Data berhasil dimuat...", "Outlet atau Supplier harus dipilih!", "Data berhasil dimuat..."}, msgs)
+            Dim rows As DataTable = Nothing
+            Assert.Equal("rptPenerimaanPO", Shown(rog.CRV, rows)(0))
+            Assert.Equal({noROG & " TPB01 12.0000 60000.00"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("TerimaROG_Num") & " " & r("Kd_Barang") & " " & r("Qty3") & " " & r("Nilai"))))
+            Dim header = Shown(act.CRV, rows)
+            Assert.Equal("rptPOActive", header(0))
+            Assert.Contains("@StatusFinish = ACTIVE", header)
+            Assert.Equal({"TPB01 24.0000 12.0000", "TPB02 1000.0000 0.0000"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kd_Barang") & " " & r("Qty_3") & " " & r("Qty3_ROG"))))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub MenuRefusesPurchasingScreensToLoginWithoutAccess()
+        gStrLoginID = "7001"
+        Using menu = NewMenu()
+            Dim items = {menu.CreatePOToolStripMenuItem, menu.TerimaBarangPOToolStripMenuItem1, menu.InvoiceSupplierToolStripMenuItem, menu.DownPaymentToolStripMenuItem,
+                         menu.PembayaranAPToolStripMenuItem, menu.DaftarPenerimaanPOToolStripMenuItem, menu.POBelumSelesaiToolStripMenuItem}
+            Dim msgs = Drive(Sub()
+                                 For Each item In items
+                                     item.PerformClick()
+                                 Next
+                             End Sub)
+            Assert.Equal(Enumerable.Repeat("Anda tidak memiliki akses pada aplikasi ini!", items.Length), msgs)
+            Assert.Empty(menu.MdiChildren)
         End Using
     End Sub
 
