@@ -174,7 +174,7 @@ CREATE OR REPLACE VIEW vwInvoiceSupplier AS
 SELECT h.Invoice_Num AS `No.Invoice`, h.Supplier_ID AS Kd_Sup, COALESCE(s.Supplier_Name, '') AS Supplier,
        h.Tanda_Terima, h.Tgl_Invoice, h.Tgl_JatuhTempo, h.Total_DP, h.Total_Invoice, h.Total_Bayar, h.Lunas, h.Keterangan,
        COALESCE((SELECT MIN(d.PO_Num) FROM Invoice_Detail d WHERE d.Invoice_Num = h.Invoice_Num AND d.Supplier_ID = h.Supplier_ID), '') AS PO_Num,
-       h.Total_Disc, h.Total_Beban,
+       CAST(h.Total_Disc AS DOUBLE) AS Total_Disc, CAST(h.Total_Beban AS DOUBLE) AS Total_Beban,   -- no discount reads "0"
        IF(h.Total_Bayar = 0 AND NOT EXISTS (SELECT 1 FROM TransAP_Detail a WHERE a.Invoice_Num = h.Invoice_Num AND a.Supplier_ID = h.Supplier_ID), 'Y', 'N') AS Edit
 FROM Invoice_Header h
 LEFT JOIN Master_Supplier s ON s.Supplier_ID = h.Supplier_ID;
@@ -555,8 +555,9 @@ BEGIN
 END //
 
 -- With LockYN 'Y' the line is paid: the invoice (or down payment) takes the payment and is paid
--- off once covered, and the journal under the AP number debits the payable (210.100.000, sub
--- journal the supplier) or the down payment's account, and credits the cash or bank account.
+-- off once covered (MariaDB sets in order, so Lunas first, from the sum before), and the journal
+-- under the AP number debits the payable (210.100.000, sub journal the supplier) or the down
+-- payment's account, and credits the cash or bank account.
 CREATE OR REPLACE PROCEDURE spTransAPJurnalIU(IN LockYN VARCHAR(1), IN Kode_AP VARCHAR(25), IN Supplier_ID VARCHAR(4),
   IN Outlet_ID VARCHAR(3), IN Invoice_Num VARCHAR(25), IN No_Urut INT, IN Kd_Acc VARCHAR(11), IN Nama_Acc VARCHAR(100),
   IN Tgl_Bayar DATETIME, IN TotalPAY DECIMAL(18,2), IN Bayar DECIMAL(18,2), IN LoginID VARCHAR(50), IN Aplikasi VARCHAR(50))
@@ -569,9 +570,9 @@ BEGIN
   IF LockYN = 'Y' THEN
     UPDATE TransAP_Header h SET h.Kd_Outlet = COALESCE(Outlet_ID, '') WHERE h.Kode_AP = Kode_AP;
     UPDATE TransAP_Detail d SET d.Bayar = Bayar WHERE d.Kode_AP = Kode_AP AND d.No_Urut = No_Urut;
-    UPDATE Invoice_Header i SET i.Total_Bayar = i.Total_Bayar + Bayar, i.Lunas = IF(i.Total_Bayar + Bayar >= i.Total_Invoice, 'YES', 'NO')
+    UPDATE Invoice_Header i SET i.Lunas = IF(i.Total_Bayar + Bayar >= i.Total_Invoice, 'YES', 'NO'), i.Total_Bayar = i.Total_Bayar + Bayar
     WHERE i.Invoice_Num = Invoice_Num AND i.Supplier_ID = Supplier_ID;
-    UPDATE Down_Payment p SET p.Total_Bayar = p.Total_Bayar + Bayar, p.Lunas = IF(p.Total_Bayar + Bayar >= p.Jml_DP, 'Y', 'N')
+    UPDATE Down_Payment p SET p.Lunas = IF(p.Total_Bayar + Bayar >= p.Jml_DP, 'Y', 'N'), p.Total_Bayar = p.Total_Bayar + Bayar
     WHERE p.Invoice_Num = Invoice_Num AND p.Supplier_ID = Supplier_ID;
     IF NOT EXISTS (SELECT 1 FROM Jurnal_Header j WHERE j.Kd_Jurnal = Kode_AP) THEN
       INSERT INTO Jurnal_Header (Kd_Jurnal, Ket_Jurnal, Jurnal_DT, Nama_Payment, Aplikasi, LoginID, UpdateTime)

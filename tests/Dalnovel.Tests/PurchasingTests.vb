@@ -210,13 +210,13 @@ Public Class PurchasingTests
                          End Sub, Answer("T13", "TPA", noPO))
             Assert.Equal({"Yakin Invoice akan disimpan...?" & vbCrLf & "No.Invoice tidak bisa diubah kembali..!", "Dokumen Invoice Berhasil Disimpan"}, msgs)
             Assert.Equal("60000.00 NO", CStr(Sql("select concat(Total_Invoice, ' ', Lunas) from Invoice_Header where Invoice_Num = 'INV-T13-01' and Supplier_ID = 'T13'").Rows(0)(0)))
-            Assert.Equal("ACTIVE", inv.lblStatusPO.Text)
+            Assert.Equal("ACTIVE False", inv.lblStatusPO.Text & " " & inv.chkDisc.Checked)
             Dim invRows As DataTable = Nothing
             Assert.Equal("rptInvoice", Shown(menu.MdiChildren.OfType(Of frmPrint).Last().CrystalReportViewer1, invRows)(0))
             Assert.Equal({noROG}, invRows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Terima_Num"))))
             Assert.Empty(Sql("exec spSearchROGforInvoice 'TPA', 'T13', ''").Rows)
 
-            ' Pembayaran AP: the invoice paid in full from the cash account; the payable is settled and journalled on the day paid.
+            ' Pembayaran AP: part of the invoice paid from the cash account; the rest stays payable, the payment is journalled on the day paid.
             Dim ap As frmTransAP = Nothing
             msgs = Drive(Sub()
                              menu.PembayaranAPToolStripMenuItem.PerformClick()
@@ -229,16 +229,16 @@ Public Class PurchasingTests
                              ap.chkBayar.CheckState = CheckState.Checked
                              ap.btnACC.PerformClick()
                              ap.txtNoMIB.Text = "TRF-01"
-                             ap.btnCopyTagihan.PerformClick()
+                             Fill(ap.txtNilaiBayar, "40000")
                              ap.btnSaveAP.PerformClick()
                          End Sub, Answer("T13", "INV-T13-01", "111.100.913"))
             Assert.Equal("Dokumen Pembayaran AP Berhasil Disimpan", msgs.Last())
             Dim noAP As String = ap.txtNoAP.Text
             Assert.StartsWith("AP-", noAP)
             Assert.Equal("FINISH", ap.lblStatusPO.Text)
-            Assert.Equal("60000.00 YES", CStr(Sql("select concat(Total_Bayar, ' ', Lunas) from Invoice_Header where Invoice_Num = 'INV-T13-01'").Rows(0)(0)))
-            Assert.Empty(Sql("exec spInvoiceOutstanding 'T13'").Rows)
-            Assert.Equal({"D 210.100.000 60000.00 T13", "K 111.100.913 60000.00 "},
+            Assert.Equal("40000.00 NO", CStr(Sql("select concat(Total_Bayar, ' ', Lunas) from Invoice_Header where Invoice_Num = 'INV-T13-01'").Rows(0)(0)))
+            Assert.Equal(20000D, CDec(Sql("exec spInvoiceOutstanding 'T13'").Rows.Cast(Of DataRow).Single()("Sisa")))
+            Assert.Equal({"D 210.100.000 40000.00 T13", "K 111.100.913 40000.00 "},
                          Sql("select Tipe_Jurnal, Kd_Acc, Nilai_Jurnal, Sub_Jurnal from Jurnal_Detail where Kd_Jurnal = @p0 order by No_Urut", noAP).
                          Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & r(1) & " " & CDec(r(2)).ToString("0.00") & " " & r(3))))
             Assert.Equal(Date.Today, CDate(Sql("select Jurnal_DT from Jurnal_Header where Kd_Jurnal = @p0", noAP).Rows(0)(0)).Date)
