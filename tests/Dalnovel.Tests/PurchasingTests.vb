@@ -246,7 +246,7 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
-    Public Sub DownPaymentBelowThePOIsPaidThenDeductedFromTheInvoiceOfTheFinishedPO()
+    Public Sub DownPaymentBelowThePOIsDeletedOrPaidThenDeductedFromTheInvoiceOfTheFinishedPO()
         Using menu = NewMenu()
             Dim noPO As String = NewPO(menu, "TPB01", "2")
             Dim dp As frmDownPayment = Nothing
@@ -262,9 +262,17 @@ Public Class PurchasingTests
                                  dp.btnSave.PerformClick()
                                  Fill(dp.txtDP, "20000")
                                  dp.btnSave.PerformClick()
-                             End Sub, Answer("T13", noPO))
+                                 dp.btnDelete.PerformClick()
+                                 Assert.Empty(Sql("select 1 from Down_Payment where Supplier_ID = 'T13'").Rows)
+                                 dp.btnNew.PerformClick()
+                                 dp.txtNoInvoice.Text = "DP-T13-01"
+                                 dp.btnSupplier.PerformClick()
+                                 dp.btnPO.PerformClick()
+                                 Fill(dp.txtDP, "20000")
+                                 dp.btnSave.PerformClick()
+                             End Sub, Answer("T13", noPO, "T13", noPO))
             Assert.Equal({"No Invoice belum diisi!", "Jumlah DP tidak boleh lebih atau sama dengan Total PO, " & vbNewLine & "Kurangi Jumlah DP untuk melanjutkan!",
-                          "Yakin Data akan disimpan...?", "Data Berhasil Ditambahkan"}, msgs)
+                          "Yakin Data akan disimpan...?", "Data Berhasil Ditambahkan", "Yakin Data akan dihapus...?", "Yakin Data akan disimpan...?", "Data Berhasil Ditambahkan"}, msgs)
             Assert.Equal("ACTIVE", dp.lblStatusPO.Text)
             Assert.Equal("20000.00 N 112.200.000", CStr(Sql("select concat(Jml_DP, ' ', Lunas, ' ', Acc_DP) from Down_Payment where Invoice_Num = 'DP-T13-01'").Rows(0)(0)))
 
