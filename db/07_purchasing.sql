@@ -395,7 +395,7 @@ BEGIN
   WHERE h.TerimaROG_Num = Terima_Num ORDER BY d.No_Urut;
 END //
 
--- The receipts not invoiced yet of the supplier's POs ('' outlet or PO = any):
+-- The receipts not invoiced yet of the outlet from the supplier's POs ('' PO = any):
 -- No (PO), Name (ROG), Desc (outlet), Tgl_PO, Tgl_ROG, Nilai_ROG.
 CREATE OR REPLACE PROCEDURE spSearchROGforInvoice(IN Outlet VARCHAR(3), IN Supplier VARCHAR(4), IN PO VARCHAR(16))
 BEGIN
@@ -407,8 +407,7 @@ BEGIN
   LEFT JOIN TerimaROG_Detail d ON d.TerimaROG_Num = h.TerimaROG_Num AND d.Kd_Outlet = h.Kd_Outlet
   LEFT JOIN PO_Detail pd ON pd.PO_Num = h.PO_Num AND pd.Kd_Barang = d.Kd_Barang
   LEFT JOIN Master_Outlet o ON o.Kd_Outlet = h.Kd_Outlet
-  WHERE p.Supplier_ID = Supplier AND (COALESCE(Outlet, '') = '' OR h.Kd_Outlet = Outlet)
-    AND (COALESCE(PO, '') = '' OR h.PO_Num = PO)
+  WHERE p.Supplier_ID = Supplier AND h.Kd_Outlet = Outlet AND (COALESCE(PO, '') = '' OR h.PO_Num = PO)
     AND NOT EXISTS (SELECT 1 FROM Invoice_Detail i WHERE i.Terima_Num = h.TerimaROG_Num AND i.Kd_Outlet = h.Kd_Outlet)
   GROUP BY h.PO_Num, h.TerimaROG_Num, h.Kd_Outlet, o.Nama_Outlet, p.Tgl_PO, h.TerimaROG_Date
   ORDER BY h.TerimaROG_Date;
@@ -418,7 +417,8 @@ END //
 CREATE OR REPLACE PROCEDURE spListItemINV(IN Invoice_Num VARCHAR(25), IN Supplier_ID VARCHAR(4))
 BEGIN
   SELECT d.No_Urut AS `No`, d.Invoice_Num AS `NO.Inv`, d.PO_Num AS `No.PO`, d.Terima_Num AS `No.ROG`, p.Tgl_PO AS `Tgl.PO`,
-         r.TerimaROG_Date AS `Tgl.ROG`, d.Kd_Outlet, d.Nama_Outlet, COALESCE(o.Nama_Outlet, d.Nama_Outlet) AS Outlet,
+         r.TerimaROG_Date AS `Tgl.ROG`, d.Kd_Outlet, COALESCE(o.Nama_Outlet, d.Nama_Outlet) AS Nama_Outlet,
+         COALESCE(o.Nama_Outlet, d.Nama_Outlet) AS Outlet,
          d.Total_PO AS Nilai_ROG, d.Supplier_ID
   FROM Invoice_Detail d
   LEFT JOIN PO_Header p ON p.PO_Num = d.PO_Num
