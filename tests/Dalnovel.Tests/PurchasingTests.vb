@@ -405,6 +405,46 @@ Public Class PurchasingTests
     End Sub
 
     <Fact>
+    Public Sub APWithoutPaymentHoldsItsInvoiceUntilEditedWithPayment()
+        Sql("insert into Invoice_Header (Invoice_Num, Supplier_ID, Tgl_Invoice, Tgl_JatuhTempo, Total_Invoice) values ('INV-T13-09', 'T13', now(), now(), 50000)")
+        Using menu = NewMenu()
+            Dim ap As frmTransAP = Nothing
+            Dim msgs = Drive(Sub()
+                                 menu.PembayaranAPToolStripMenuItem.PerformClick()
+                                 ap = menu.MdiChildren.OfType(Of frmTransAP).Single()
+                                 For Each round In {1, 2}
+                                     ap.btnNewINV.PerformClick()
+                                     ap.btnSupplier.PerformClick()
+                                     ap.btnNew.PerformClick()
+                                     ap.btnINV.PerformClick()
+                                     ap.btnAdd.PerformClick()
+                                     ap.btnSaveAP.PerformClick()
+                                 Next
+                             End Sub, Answer("T13", "INV-T13-09", "T13", "INV-T13-09"))
+            Assert.Equal({"Yakin Pembayaran AP akan disimpan...?" & vbCrLf & "Data tanpa Informasi Pembayaran," & vbCrLf & " tidak dibuatkan informasi Jurnal dan belum update invoice...",
+                          "Dokumen Pembayaran AP Berhasil Disimpan", "Invoice ini sedang dalam proses pembayaran AP!" & vbCrLf & "Gagal mengambil data...",
+                          "Invoice belum dipilih!", "Item Invoice belum ditambahkan!"}, msgs)
+            Dim noAP As String = CStr(Sql("select Kode_AP from TransAP_Header where Supplier_ID = 'T13' and LockYN = 'N'").Rows(0)(0))
+            Assert.Empty(Sql("select 1 from Jurnal_Detail where Kd_Jurnal = @p0", noAP).Rows)
+
+            ' The open AP is edited with its payment: now paid, closed and journalled.
+            msgs = Drive(Sub()
+                             ap.btnFilter.PerformClick()
+                             ClickRow(ap.DGVGrid, ap.DGVGrid.Rows.Cast(Of DataGridViewRow).First(Function(r) CStr(r.Cells("No.AP").Value) = noAP).Index)
+                             ap.btnEditINV.PerformClick()
+                             ap.btnACC.PerformClick()
+                             ap.txtNoMIB.Text = "TRF-09"
+                             ap.btnCopyTagihan.PerformClick()
+                             ap.btnSaveAP.PerformClick()
+                         End Sub, Answer("111.100.913"))
+            Assert.Equal("Dokumen Pembayaran AP Berhasil Disimpan", msgs.Last())
+            Assert.Equal("FINISH " & noAP, ap.lblStatusPO.Text & " " & ap.txtNoAP.Text)
+            Assert.Equal("Y YES", CStr(Sql("select concat(h.LockYN, ' ', i.Lunas) from TransAP_Header h, Invoice_Header i where h.Kode_AP = @p0 and i.Invoice_Num = 'INV-T13-09'", noAP).Rows(0)(0)))
+            Assert.Equal(2, Sql("select 1 from Jurnal_Detail where Kd_Jurnal = @p0", noAP).Rows.Count)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MenuRefusesPurchasingScreensToLoginWithoutAccess()
         gStrLoginID = "7001"
         Using menu = NewMenu()
