@@ -252,7 +252,7 @@ Public Class frmJurnalUmum
                 ' applied after the full date range has been loaded.
                 strFilter = String.Format(DGVGrid.Columns("Kd_Jurnal").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " _
                                           & DGVGrid.Columns("Nama_Payment").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " _
-                                          & DGVGrid.Columns("Ket_Jurnal").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                          & DGVGrid.Columns("Ket_Jurnal").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strFilter, "Kd_Jurnal")
 
             End If
@@ -401,7 +401,7 @@ Public Class frmJurnalUmum
             cboOutlet.SelectedValue = DGVGridChild(7, numrow).Value
             txtKetItem.Text = DGVGridChild(8, numrow).Value
             txtKdSubJurnal.Text = "" & DGVGridChild(12, numrow).Value
-            txtNmSubJurnal.Text = "" & DGVGridChild(14, numrow).Value
+            txtNmSubJurnal.Text = "" & DGVGridChild(13, numrow).Value
             ' Any type other than "D" is treated as credit, and the value is read from column 11.
             Select Case CStr(DGVGridChild(9, numrow).Value)
                 Case "D"
@@ -583,7 +583,7 @@ Public Class frmJurnalUmum
             Dim aNew() As String = {i, "", "", dtTglJurnal.Value, "", strNoAccount, strNamaAccount, strNamaOutlet, strKetAcc, strTipe, decNilaiDebet, decNilaiKredit _
                                     , strKdSubJurnal, strNmSubJurnal}
 
-            If strTypeEksekusi = "NEW DETAIL" Then
+            If strTypeEksekusi <> "EDIT DETAIL" Then
 
                 ' DataSource is late bound here and resolves to the DataTable loaded by
                 ' LoadGridItem. Rows are added to that table, not to the grid.
@@ -591,7 +591,7 @@ Public Class frmJurnalUmum
             Else
                 ' In edit mode the selected line is removed and the edited one appended, so it
                 ' moves to the end of the list.
-                DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+                DGVGridChild.CurrentRow.DataBoundItem.Delete()
                 DGVGridChild.DataSource.Rows.Add(aNew)
 
             End If
@@ -759,6 +759,8 @@ Public Class frmJurnalUmum
 
                 Dim dtGrid As DataTable
                 dtGrid = DGVGrid.DataSource
+                ' A journal saved outside the listed days leaves no row to reselect.
+                If dtGrid.Rows.Count = 0 Then Exit Try
                 Dim intLastRow As Integer = dtGrid.Rows.Count - 1
                 If intLastRow = -1 Then intLastRow = 0
                 ' The hashtable maps each journal code to its row index so the saved journal can
@@ -911,7 +913,7 @@ Public Class frmJurnalUmum
     End Sub
 
     Private Sub btnDelete_Click(sender As Object, e As EventArgs) Handles btnDelete.Click
-        DGVGridChild.Rows.Remove(DGVGridChild.CurrentRow)
+        DGVGridChild.CurrentRow.DataBoundItem.Delete()
         HitungDebetKredit()
 
         btnDelete.Enabled = False
