@@ -119,8 +119,8 @@ Public Class frmNeracaSaldo
                 With rpt
                     .SetDataSource(dt)
                     .SetParameterValue("@PrintedBy", gStrLoginName)
-                    .SetParameterValue("@TglAwal", dtFromPeriode.Value.ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
-                    .SetParameterValue("@TglAkhir", dtToPeriode.Value.ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
+                    .SetParameterValue("@TglAwal", CDate(StrDateFrom).ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
+                    .SetParameterValue("@TglAkhir", CDate(StrDateTo).ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
 
                 CRV.ReportSource = rpt

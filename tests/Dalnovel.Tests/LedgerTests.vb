@@ -128,16 +128,16 @@ Public Class LedgerTests
         Using menu As New frmMainMenu
             menu.Show()
             Dim f As frmNeracaSaldo = Nothing
-            Dim periode As DataTable = Nothing, banding As DataTable = Nothing
+            Dim periode As DataTable = Nothing, banding As DataTable = Nothing, header As String() = Nothing
             Dim msgs = Run(menu, menu.NeracaSaldoToolStripMenuItem, f, Sub(s)
                                                                         s.btnPrint.PerformClick()
                                                                         s.btnOut.PerformClick()
                                                                         s.cboJenis.SelectedItem = "PERIODE"
                                                                         s.dtYearPeriode.Value = #6/1/2021#
-                                                                        s.dtFromPeriode.Value = #2/1/2021#
-                                                                        s.dtToPeriode.Value = #2/28/2021#
+                                                                        s.dtFromPeriode.Value = #2/1/2024#
+                                                                        s.dtToPeriode.Value = #2/28/2024#
                                                                         s.btnPrint.PerformClick()
-                                                                        Shown(s.CRV, periode)
+                                                                        header = Shown(s.CRV, periode)
                                                                         s.cboJenis.SelectedItem = "PERBANDINGAN"
                                                                         s.dtFromPerbandingan.Value = #1/17/2021#
                                                                         s.dtToPerbandingan.Value = #2/3/2021#
@@ -148,7 +148,8 @@ Public Class LedgerTests
                          Lines(periode, "Kd_Acc", "Awal_Debet", "Awal_Kredit", "Debet", "Kredit", "Akhir_Debet", "Akhir_Kredit"))
             Assert.Equal(1800D, Total(periode, "Akhir_Kredit"))
             Assert.Equal(Total(periode, "Akhir_Debet"), Total(periode, "Akhir_Kredit"))
-            Dim header = Shown(f.CRV, banding)
+            Assert.Equal({"rptNeracaSaldo", "@PrintedBy = Administrator", "@TglAwal = Feb-2021", "@TglAkhir = Feb-2021"}, header)
+            header = Shown(f.CRV, banding)
             Assert.Equal({"rptNeracaBanding", "@PrintedBy = Administrator", "@TglAwal = Jan-2021", "@TglAkhir = Feb-2021"}, header)
             Assert.Equal({Kas & " 1000 0 1500 0", Hutang & " 0 0 0 300", Jual & " 0 1000 0 1500", Biaya & " 0 0 300 0"},
                          Lines(banding, "Kd_Acc", "Debet1", "Kredit1", "Debet2", "Kredit2"))
