@@ -472,4 +472,228 @@ Partial Public Class frmMainMenu
 
     End Sub
 
+    ''' <summary>
+    ''' Same pattern. "frmPersediaan" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub PersediaanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PersediaanToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmPersediaan", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmPersediaan).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmPersediaan").Tag, TabPage))
+            Else
+                With New frmPersediaan
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmDataOutlet" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub DataOutletToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles DataOutletToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmDataOutlet", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmDataOutlet).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmDataOutlet").Tag, TabPage))
+            Else
+                With New frmDataOutlet
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmPemakaianBarang" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub PemakaianBarangToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles PemakaianBarangToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmPemakaianBarang", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmPemakaianBarang).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmPemakaianBarang").Tag, TabPage))
+            Else
+                With New frmPemakaianBarang
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmPenjualan" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub LaporanPenjualanToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles LaporanPenjualanToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmPenjualan", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmPenjualan).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmPenjualan").Tag, TabPage))
+            Else
+                With New frmPenjualan
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmPettyCashOutlet" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub ListPettyCashOutletToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListPettyCashOutletToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmPettyCashOutlet", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmPettyCashOutlet).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmPettyCashOutlet").Tag, TabPage))
+            Else
+                With New frmPettyCashOutlet
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmProsesDataSales" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub ListProsesDataSalesToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListProsesDataSalesToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmProsesDataSales", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmProsesDataSales).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmProsesDataSales").Tag, TabPage))
+            Else
+                With New frmProsesDataSales
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
+    ''' <summary>
+    ''' Same pattern. "frmTransaksiHarian" is both the access key and the collection key.
+    ''' </summary>
+    Private Sub ListTransaksiHarianToolStripMenuItem_Click(sender As System.Object, e As System.EventArgs) Handles ListTransaksiHarianToolStripMenuItem.Click
+
+        Try
+            If Not SQL_ExistData(gObjDbConnection, "exec spCekAkses @param1,@param2", gStrLoginID, "frmTransaksiHarian", "") Then
+                MessageBox.Show("Anda tidak memiliki akses pada aplikasi ini!", "Akses Ditolak", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                Exit Sub
+            End If
+
+            Me.Cursor = Cursors.WaitCursor
+
+            If Application.OpenForms.OfType(Of frmTransaksiHarian).Any Then
+                MTabControl1.SelectTab(CType(frmCollection.Item("frmTransaksiHarian").Tag, TabPage))
+            Else
+                With New frmTransaksiHarian
+                    .MdiParent = Me
+                    .ShowIcon = True
+                    .Refresh()
+                    .Show()
+                End With
+            End If
+
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error Click Menu", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        Finally
+            Me.Cursor = Cursors.Default
+        End Try
+
+    End Sub
+
 End Class
