@@ -110,11 +110,10 @@ END //
 -- The receipts of the sales reports: of one outlet, or of all for @KdOut 'ALL'; a void receipt
 -- (ActiveYN 'N' or in Transaction_Void) counts only in the void list.
 CREATE OR REPLACE VIEW vwRptSales AS
-SELECT h.*, o.Nama_Outlet, COALESCE(p.Payment_Name, CONCAT('PAYMENT ', h.Payment_Code)) AS Payment_Name,
+SELECT h.*, o.Nama_Outlet,
        IF(h.ActiveYN = 'Y' AND v.Trans_Code IS NULL, 'Y', 'N') AS Valid
 FROM Transaction_Header h
 JOIN Master_Outlet o ON o.Kd_Outlet = h.Kd_Outlet
-LEFT JOIN Payment_Type p ON p.Payment_Code = h.Payment_Code
 LEFT JOIN Transaction_Void v ON v.Kd_Outlet = h.Kd_Outlet AND v.Trans_Code = h.Trans_Code AND v.Void_TerminalID = h.Trans_TerminalID //
 
 -- Laporan Penjualan, Summary: per outlet the receipts, sales before discount, discount, tax and total.
@@ -131,11 +130,12 @@ END //
 -- subreport "Payment": per payment type the receipts and their total.
 CREATE OR REPLACE PROCEDURE spRptPenjualan_Pay(IN KdOut VARCHAR(3), IN DateFrom DATETIME, IN DateTo DATETIME)
 BEGIN
-  SELECT s.Payment_Code, s.Payment_Name, COUNT(*) AS Jml_Trans, SUM(s.Trans_Total) AS Total
+  SELECT s.Payment_Code, COALESCE(p.Payment_Name, '') AS Payment_Name, COUNT(*) AS Jml_Trans, SUM(s.Trans_Total) AS Total
   FROM vwRptSales s
+  LEFT JOIN Payment_Type p ON p.Payment_Code = s.Payment_Code
   WHERE (KdOut = 'ALL' OR s.Kd_Outlet = KdOut) AND s.Valid = 'Y'
     AND s.Trans_DT >= DATE(DateFrom) AND s.Trans_DT < DATE(DateTo) + INTERVAL 1 DAY
-  GROUP BY s.Payment_Code, s.Payment_Name ORDER BY s.Payment_Code;
+  GROUP BY s.Payment_Code, p.Payment_Name ORDER BY s.Payment_Code;
 END //
 
 -- subreport "Diskon": per discount rate the receipts discounted and the discount given.
@@ -228,8 +228,9 @@ BEGIN
   ELSE
     SELECT s.Trans_Code AS Nomor, s.Trans_TerminalID AS POS, s.Trans_DT AS Tanggal, s.Trans_SubTotal AS SubTotal,
            s.Trans_Nilai_Disc AS Diskon, s.Trans_TAX AS Tax, s.Trans_Total AS Total, s.Trans_Payment AS Bayar,
-           s.Payment_Name AS Pembayaran, IF(s.Valid = 'Y', 'OK', 'VOID') AS Status
+           COALESCE(p.Payment_Name, '') AS Pembayaran, IF(s.Valid = 'Y', 'OK', 'VOID') AS Status
     FROM vwRptSales s
+    LEFT JOIN Payment_Type p ON p.Payment_Code = s.Payment_Code
     WHERE s.Kd_Outlet = Outlet AND s.Trans_DT >= DATE(Tanggal1) AND s.Trans_DT < DATE(Tanggal2) + INTERVAL 1 DAY
     ORDER BY s.Trans_Code;
   END IF;

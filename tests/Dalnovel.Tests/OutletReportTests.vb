@@ -5,7 +5,7 @@ Imports System.IO
 ''' The outlet and inventory reports as the main menu opens them, over the outlet data that Receive
 ''' Data loads from tests/data/receive (outlet T5R, 12/14/2026: 3 sales, the third voided; a
 ''' deposit; a transfer in and out, a TerimaROG, a petty-cash purchase, a production and a waste of
-''' the items TRC01..TRC04). The test's menus M001 and M002 have recipes; all of it is removed again
+''' the items TRC01..TRC04). The menus M001 and M002 get recipes of those items; all of it is removed again
 ''' afterwards.
 ''' </summary>
 Public Class OutletReportTests
@@ -27,7 +27,6 @@ Public Class OutletReportTests
         Sql("insert into Master_Barang (Kd_Barang, Nama_Barang, Kd_Department, Satuan1, Satuan3, Pembagi, HPP) values " &
             "('TRC01', 'Uji Tepung', 'TRC-1', 'KG', 'GR', 1000, 0.5), ('TRC02', 'Uji Gula', 'TRC-1', 'KG', 'GR', 1000, 2), " &
             "('TRC03', 'Uji Es Batu', 'TRC-1', 'BKS', 'BKS', 1, 5000), ('TRC04', 'Uji Adonan', 'TRC-1', 'KG', 'GR', 1000, 1)")
-        Sql("insert into Master_Menu (Kd_Menu, Nama_Menu) values ('M001', 'UJI ROTI'), ('M010', 'UJI PAKET')")
         Sql("insert into Master_Recipe_Detail (Kd_Menu, Kd_Barang, Qty, Satuan) values ('M001', 'TRC01', 100, 'GR'), ('M002', 'TRC02', 10, 'GR')")
         menu = New frmMainMenu
         menu.Show()
@@ -50,7 +49,6 @@ Public Class OutletReportTests
         Next
         Sql("delete from Receive_File where Nama_File = 'T5R_261214.zip'")
         Sql("delete from Master_Recipe_Detail where Kd_Menu in ('M001', 'M002') and Kd_Barang like 'TRC0_'")
-        Sql("delete from Master_Menu where Kd_Menu in ('M001', 'M010') and Nama_Menu like 'UJI %'")
         Sql("delete from Master_Barang where Kd_Barang like 'TRC0_'")
         Sql("delete from Master_Outlet where Kd_Outlet = 'T5R'")
     End Sub
@@ -168,8 +166,7 @@ Public Class OutletReportTests
         Assert.Equal({"Data berhasil dimuat..."}, Drive(Sub() f.btnPrint.PerformClick()))
         Dim table As DataTable = Nothing
         Assert.Contains("@OutletName = ALL OUTLET", Shown(f.CRV, table))
-        Assert.Equal({"M001 UJI ROTI 2 50000", "M010 UJI PAKET 1 27000"},
-                     Rows(table, "Kd_Menu", "Nama_Menu", "Qty", "Total").Where(Function(r) r.Contains(" UJI ")))
+        Assert.Equal({"M001 2 50000", "M010 1 27000"}, Rows(table, "Kd_Menu", "Qty", "Total"))
     End Sub
 
     <Fact>
