@@ -34,6 +34,8 @@ Public Class OutletReportTests
         Drive(Sub()
                   menu.ReceiveDataToolStripMenuItem.PerformClick()
                   f = menu.MdiChildren.OfType(Of frmReceiveData).Single()
+                  ' The working copy beside the tests, as SyncReceiveTests does.
+                  GetType(frmReceiveData).GetField("pathinduk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReceiveData"))
                   f.FolderBrowserDialog1.SelectedPath = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "data", "receive"))
                   f.btnFolder.PerformClick()
                   f.btnProses.PerformClick()
