@@ -609,7 +609,7 @@ Public Class frmSendData
             If pathfolder = "ADA" Then
                 MessageBox.Show("File sudah pernah dibuat, silahkan dicek kembali!", "File Sudah Ada", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 LB.Items.Insert(0, "" & Now.ToString & " -----> Create File: FAILED")
-                Process.Start(pathtype)
+                Process.Start(If(Environment.OSVersion.Platform = PlatformID.Unix, "xdg-open", "explorer.exe"), """" & pathtype.Replace("\"c, Path.DirectorySeparatorChar) & """")
             Else
                 LB.Items.Insert(0, " ---> " & cboType.Text)
                 Select Case cboType.Text
@@ -639,7 +639,7 @@ Public Class frmSendData
                 ' stays behind, and BuildFolder reuses it on the next attempt because only the zip
                 ' is checked.
                 Directory.Delete(pathfolder, True)
-                Process.Start(pathtype)
+                Process.Start(If(Environment.OSVersion.Platform = PlatformID.Unix, "xdg-open", "explorer.exe"), """" & pathtype.Replace("\"c, Path.DirectorySeparatorChar) & """")
             End If
 
         Catch ex As Exception
@@ -658,7 +658,7 @@ Public Class frmSendData
     ''' force today's date. MASTER DATA and DATA UPDATE fix the outlet to 001, and that value stays
     ''' when switching back to ADJUSTMENT until another outlet is picked.
     ''' </summary>
-    Private Sub cboType_TextChanged(sender As Object, e As EventArgs) Handles cboType.TextChanged
+    Private Sub cboType_TextChanged(sender As Object, e As EventArgs) Handles cboType.TextChanged, cboType.SelectedIndexChanged
         DGVGrid.DataSource = Nothing
         DGVGrid.Refresh()
 
