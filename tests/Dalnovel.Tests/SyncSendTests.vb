@@ -18,8 +18,8 @@ Public Class SyncSendTests
         LoadModulStart()
         ' Opening the folder after the export goes through xdg-open, which here may run no viewer.
         Environment.SetEnvironmentVariable("BROWSER", "true")
-        Dispose()
         mLastLog = Sql("select coalesce(max(ID), 0) from Proses_Data").Rows(0)(0)
+        Dispose()
         Sql("insert into Master_Outlet (Kd_Outlet, Nama_Outlet, Keterangan, UpdateTime) values ('T5A', 'UJIA', 'Outlet Uji A', now()), ('T5B', 'UJIB', 'Outlet Uji B', now())")
         Sql("insert into Master_Barang (Kd_Barang, Nama_Barang, Satuan1, Satuan3, Pembagi, UpdateTime) values ('TSS01', 'Uji Gula', 'KG', 'GR', 1000, now())")
     End Sub
