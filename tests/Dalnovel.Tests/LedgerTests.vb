@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 ''' <summary>
 ''' The ledger reports as the main menu opens them, each read back from the journals the test
-''' posts itself at its own outlet UJI14: January 2021 a cash sale of 1000 (cash name K914), February
+''' posts itself at its own outlet UJI14: January 2021 a cash sale of 1000 (cash name 914), February
 ''' a cost of 300 owed to supplier S914 and a cash sale of 500. All of it is removed afterwards.
 ''' </summary>
 Public Class LedgerTests
@@ -18,11 +18,11 @@ Public Class LedgerTests
         Sql("insert into Master_COA (Kd_Acc, Nama_Acc, Type_Acc, Cat_Acc, Type_Saldo) values (@p0, 'Kas Uji', 'D', 'DEBET', 'KAS'), " &
             "(@p1, 'Hutang Uji', 'D', 'KREDIT', 'SUPPLIER'), (@p2, 'Penjualan Uji', 'D', 'KREDIT', 'OUTLET'), " &
             "(@p3, 'Biaya Uji', 'D', 'DEBET', 'OUTLET')", Kas, Hutang, Jual, Biaya)
-        Sql("insert into Daftar_NmKas (No_Kas, Nama_Kas) values ('K914', 'Kas Kecil Uji')")
+        Sql("insert into Daftar_NmKas (No_Kas, Nama_Kas) values (914, 'Kas Kecil Uji')")
         Sql("insert into master_supplier (Supplier_ID, Supplier_Name) values ('S914', 'Supplier Uji')")
-        Post("UJ14-1", "Jual Jan", #1/15/2021 10:00#, Kas, "D", 1000, "K914", Jual, "K", 1000, "")
+        Post("UJ14-1", "Jual Jan", #1/15/2021 10:00#, Kas, "D", 1000, "914", Jual, "K", 1000, "")
         Post("UJ14-2", "Beli Feb", #2/10/2021 10:00#, Biaya, "D", 300, "", Hutang, "K", 300, "S914")
-        Post("UJ14-3", "Jual Feb", #2/20/2021 10:00#, Kas, "D", 500, "K914", Jual, "K", 500, "")
+        Post("UJ14-3", "Jual Feb", #2/20/2021 10:00#, Kas, "D", 500, "914", Jual, "K", 500, "")
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -30,7 +30,7 @@ Public Class LedgerTests
         Sql("delete from Jurnal_Detail where Kd_Jurnal like 'UJ14-%'")
         Sql("delete from Jurnal_Header where Kd_Jurnal like 'UJ14-%'")
         Sql("delete from Master_COA where Kd_Acc like '%.914.001'")
-        Sql("delete from Daftar_NmKas where No_Kas = 'K914'")
+        Sql("delete from Daftar_NmKas where No_Kas = 914")
         Sql("delete from master_supplier where Supplier_ID = 'S914'")
         Sql("delete from Master_Outlet where Kd_Outlet = 'T14'")
     End Sub
@@ -114,11 +114,11 @@ Public Class LedgerTests
                                                                          s.btnPrint.PerformClick()
                                                                          s.btnSubJurnal.PerformClick()
                                                                          s.btnPrint.PerformClick()
-                                                                     End Sub, Kas, "K914")
+                                                                     End Sub, Kas, "914")
             Assert.Equal({"Subjurnal belum dipilih!", "Data berhasil dimuat..."}, msgs)
             Dim rows As DataTable = Nothing
             Assert.Contains("@NamaSubJurnal = Kas Kecil Uji", Shown(f.CRV, rows))
-            Assert.Equal({"K914 Kas Kecil Uji SALDO AWAL 0 1000", "K914 Kas Kecil Uji Jual Feb 500 1500"},
+            Assert.Equal({"914 Kas Kecil Uji SALDO AWAL 0 1000", "914 Kas Kecil Uji Jual Feb 500 1500"},
                          Lines(rows, "Sub_Jurnal", "Nama_SubJurnal", "Ket_Jurnal", "Debet", "Saldo"))
         End Using
     End Sub
