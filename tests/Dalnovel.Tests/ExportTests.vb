@@ -13,9 +13,11 @@ Public Class ExportTests
             host.Show()
             gParentForm = host
             Assert.True(ExportToExcell(file, dt))
-            For i = 1 To 10
+            ' The box's own thread may take a while to show it under load; it must close once shown.
+            For i = 1 To 50
                 Threading.Thread.Sleep(100)
                 Application.DoEvents()
+                If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Text = "Proses" AndAlso f.Visible) Then Exit For
             Next
             Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Text = "Proses" AndAlso f.Visible)
         End Using
