@@ -40,18 +40,6 @@ Public Class JournalTests
         Sql("delete from Addition_DataKaryawan_Akses where intID_Karyawan = 9912")
     End Sub
 
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     ''' <summary>The journal's lines as "account outlet D|K value sub-journal".</summary>
     Private Shared Function Lines(ByVal no As String) As String()
         Return Sql("select Kd_Acc, Nama_Outlet, Tipe_Jurnal, Nilai_Jurnal, Sub_Jurnal from Jurnal_Detail where Kd_Jurnal = @p0 order by No_Urut", no).

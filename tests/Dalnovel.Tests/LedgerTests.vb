@@ -35,18 +35,6 @@ Public Class LedgerTests
         Sql("delete from Master_Outlet where Kd_Outlet = 'T14'")
     End Sub
 
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     ''' <summary>Posts a journal of two lines (account, D/K, value, sub-journal each) at UJI14.</summary>
     Private Shared Sub Post(ByVal code As String, ByVal ket As String, ByVal tgl As Date, ByVal ParamArray lines() As Object)
         Sql("insert into Jurnal_Header (Kd_Jurnal, Ket_Jurnal, Jurnal_DT) values (@p0, @p1, @p2)", code, ket, tgl)

@@ -35,19 +35,6 @@ Public Class MastersTests
         Sql("delete from Master_Bayar where Kd_bayar = 9901")
     End Sub
 
-    ''' <summary>Runs one statement with @p0, @p1, ... bound to args, and returns its rows.</summary>
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     ''' <summary>Opens the screen from its menu item, as the user does.</summary>
     Private Shared Function Open(Of T As Form)(ByVal menu As frmMainMenu, ByVal item As ToolStripMenuItem) As T
         item.PerformClick()

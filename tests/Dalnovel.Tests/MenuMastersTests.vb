@@ -34,18 +34,6 @@ Public Class MenuMastersTests
         Sql("delete from Master_COA where Kd_Acc like 'T10.%'")
     End Sub
 
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     ''' <summary>The rows of a query as "col0 col1 ..." lines.</summary>
     Private Shared Function Lines(ByVal table As DataTable) As String()
         Return table.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CStr(v)))).ToArray()

@@ -55,18 +55,6 @@ Public Class OutletReportTests
         Sql("delete from Master_Outlet where Kd_Outlet = 'T5R'")
     End Sub
 
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     ''' <summary>Opens the screen from its menu item.</summary>
     Private Function Open(Of T As Form)(ByVal item As ToolStripMenuItem) As T
         Drive(Sub() item.PerformClick())

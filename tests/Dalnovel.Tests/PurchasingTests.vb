@@ -40,25 +40,6 @@ Public Class PurchasingTests
         Sql("delete from Master_COA where Kd_Acc = '111.100.913'")
     End Sub
 
-    ''' <summary>Runs one statement with @p0, @p1, ... bound to args, and returns its rows.</summary>
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
-    Private Shared Function NewMenu() As frmMainMenu
-        Dim menu As New frmMainMenu
-        menu.Show()
-        Return menu
-    End Function
-
     ''' <summary>Picks these codes in the search boxes, as Ui.Pick, and confirms each input box with its defaults.</summary>
     Private Shared Function Answer(ByVal ParamArray codes() As String) As Action(Of Form)
         Dim pick = Ui.Pick(codes)

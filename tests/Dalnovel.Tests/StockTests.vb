@@ -44,19 +44,6 @@ Public Class StockTests
         Sql("delete from Master_Outlet where Kd_Outlet = 'T9A'")
     End Sub
 
-    ''' <summary>Runs one statement with @p0, @p1, ... bound to args, and returns its rows.</summary>
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     Private Shared Sub AddStock(ByVal outlet As String, ByVal item As String, ByVal daysAgo As Integer, ByVal qty3 As Decimal, ByVal jenis As String)
         Sql("insert into Stok_Barang (Kd_Outlet, Tanggal, Kode_Trans, Kd_Barang, Qty_3, Jenis) values (@p0, @p1, @p2, @p3, @p4, @p5)",
             outlet, Date.Now.AddDays(-daysAgo), "UJI-" & daysAgo, item, qty3, jenis)
@@ -71,12 +58,6 @@ Public Class StockTests
     Private Shared Function Journal(ByVal no As String) As String()
         Return Sql("select Tipe_Jurnal, Kd_Acc, Nilai_Jurnal from Jurnal_Detail where Kd_Jurnal = @p0 order by No_Urut", no).
             Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & r(1) & " " & CDec(r(2)).ToString("0.00"))).ToArray()
-    End Function
-
-    Private Shared Function NewMenu() As frmMainMenu
-        Dim menu As New frmMainMenu
-        menu.Show()
-        Return menu
     End Function
 
     Private Const Confirm As String = "Yakin TransferOut akan disimpan...?" & vbCrLf & "Data tidak akan bisa diubah kembali..!"

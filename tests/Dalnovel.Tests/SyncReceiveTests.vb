@@ -40,18 +40,6 @@ Public Class SyncReceiveTests
         Sql("delete from Master_Outlet where Kd_Outlet = 'T5R'")
     End Sub
 
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     ''' <summary>
     ''' Picks tests/data/receive with Cari Folder, then saves it to HO; returns the messages. The working
     ''' copy goes beside the tests (not beside the shared test runner), so runs of other checkouts don't meet it.

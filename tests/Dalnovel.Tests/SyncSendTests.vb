@@ -35,18 +35,6 @@ Public Class SyncSendTests
         Sql("delete from Master_Outlet where Kd_Outlet in ('T5A', 'T5B')")
     End Sub
 
-    Private Shared Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
-        Dim table As New DataTable
-        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
-            For i As Integer = 0 To args.Length - 1
-                cmd.Parameters.AddWithValue("@p" & i, args(i))
-            Next
-            con.Open()
-            table.Load(cmd.ExecuteReader())
-        End Using
-        Return table
-    End Function
-
     Private Shared Sub Adjust(ByVal outlet As String, ByVal qty3 As Decimal, ByVal tipe As String)
         Sql("exec spAdjustment_StokIU @p0, '', @p1, 'TSS01', 'Uji Gula', @p2, 'KG', @p3, 'GR', @p4, 'uji', '888'",
             outlet, Date.Now, qty3 / 1000, qty3, tipe)

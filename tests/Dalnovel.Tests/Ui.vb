@@ -1,3 +1,4 @@
+Imports System.Data.SqlClient
 Imports System.Reflection
 
 ''' <summary>
@@ -64,5 +65,23 @@ Public Module Ui
     Public Function Shown(ByVal viewer As Control, ByRef table As DataTable) As String()
         table = viewer.Controls.OfType(Of TabControl).Single().TabPages(0).Controls.OfType(Of DataGridView).Single().DataSource
         Return viewer.Controls.OfType(Of Label).Single().Text.Split({vbCrLf}, StringSplitOptions.None)
+    End Function
+    ''' <summary>Runs one statement with @p0, @p1, ... bound to args, and returns its rows.</summary>
+    Public Function Sql(ByVal text As String, ByVal ParamArray args() As Object) As DataTable
+        Dim table As New DataTable
+        Using con As New SqlConnection(gObjDbConString), cmd As New SqlCommand(text, con)
+            For i As Integer = 0 To args.Length - 1
+                cmd.Parameters.AddWithValue("@p" & i, args(i))
+            Next
+            con.Open()
+            table.Load(cmd.ExecuteReader())
+        End Using
+        Return table
+    End Function
+
+    Public Function NewMenu() As frmMainMenu
+        Dim menu As New frmMainMenu
+        menu.Show()
+        Return menu
     End Function
 End Module
