@@ -4,9 +4,20 @@ Imports System.Threading
 
 ''' <summary>
 ''' List Inventory: per item of a code range, the stock of one outlet over a period (opening, in,
-''' out, closing; spRptDaftarInventory), shown as rptDaftarInventory.
+''' out, closing; spRptDaftarInventory), shown as rptDaftarInventory. Pemakaian Barang is this
+''' screen with its own procedure and report.
 ''' </summary>
 Public Class frmDaftarInventory
+
+    Protected strProc As String = "spRptDaftarInventory"
+
+    Protected Overridable Function NewReport() As CrystalDecisions.CrystalReports.Engine.ReportClass
+        Return New rptDaftarInventory
+    End Function
+
+    ''' <summary>Parameters of the report beside those every item-range report of this screen has.</summary>
+    Protected Overridable Sub SetMoreParameters(ByVal rpt As CrystalDecisions.CrystalReports.Engine.ReportClass)
+    End Sub
 
     Private Sub frmDaftarInventory_Load(sender As Object, e As EventArgs) Handles Me.Load
         dtFrom.Value = DateAdd("m", -1, Date.Now)
@@ -49,7 +60,7 @@ Public Class frmDaftarInventory
     End Sub
 
     Private Sub btnPrint_Click(sender As Object, e As EventArgs) Handles btnPrint.Click
-        Dim mForm As String = "List Inventory"
+        Dim mForm As String = Me.Text
         Dim strTglAwal As String = dtFrom.Value.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         Dim strTglAkhir As String = dtTo.Value.ToString("yyyy-MM-dd", CultureInfo.InvariantCulture)
         ' An empty last item means every code from the first one up.
@@ -75,7 +86,7 @@ Public Class frmDaftarInventory
             Cursor = Cursors.WaitCursor
 
             Dim dtb As New DataTable
-            Using cmd As New SqlCommand("spRptDaftarInventory", gObjDbConnection)
+            Using cmd As New SqlCommand(strProc, gObjDbConnection)
                 cmd.CommandType = CommandType.StoredProcedure
                 cmd.CommandTimeout = 480
                 With cmd.Parameters
@@ -89,7 +100,7 @@ Public Class frmDaftarInventory
                 adp.Fill(dtb)
             End Using
 
-            Dim rpt As New rptDaftarInventory
+            Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportClass = NewReport()
             With rpt
                 .SetDataSource(dtb)
                 .SetParameterValue("@Outlet", txtIDOut.Text)
@@ -101,6 +112,7 @@ Public Class frmDaftarInventory
                 .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
             End With
+            SetMoreParameters(rpt)
             CRV.ReportSource = rpt
             CRV.Refresh()
             Cursor = Cursors.Default

@@ -421,7 +421,8 @@ Partial Public Class frmMainMenu
 
             Me.Cursor = Cursors.WaitCursor
 
-            If Application.OpenForms.OfType(Of frmDaftarInventory).Any Then
+            ' By name: frmPemakaianBarang is a frmDaftarInventory too.
+            If frmCollection.Item("frmDaftarInventory") IsNot Nothing Then
                 MTabControl1.SelectTab(CType(frmCollection.Item("frmDaftarInventory").Tag, TabPage))
             Else
                 With New frmDaftarInventory
