@@ -2,17 +2,26 @@
 ''' A small "please wait" window for long jobs. ShowMe runs the window's own message loop on the
 ''' thread that calls it (callers start it on a new thread); ProgressText and StopMe are called
 ''' from the UI thread, may come before the window exists, and StopMe may come more than once.
+''' StopMe ends the UI thread's job: every box started for that job is closed and its thread has
+''' ended when StopMe returns, even where StopMe went to the box before, and a box whose thread
+''' comes after that is not shown.
 ''' </summary>
 Public Class ProgressBox
+    ''' <summary>The UI thread's current job; it flows to the threads that the job starts.</summary>
+    Private Shared ReadOnly mAlcJob As New Threading.AsyncLocal(Of Threading.CancellationTokenSource)
+    Private Shared ReadOnly mCtsFirstJob As New Threading.CancellationTokenSource
     Private ReadOnly mObjLock As New Object
     Private mFrmBox As Form
     Private mLblText As Label
+    Private mThrBox As Threading.Thread
     Private mStrText As String = "Please wait..."
     Private mBoolStopped As Boolean
 
     Public Sub ShowMe()
+        Dim job As Threading.CancellationTokenSource = If(mAlcJob.Value, mCtsFirstJob)
         SyncLock mObjLock
-            If mBoolStopped Then Exit Sub
+            If mBoolStopped OrElse job.IsCancellationRequested Then Exit Sub
+            mThrBox = Threading.Thread.CurrentThread
             mFrmBox = New Form With {.FormBorderStyle = FormBorderStyle.FixedToolWindow, .ControlBox = False, .TopMost = True,
                                      .ShowInTaskbar = False, .StartPosition = FormStartPosition.CenterScreen,
                                      .Size = New Size(320, 90), .Text = "Proses"}
@@ -20,6 +29,7 @@ Public Class ProgressBox
             mFrmBox.Controls.Add(mLblText)
             AddHandler mFrmBox.Shown, AddressOf BoxShown
         End SyncLock
+        job.Token.Register(AddressOf CloseBox)
         Application.Run(mFrmBox)
     End Sub
 
@@ -28,10 +38,6 @@ Public Class ProgressBox
             mLblText.Text = mStrText
             If mBoolStopped Then mFrmBox.Close()
         End SyncLock
-        ' The UI thread runs this once it is free again, that is when the job is over, even where
-        ' the job ended before this box was made and its StopMe went to the box before.
-        Dim parent As Form = TryCast(gParentForm, Form)
-        If parent IsNot Nothing AndAlso parent.IsHandleCreated Then parent.BeginInvoke(New Action(Sub() StopMe(Nothing)))
     End Sub
 
     Public Sub ProgressText(ByVal pStrText As String)
@@ -43,15 +49,26 @@ Public Class ProgressBox
         End SyncLock
     End Sub
 
-    ''' <summary>Closes the window (now, or as soon as it shows) and brings the parent form back to the front.</summary>
+    ''' <summary>Ends the job, closes its boxes and brings the parent form back to the front.</summary>
     Public Sub StopMe(ByVal pParent As Object)
+        Dim job As Threading.CancellationTokenSource = If(mAlcJob.Value, mCtsFirstJob)
+        mAlcJob.Value = New Threading.CancellationTokenSource
+        job.Cancel()
+        CloseBox()
+        Dim parent As Form = TryCast(pParent, Form)
+        If parent IsNot Nothing Then parent.Activate()
+    End Sub
+
+    ''' <summary>Closes the window (now, or as soon as it shows) and waits for its thread to end.</summary>
+    Private Sub CloseBox()
+        Dim thrBox As Threading.Thread
         SyncLock mObjLock
             If Not mBoolStopped AndAlso mFrmBox IsNot Nothing AndAlso mFrmBox.IsHandleCreated Then
                 mFrmBox.BeginInvoke(Sub() mFrmBox.Close())
             End If
             mBoolStopped = True
+            thrBox = mThrBox
         End SyncLock
-        Dim parent As Form = TryCast(pParent, Form)
-        If parent IsNot Nothing Then parent.Activate()
+        If thrBox IsNot Nothing AndAlso thrBox IsNot Threading.Thread.CurrentThread Then thrBox.Join()
     End Sub
 End Class

@@ -2,26 +2,30 @@
 Public Class ExportTests
 
     <Fact>
-    Public Sub ExportWritesTheGridRowsAndClosesItsProgressBox()
+    Public Sub ExportsInARowWriteTheGridRowsAndLeaveNoProgressBoxOrItsThread()
         Dim dt As New DataTable
         dt.Columns.Add("Kode")
         dt.Columns.Add("Nama")
         dt.Rows.Add("001", "HO")
         dt.Rows.Add("002", "Outlet A")
         Dim file As String = IO.Path.GetTempFileName()
+        Dim threads As Integer = Process.GetCurrentProcess().Threads.Count
         Using host As New Form
             host.Show()
             gParentForm = host
-            Assert.True(ExportToExcell(file, dt))
-            ' The box's own thread may take a while to show it under load; it must close once shown.
-            For i = 1 To 50
-                Threading.Thread.Sleep(100)
-                Application.DoEvents()
-                If Not Application.OpenForms.Cast(Of Form).Any(Function(f) f.Text = "Proses" AndAlso f.Visible) Then Exit For
+            ' A box that shows closes with the export that started it; one whose thread comes late is not shown.
+            For i = 1 To 5
+                Assert.True(ExportToExcell(file, dt))
+                Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Text = "Proses")
             Next
-            Assert.DoesNotContain(Application.OpenForms.Cast(Of Form), Function(f) f.Text = "Proses" AndAlso f.Visible)
         End Using
         gParentForm = Nothing
+        ' A box thread that came late ends without a window; nothing here pumps the UI thread.
+        For i = 1 To 20
+            If Process.GetCurrentProcess().Threads.Count <= threads Then Exit For
+            Threading.Thread.Sleep(100)
+        Next
+        Assert.InRange(Process.GetCurrentProcess().Threads.Count, 0, threads)
         Assert.Equal({"Kode" & vbTab & "Nama", "001" & vbTab & "HO", "002" & vbTab & "Outlet A"}, IO.File.ReadAllLines(file))
     End Sub
 End Class

@@ -12,10 +12,6 @@ Public Class JournalTests
     Implements IDisposable
 
     Public Sub New()
-        ' A progress box left open by an earlier export (its menu gone) would hold up the screens.
-        For Each box In Application.OpenForms.Cast(Of Form).Where(Function(x) x.Text = "Proses").ToArray()
-            box.BeginInvoke(New Action(AddressOf box.Close))
-        Next
         LoadModulStart()
         gStrLoginName = "Administrator"
         Dispose()
@@ -52,7 +48,7 @@ Public Class JournalTests
         GetType(DataGridView).GetMethod("OnCellClick", BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(grid, {New DataGridViewCellEventArgs(grid.CurrentCell.ColumnIndex, row)})
     End Sub
 
-    ''' <summary>Answers the search boxes with these codes, and a save dialog with the file (other modal forms, e.g. a progress box, are left alone).</summary>
+    ''' <summary>Answers the search boxes with these codes, and a save dialog with the file (other modal forms are left alone).</summary>
     Private Shared Function Answer(ByVal dialog As Func(Of SaveFileDialog), ByVal file As String, ByVal ParamArray codes() As String) As Action(Of Form)
         Dim pick = Ui.Pick(codes)
         Return Sub(f)
@@ -64,14 +60,6 @@ Public Class JournalTests
                    End If
                End Sub
     End Function
-
-    ''' <summary>Lets the UI thread close an export's progress box before the menu goes.</summary>
-    Private Shared Sub Settle()
-        For i = 1 To 10
-            Threading.Thread.Sleep(100)
-            Application.DoEvents()
-        Next
-    End Sub
 
     Private Shared Function Viewer(ByVal menu As frmMainMenu, ByVal title As String, ByRef rows As DataTable) As String()
         Return Shown(menu.MdiChildren.OfType(Of frmPrint).Last(Function(p) p.Label1.Text = title).CrystalReportViewer1, rows)
@@ -241,7 +229,6 @@ Public Class JournalTests
                                  f.btnPrintBukti.PerformClick()
                                  f.btnExport.PerformClick()
                              End Sub, Answer(Function() f.SaveFileDialog1, file, "612.900.901", "111.400.000", "9912"))
-            Settle()
             Assert.Equal({"Keterangan Jurnal tidak boleh kosong!", Confirm, Saved, "Export To Excel selesai"}, msgs)
 
             Dim no As String = f.txtNoJurnal.Text
@@ -275,7 +262,6 @@ Public Class JournalTests
                                  ClickRow(f.DGVGrid, 1)
                                  f.btnDownload.PerformClick()
                              End Sub, Answer(Function() f.SaveFileDialog1, file))
-            Settle()
             Assert.Equal(2, msgs.Count)
             Assert.Equal("Export To Excel selesai", msgs(1))
 
