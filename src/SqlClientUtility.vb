@@ -34,9 +34,10 @@ Public Class SqlClientUtility
 #Region " *** ExecuteNonQuery *** "
 
     Public Shared Sub ExecuteNonQuery(ByVal commandText As String)
-        Dim connection As SqlConnection = GetConnection()
-
-        ExecuteNonQuery(connection, commandText)
+        Using connection As SqlConnection = GetConnection()
+            connection.Open()
+            ExecuteNonQuery(connection, commandText)
+        End Using
     End Sub
 
     Public Shared Sub ExecuteNonQuery(ByVal connection As SqlConnection, ByVal commandText As String)
@@ -53,9 +54,10 @@ Public Class SqlClientUtility
     End Sub
 
     Public Shared Sub ExecuteNonQuery(ByVal commandText As String, ByVal parameters() As SqlParameter)
-        Dim connection As SqlConnection = GetConnection()
-
-        ExecuteNonQuery(connection, commandText, parameters)
+        Using connection As SqlConnection = GetConnection()
+            connection.Open()
+            ExecuteNonQuery(connection, commandText, parameters)
+        End Using
     End Sub
 
     Public Shared Sub ExecuteNonQuery(ByVal connection As SqlConnection, ByVal commandText As String, ByVal parameters() As SqlParameter)
@@ -79,8 +81,14 @@ Public Class SqlClientUtility
 
     Public Shared Function ExecuteReader(ByVal commandText As String) As SqlDataReader
         Dim connection As SqlConnection = GetConnection()
-
-        Return ExecuteReader(connection, commandText)
+        Try
+            connection.Open()
+            ' The reader owns this connection and closes it when the reader is closed.
+            Return CreateCommand(connection, commandText).ExecuteReader(CommandBehavior.CloseConnection)
+        Catch
+            connection.Dispose()
+            Throw
+        End Try
     End Function
 
     Public Shared Function ExecuteReader(ByVal connection As SqlConnection, ByVal commandText As String) As SqlDataReader
@@ -102,8 +110,14 @@ Public Class SqlClientUtility
 
     Public Shared Function ExecuteReader(ByVal commandText As String, ByVal parameters() As SqlParameter) As SqlDataReader
         Dim connection As SqlConnection = GetConnection()
-
-        Return ExecuteReader(connection, commandText, parameters)
+        Try
+            connection.Open()
+            ' The reader owns this connection and closes it when the reader is closed.
+            Return CreateCommand(connection, commandText, parameters).ExecuteReader(CommandBehavior.CloseConnection)
+        Catch
+            connection.Dispose()
+            Throw
+        End Try
     End Function
 
     Public Shared Function ExecuteReader(ByVal connection As SqlConnection, ByVal commandText As String, ByVal parameters() As SqlParameter) As SqlDataReader
@@ -124,9 +138,10 @@ Public Class SqlClientUtility
 #Region " *** ExecuteScalar *** "
 
     Public Shared Function ExecuteScalar(ByVal commandText As String) As Object
-        Dim connection As SqlConnection = GetConnection()
-
-        Return ExecuteScalar(connection, commandText)
+        Using connection As SqlConnection = GetConnection()
+            connection.Open()
+            Return ExecuteScalar(connection, commandText)
+        End Using
     End Function
 
     Public Shared Function ExecuteScalar(ByVal connection As SqlConnection, ByVal commandText As String) As Object
@@ -143,9 +158,10 @@ Public Class SqlClientUtility
     End Function
 
     Public Shared Function ExecuteScalar(ByVal commandText As String, ByVal parameters() As SqlParameter) As Object
-        Dim connection As SqlConnection = GetConnection()
-
-        Return ExecuteScalar(connection, commandText, parameters)
+        Using connection As SqlConnection = GetConnection()
+            connection.Open()
+            Return ExecuteScalar(connection, commandText, parameters)
+        End Using
     End Function
 
     Public Shared Function ExecuteScalar(ByVal connection As SqlConnection, ByVal commandText As String, ByVal parameters() As SqlParameter) As Object
