@@ -229,8 +229,8 @@ Public Class frmDaftarNamaKasFinance
     End Function
 
     Private Sub txtSearch_KeyUp(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyUp
-        ' With one character or none, the filter matches every name and ignores the Outstanding
-        ' box.
+        ' With one character or none, the filter matches every name and still follows the
+        ' Outstanding box.
         If txtSearch.TextLength > 1 Then
             If chkOutstanding.Checked Then
                 CType(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = String.Format("Selisih <> 0 and Nama like '%{0}%'", EscapeLikeValue(txtSearch.Text))
@@ -242,7 +242,7 @@ Public Class frmDaftarNamaKasFinance
 
 
         Else
-            CType(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = String.Format("Nama like '%%'")
+            CType(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = If(chkOutstanding.Checked, "Selisih <> 0", "Nama like '%%'")
         End If
 
     End Sub
@@ -255,7 +255,7 @@ Public Class frmDaftarNamaKasFinance
                 CType(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = String.Format("Selisih <> 0")
             End If
         Else
-            CType(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = String.Format("Nama like '%%'")
+            CType(DGVGrid.DataSource, DataTable).DefaultView.RowFilter = If(txtSearch.TextLength > 1, String.Format("Nama like '%{0}%'", EscapeLikeValue(txtSearch.Text)), "Nama like '%%'")
         End If
     End Sub
 
