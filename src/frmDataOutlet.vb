@@ -55,6 +55,7 @@ Public Class frmDataOutlet
                 txtNamaOut.Text = FRM.strValue2
                 txtKetOut.Text = FRM.strValue3
             End If
+            FRM.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
@@ -128,6 +129,7 @@ Public Class frmDataOutlet
 
             Dim Adp As New SqlDataAdapter(Cmd)
             Adp.Fill(Dt)
+            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
 
             If vReport = "Penerimaan" Then
                 Dim ObjRpt As New rptDOTerima
@@ -181,6 +183,10 @@ Public Class frmDataOutlet
                 CRV.ReportSource = ObjRpt
                 CRV.Refresh()
             Else
+            End If
+            If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRV.ReportSource Then
+                OldRpt.Close()
+                OldRpt.Dispose()
             End If
 
             Cursor = Cursors.Default
