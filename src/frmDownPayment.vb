@@ -42,6 +42,7 @@ Public Class frmDownPayment
                 btnNew.Visible = False
                 btnEdit.Visible = False
                 btnSave.Visible = False
+                btnDelete.Visible = False
             Case "NEW"
                 btnNew.Visible = True
                 btnEdit.Visible = False
@@ -156,7 +157,7 @@ Public Class frmDownPayment
                " Or " & DGVGrid.Columns("Supplier").HeaderText & " Like '%{0}%' " & vbNewLine &
                " Or " & DGVGrid.Columns("Nama_Outlet").HeaderText & " Like '%{0}%' " & vbNewLine &
                " Or " & DGVGrid.Columns("No.PO").HeaderText & " Like '%{0}%' ",
-               txtSearch.Text)
+               txtSearch.Text.Replace("'", "''"))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strSQLWhere, "No.Invoice")
             End If
 
@@ -322,7 +323,7 @@ Public Class frmDownPayment
                 ' index.
                 Dim dt As DataTable = CType(DGVGrid.DataSource, DataTable)
                 Dim totRows As Integer = dt.Rows.Count - 1
-                Dim rowIndexArr As New Hashtable(totRows)
+                Dim rowIndexArr As New Hashtable(totRows + 1)
                 For i = 0 To totRows
                     If Not rowIndexArr.ContainsKey(dt.Rows(i).Item("No.Invoice")) Then
                         rowIndexArr.Add(dt.Rows(i).Item("No.Invoice"), i)
@@ -333,11 +334,13 @@ Public Class frmDownPayment
                     rowIndex = rowIndexArr.Item(strXNumGrid)
                 End If
 
-                DGVGrid.CurrentCell = DGVGrid.Rows(rowIndex).Cells(0)
-                DGVGrid.Rows(rowIndex).Selected = True
+                If DGVGrid.Rows.Count > 0 Then
+                    DGVGrid.CurrentCell = DGVGrid.Rows(rowIndex).Cells(0)
+                    DGVGrid.Rows(rowIndex).Selected = True
 
-                ' Refills the panel from the reselected row and switches the form to show mode.
-                ClickGridHeader()
+                    ' Refills the panel from the reselected row and switches the form to show mode.
+                    ClickGridHeader()
+                End If
             End If
         Catch ex1 As SqlException
             MessageBox.Show(ex1.Message, "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
