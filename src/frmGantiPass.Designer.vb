@@ -53,6 +53,7 @@ Partial Class frmGantiPass
         Me.txtOld.Name = "txtOld"
         Me.txtOld.Size = New System.Drawing.Size(119, 20)
         Me.txtOld.TabIndex = 1
+        Me.txtOld.UseSystemPasswordChar = True
         '
         'Label5
         '
@@ -70,6 +71,7 @@ Partial Class frmGantiPass
         Me.txtNewRetype.Name = "txtNewRetype"
         Me.txtNewRetype.Size = New System.Drawing.Size(119, 20)
         Me.txtNewRetype.TabIndex = 3
+        Me.txtNewRetype.UseSystemPasswordChar = True
         '
         'Label2
         '
@@ -87,6 +89,7 @@ Partial Class frmGantiPass
         Me.txtNew.Name = "txtNew"
         Me.txtNew.Size = New System.Drawing.Size(119, 20)
         Me.txtNew.TabIndex = 2
+        Me.txtNew.UseSystemPasswordChar = True
         '
         'Label1
         '
