@@ -25,9 +25,14 @@ Public Class frmGantiPass
             Exit Sub
         Else
             Dim voldPass As String = AES_Encrypt(txtOld.Text, My.Settings.KeyLogin)
-            ' Encrypted before the check and saved as is; the procedure takes at most 50
-            ' characters.
+            ' Encrypted before the check; the procedure takes at most 50 characters, so a longer
+            ' result (a new password of 32 characters or more) is refused.
             Dim vnewPass As String = AES_Encrypt(txtNew.Text, My.Settings.KeyLogin)
+            If vnewPass.Length > 50 Then
+                MessageBox.Show("Password Baru Terlalu Panjang!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
+                txtNew.Focus()
+                Exit Sub
+            End If
             Dim vcekoldPass As String = "select distinct a.ID_Karyawan from Data_Karyawan a with(nolock)
 inner join Addition_PassKaryawan b with(nolock) on a.ID_Karyawan=b.ID_Karyawan
 where a.ID_Karyawan = @param1 and b.PasswordEncrypt = @param2"
@@ -60,6 +65,7 @@ where a.ID_Karyawan = @param1 and b.PasswordEncrypt = @param2"
 
     Private Sub SaveData(ByVal strPasswordNew As String)
         Try
+            gObjDbTransaction = Nothing
             '----- Open Connection ---
             Call ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
 
@@ -87,10 +93,10 @@ where a.ID_Karyawan = @param1 and b.PasswordEncrypt = @param2"
         Catch ex As SqlException
             ' Undo the change on any failure and rethrow, so the caller shows the error and keeps
             ' the dialog open.
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             '----- Close Connection -----
