@@ -112,7 +112,7 @@ Public Class frmKaryawan
             DGVListUser.DataSource = GetListUser()
 
             If txtSearch.TextLength > 0 Then
-                strHeader = String.Format(DGVListUser.Columns("Nama").HeaderText + " Like '%{0}%' ", txtSearch.Text)
+                strHeader = String.Format(DGVListUser.Columns("Nama").HeaderText + " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
 
                 DGVListUser.DataSource = GetGridFilter(DGVListUser, strHeader, "Kode")
             End If
@@ -338,10 +338,10 @@ Public Class frmKaryawan
             End If
 
         Catch ex As SqlClient.SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             gObjDbConnection.Close()
