@@ -91,12 +91,12 @@ Partial Public Class frmMainMenu
 
     Private Sub MTabControl1_SelectedIndexChanged(sender As Object, e As EventArgs) Handles MTabControl1.SelectedIndexChanged
         Try
-            If MTabControl1.SelectedTab IsNot Nothing And MTabControl1.SelectedTab.Tag IsNot Nothing Then
+            If MTabControl1.SelectedTab IsNot Nothing AndAlso MTabControl1.SelectedTab.Tag IsNot Nothing Then
                 ' The tab's Tag holds its form, so choosing a tab brings that child to the front.
                 TryCast(MTabControl1.SelectedTab.Tag, Form).[Select]()
             End If
         Catch ex As Exception
-
+            System.Diagnostics.Debug.WriteLine(ex.ToString())
         End Try
     End Sub
 
