@@ -451,7 +451,12 @@ Public Class frmMapCOADept
             End If
 
 
-            DGVGridChild.CurrentCell = DGVGridChild.Rows(DGVGridChild.Rows.Count - 1).Cells(5)
+            For Each dgvRow As DataGridViewRow In DGVGridChild.Rows
+                If "" & dgvRow.Cells(2).Value = strKdDetail Then
+                    DGVGridChild.CurrentCell = dgvRow.Cells(5)
+                    Exit For
+                End If
+            Next
             ' Yellow marks lines changed since the last load. They are saved only through Save.
             DGVGridChild.CurrentRow.DefaultCellStyle.BackColor = Color.Yellow
             bolChangeDetail = True
@@ -631,10 +636,14 @@ Public Class frmMapCOADept
             bolChangeDetail = False
 
         Catch Ex As SqlClient.SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then
+                gObjDbTransaction.Rollback()
+            End If
             Throw Ex
         Catch Ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then
+                gObjDbTransaction.Rollback()
+            End If
             Throw Ex
         Finally
             ' The shared connection is closed after every save, whether it committed or rolled
