@@ -198,6 +198,8 @@ Public Class frmMapCOAProses
     ''' </summary>
     Private Sub ClickGridHeader()
 
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
+
         Try
             Cursor = Cursors.WaitCursor
 
@@ -310,6 +312,8 @@ Public Class frmMapCOAProses
         Try
             strAplikasi = "frmMapCOAProses"
 
+            gObjDbTransaction = Nothing
+
             ' BeginTransaction below needs gObjDbConnection to be open once this returns.
             Call ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
 
@@ -348,11 +352,11 @@ Public Class frmMapCOAProses
             bolChangeDetail = False
 
         Catch ex As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
 
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
 
         Finally
