@@ -157,7 +157,7 @@ Public Class frmMasterCOA
                 strFilter = String.Format(DGVCOA.Columns("KodeAccount").HeaderText + " Like '%{0}%' " + vbCrLf +
                            " Or " + DGVCOA.Columns("NamaAccount").HeaderText + " Like '%{0}%' " + vbCrLf +
                            " Or " + DGVCOA.Columns("NamaHeader").HeaderText + " Like '%{0}%' " + vbCrLf +
-                           " Or " + DGVCOA.Columns("KodeHeader").HeaderText + " Like '%{0}%' ", txtSearch.Text)
+                           " Or " + DGVCOA.Columns("KodeHeader").HeaderText + " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
                 ' The full list is always read first, then narrowed in memory.
                 DGVCOA.DataSource = GetGridFilter(DGVCOA, strFilter, "KodeAccount")
             End If
@@ -327,25 +327,26 @@ Public Class frmMasterCOA
 
                 KosongkanData()
 
-                ' Find the saved code's position in the reloaded table so the grid reselects it.
+                ' Find the saved code's position in the reloaded grid so the grid reselects it.
                 ' Duplicate KodeAccount values would make hash.Add throw. If the code is not
                 ' found, the row index captured before the save is reused.
-                Dim dt As DataTable = DGVCOA.DataSource
-                Dim lastIndex As Integer = dt.Rows.Count - 1
+                Dim lastIndex As Integer = DGVCOA.Rows.Count - 1
                 ' this is the cache
-                Dim hash As New Hashtable(lastIndex)
+                Dim hash As New Hashtable(lastIndex + 1)
                 ' create cache (in loop)
                 For i As Integer = 0 To lastIndex
-                    hash.Add(dt.Rows(i)("KodeAccount"), i)
+                    hash.Add(DGVCOA.Rows(i).Cells("KodeAccount").Value, i)
                 Next
                 ' lookup
                 If hash.ContainsKey(strKodeAcc) Then
                     intCurrentRowIndex = CInt(hash(strKodeAcc))
                 End If
 
-                DGVCOA.CurrentCell = DGVCOA.Rows(intCurrentRowIndex).Cells(0)
-                DGVCOA.Rows(intCurrentRowIndex).Selected = True
-                ClickGridHeader()
+                If intCurrentRowIndex < DGVCOA.Rows.Count Then
+                    DGVCOA.CurrentCell = DGVCOA.Rows(intCurrentRowIndex).Cells(0)
+                    DGVCOA.Rows(intCurrentRowIndex).Selected = True
+                    ClickGridHeader()
+                End If
 
             End If
         Catch ex As SqlException
