@@ -197,7 +197,7 @@ Public Class frmMasterMenuItem
                 ' the filter. The search text is always upper case because of txtSearch_KeyPress.
                 strSQL = String.Format(DGVGrid.Columns("Kd_Menu").HeaderText & " Like '%{0}%' " & vbCrLf &
                                        " Or " & DGVGrid.Columns("Nama_Menu").HeaderText & " Like '%{0}%' " & vbCrLf &
-                                       " Or " & DGVGrid.Columns("Kategori").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                       " Or " & DGVGrid.Columns("Kategori").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strSQL, "Kd_Menu")
             End If
 
@@ -393,9 +393,9 @@ Public Class frmMasterMenuItem
             txtMenuNo.Text = DGVItem.Item(1, RowNo).Value
             txtKdMenuItem.Text = DGVItem.Item(2, RowNo).Value
 
-            cboMenuItem.SelectedValue = DGVItem.Item(2, RowNo).Value
-
             MunculkanDataItem()
+
+            cboMenuItem.SelectedValue = DGVItem.Item(2, RowNo).Value
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Pesan Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
@@ -482,11 +482,11 @@ Public Class frmMasterMenuItem
         End If
 
         Try
-            ' Opens gObjDbConnection for SaveData, which closes it in its Finally.
-            ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
-
             If MessageBox.Show("Yakin Item Menu akan disimpan...?", "Konfirmasi", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = DialogResult.Yes Then
                 Cursor = Cursors.WaitCursor
+
+                ' Opens gObjDbConnection for SaveData, which closes it in its Finally.
+                ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
 
                 SaveData()
 
@@ -511,14 +511,15 @@ Public Class frmMasterMenuItem
 
             ' Sorting before joining makes the saved order follow Menu_No rather than grid order.
             DGVItem.Sort(DGVItem.Columns("Menu_No"), System.ComponentModel.ListSortDirection.Ascending)
+            Dim sortedRows As List(Of DataGridViewRow) = DGVItem.Rows.Cast(Of DataGridViewRow)().OrderBy(Function(r) Convert.ToString(r.Cells("Menu_No").Value).Length).ThenBy(Function(r) Convert.ToString(r.Cells("Menu_No").Value)).ToList()
 
             ' Joins the item codes with "*", e.g. X, Y, Z becomes "X*Y*Z". It is sent as
             ' VarChar(500).
             For i = 0 To DGVItem.Rows.Count - 1
                 If i = 0 Then
-                    strItemMenu = DGVItem.Rows(i).Cells(2).Value.ToString
+                    strItemMenu = sortedRows(i).Cells(2).Value.ToString
                 Else
-                    strItemMenu = strItemMenu & "*" & DGVItem.Rows(i).Cells(2).Value.ToString
+                    strItemMenu = strItemMenu & "*" & sortedRows(i).Cells(2).Value.ToString
                 End If
             Next
 
