@@ -10,7 +10,7 @@ Public Class frmMasterProduksi
     Dim strTypeEksekusi As String
     ''' <summary>
     ''' True after a Bahan row is clicked while the detail is editable. The next Save then replaces
-    ''' that row instead of appending one, and the duplicate check is skipped.
+    ''' that row instead of appending one, and the duplicate check ignores that row.
     ''' </summary>
     Dim bitEditBahan As Boolean
     ''' <summary>
@@ -155,7 +155,7 @@ Public Class frmMasterProduksi
             ' names.
             If txtSearch.TextLength > 0 Then
                 strWhere = String.Format(DGVGrid.Columns("ProduksiID").HeaderText & " Like '%{0}%' " & vbCr & vbLf _
-                  & " Or " & DGVGrid.Columns("Nama_Produksi").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                  & " Or " & DGVGrid.Columns("Nama_Produksi").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strWhere, "ProduksiID")
             End If
             SetupGrid(DGVGrid, "H")
@@ -397,6 +397,7 @@ Public Class frmMasterProduksi
         Dim strTypeEksekusi As String = ""
         Dim strCustomerID As String = 0
 
+        gObjDbTransaction = Nothing
         Try
             If txtKode.Text = "" Then
                 strCustomerID = GetNewID()
@@ -479,11 +480,11 @@ Public Class frmMasterProduksi
             ' Commits only after the header and all detail rows have executed.
             gObjDbTransaction.Commit()
         Catch exSQL As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             ' Rethrown after the rollback so the caller reports the error.
             Throw exSQL
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             ' Runs after commit or rollback alike, so the shared connection never stays open.
@@ -596,7 +597,7 @@ Public Class frmMasterProduksi
         Try
             Dim intCount As Integer
             For intCount = 0 To DGVGridBahan.Rows.Count - 1
-                If txtKdBrgBahan.Text = DGVGridBahan.Item(2, intCount).Value Then
+                If txtKdBrgBahan.Text = DGVGridBahan.Item(2, intCount).Value AndAlso Not (bitEditBahan AndAlso intCount = DGVGridBahan.CurrentRow.Index) Then
                     Return True
                 End If
             Next
@@ -652,9 +653,9 @@ Public Class frmMasterProduksi
                 Exit Sub
             End If
 
-            ' Duplicates are refused only for new lines. In replace mode the same code may be
-            ' saved again with a new quantity.
-            If CekBarangBahan() = True And bitEditBahan = False Then
+            ' Duplicates are refused. In replace mode the same code may be saved again on the
+            ' replaced row with a new quantity.
+            If CekBarangBahan() = True Then
                 MessageBox.Show("Item ini sudah ada pada list!", "Failed Add Item", MessageBoxButtons.OK, MessageBoxIcon.Error)
                 Exit Sub
             End If
