@@ -374,7 +374,7 @@ Public Class frmPO
                 strsql = String.Format(DGVGrid.Columns("No_PO").HeaderText & " Like '%{0}%' " & vbCrLf & _
                                        " Or " & DGVGrid.Columns("Kd_Sup").HeaderText & " Like '%{0}%' " & vbCrLf & _
                                        " Or " & DGVGrid.Columns("Supplier").HeaderText & " Like '%{0}%' " & vbCrLf & _
-                                       " Or " & DGVGrid.Columns("Outlet").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                       " Or " & DGVGrid.Columns("Outlet").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strsql, "No_PO")
             End If
 
@@ -798,18 +798,20 @@ Public Class frmPO
                         Dim rowCount As Integer = dt_Table.Rows.Count - 1
                         If rowCount = -1 Then rowCount = 0
                         Dim hash As New Hashtable(rowCount)
-                        For intRow As Integer = 0 To rowCount
+                        For intRow As Integer = 0 To dt_Table.Rows.Count - 1
                             hash.Add(dt_Table.Rows(intRow)("No_PO"), intRow)
                         Next
 
                         If hash.ContainsKey(strKodeApplyNew) Then
                             intIndexSelect = hash(strKodeApplyNew)
                         End If
-                        DGVGrid.CurrentCell = DGVGrid.Rows(intIndexSelect).Cells(0)
-                        DGVGrid.Rows(intIndexSelect).Selected = True
-                        ' Redisplays the selected PO with its status and the matching Cancel and
-                        ' Finish buttons.
-                        Call ClickGridHeader()
+                        If DGVGrid.Rows.Count > 0 Then
+                            DGVGrid.CurrentCell = DGVGrid.Rows(intIndexSelect).Cells(0)
+                            DGVGrid.Rows(intIndexSelect).Selected = True
+                            ' Redisplays the selected PO with its status and the matching Cancel and
+                            ' Finish buttons.
+                            Call ClickGridHeader()
+                        End If
                         ' ============ REGION KHUSUS FINDING POSITION DGVGRID
                     End If
                 Catch ex As SqlException
@@ -876,10 +878,10 @@ Public Class frmPO
             gObjDbTransaction.Commit()
 
         Catch ex As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             ' The shared connection is closed on success and on failure alike.
@@ -1361,8 +1363,10 @@ Public Class frmPO
                         .CrystalReportViewer1.Refresh()
                         .Show()
                     End With
-                    rptHeader.Close()
-                    rptHeader.Dispose()
+                    AddHandler MyReport.FormClosed, Sub(s As Object, a As FormClosedEventArgs)
+                                                        rptHeader.Close()
+                                                        rptHeader.Dispose()
+                                                    End Sub
                 Else
                     With sqlCmdHeader
                         .Connection = gObjDbConnection
@@ -1429,8 +1433,10 @@ Public Class frmPO
                         .CrystalReportViewer1.Refresh()
                         .Show()
                     End With
-                    rptHeader.Close()
-                    rptHeader.Dispose()
+                    AddHandler MyReport.FormClosed, Sub(s As Object, a As FormClosedEventArgs)
+                                                        rptHeader.Close()
+                                                        rptHeader.Dispose()
+                                                    End Sub
                 End If
             End If
         Catch ex As Exception
