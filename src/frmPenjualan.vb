@@ -1,5 +1,6 @@
 Imports System.Data.SqlClient
 Imports System.Threading
+Imports CrystalDecisions.CrystalReports.Engine
 
 Public Class frmPenjualan
     Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -44,6 +45,7 @@ Public Class frmPenjualan
                     txtNamaOut.Text = frmX.strValue2
                     txtKetOut.Text = frmX.strValue3
                 End If
+                frmX.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -216,7 +218,7 @@ Public Class frmPenjualan
                         .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         .SetParameterValue("@OutletName", varOutName)
                     End With
-                    CRV.ReportSource = rptTrx
+                    GantiReport(rptTrx)
                     CRV.Refresh()
 
 
@@ -247,7 +249,7 @@ Public Class frmPenjualan
                         .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         .SetParameterValue("@OutletName", varOutName)
                     End With
-                    CRV.ReportSource = rptMenu
+                    GantiReport(rptMenu)
                     CRV.Refresh()
 
                 Case "Monthly"
@@ -277,7 +279,7 @@ Public Class frmPenjualan
                         .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         .SetParameterValue("@OutletName", varOutName)
                     End With
-                    CRV.ReportSource = rptMenu
+                    GantiReport(rptMenu)
                     CRV.Refresh()
 
                 Case Else
@@ -307,6 +309,15 @@ Public Class frmPenjualan
         txtIDOut.Text = ""
         txtNamaOut.Text = ""
         txtKetOut.Text = ""
+    End Sub
+
+    Private Sub GantiReport(ByVal rptBaru As ReportDocument)
+        Dim rptLama As ReportDocument = TryCast(CRV.ReportSource, ReportDocument)
+        CRV.ReportSource = rptBaru
+        If rptLama IsNot Nothing AndAlso rptLama IsNot rptBaru Then
+            rptLama.Close()
+            rptLama.Dispose()
+        End If
     End Sub
 
 End Class
