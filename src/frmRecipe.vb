@@ -217,7 +217,7 @@ Public Class frmRecipe
             DGVGrid.DataSource = GetListGrid()
             If txtSearch.TextLength > 0 Then
                 strCriteria = String.Format(DGVGrid.Columns("Kode").HeaderText & " Like '%{0}%' " & vbCrLf & _
-                                            " Or " & DGVGrid.Columns("Nama_Menu").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                            " Or " & DGVGrid.Columns("Nama_Menu").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
 
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strCriteria, "Kode")
             End If
@@ -544,6 +544,8 @@ Public Class frmRecipe
                 ' The price comes from column 8 of the current recipe row. Rows added on this
                 ' screen carry "0" there.
                 txtHarga.Text = DGVGridChild(8, p).Value.ToString
+            Else
+                txtHarga.Text = "0"
             End If
 
         Catch exc As Exception
@@ -642,6 +644,7 @@ Public Class frmRecipe
 
     Private Sub cboNamaBarang_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboNamaBarang.SelectedIndexChanged
         Dim cbIndex As Integer = cboNamaBarang.SelectedIndex
+        If cbIndex < 0 Then Exit Sub
 
         ' Rows of ComboBarangDS.Tables(0) line up with the combo items because that table is the
         ' combo's data source. Index 0 is the NULL row and gives an empty code, which
@@ -740,9 +743,12 @@ Public Class frmRecipe
             Dim strSQL As String
 
 
-            ' Only Yes continues, and it exports the detail rows of the menu in txtKode.
-            If MessageBox.Show("Download Data " & vbCrLf & "YES  --> Recipe yang tampil..." & vbCrLf & "NO  --> Semua Recipe..." & vbCrLf & "Silahkan dipilih!", "Konfirmasi", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question) <> System.Windows.Forms.DialogResult.Yes Then
+            ' Yes exports the detail rows of the menu in txtKode, No exports every recipe.
+            Dim dlgPilih As System.Windows.Forms.DialogResult = MessageBox.Show("Download Data " & vbCrLf & "YES  --> Recipe yang tampil..." & vbCrLf & "NO  --> Semua Recipe..." & vbCrLf & "Silahkan dipilih!", "Konfirmasi", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+            If dlgPilih = System.Windows.Forms.DialogResult.Cancel Then
                 Exit Try
+            ElseIf dlgPilih = System.Windows.Forms.DialogResult.No Then
+                strSQL = "select * from vwMenuRecipe_Detail "
             Else
                 strSQL = "select * from vwMenuRecipe_Detail where kd_menu='" & txtKode.Text.Replace("'", "''") & "' "
             End If
@@ -802,10 +808,10 @@ Public Class frmRecipe
 
 
             If frmSearchBox.bolPick Then
-                txtKdBarang.Text = frmSearchBox.strValue1
                 ' Setting the text can raise SelectedIndexChanged, which reloads the code and unit
-                ' from the combo table, so the unit is set again after it.
+                ' from the combo table, so the code and unit are set after it.
                 cboNamaBarang.Text = frmSearchBox.strValue2
+                txtKdBarang.Text = frmSearchBox.strValue1
                 txtSatuan.Text = frmSearchBox.strValue3
             End If
 
