@@ -58,6 +58,7 @@ Public Class frmRugiLaba
                     Me.txtNamaOut.Text = frx.strValue2
                     Me.txtKetOut.Text = frx.strValue3
                 End If
+                frx.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
