@@ -208,6 +208,7 @@ Public Class frmSendData
         Catch ex As Exception
             LB.Items.Insert(0, " ---> File Failed Created ")
             MessageBox.Show(ex.ToString(), "Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Sub
 
@@ -265,6 +266,7 @@ Public Class frmSendData
         Catch ex As Exception
             LB.Items.Insert(0, " ---> File Failed Created ")
             MessageBox.Show(ex.ToString(), "Error ", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Throw
         End Try
     End Sub
 
