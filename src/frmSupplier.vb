@@ -31,6 +31,7 @@ Public Class frmSupplier
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
             Case "FULL"
                 btnNew.Visible = True
                 btnEdit.Visible = True
@@ -153,6 +154,8 @@ Public Class frmSupplier
         Return foo
     End Function
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
 
         ' The term of payment is not checked here; the day count conversion in SaveData covers it.
         If txtKode.Text = "" Or txtNama.Text = "" Or txtAlamat.Text = "" Or txtTelpFax.Text = "" Or txtCP.Text = "" Or txtSaldo.Text = "" Then
@@ -395,7 +398,7 @@ Public Class frmSupplier
             If Application.OpenForms().OfType(Of SearchBox).Any Then
             Else
 
-                Dim objForm As New SearchBox()
+                Using objForm As New SearchBox()
                 With objForm
                     .Text = "Search TOP"
                     .ShowIcon = True
@@ -410,6 +413,7 @@ Public Class frmSupplier
                     txtTOP.Text = objForm.strValue2
                     txtHari.Text = objForm.intValue3
                 End If
+                End Using
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
