@@ -306,7 +306,7 @@ Public Class frmTipePembayaranPOS
 
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
         ' Drops any selected record back to insert mode before the grid reloads.
-        Call btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
     End Sub
 
