@@ -306,7 +306,7 @@ Public Class frmTransAP
                                           vbCrLf & " Or " & DGVGrid.Columns.Item("Kd_Sup").HeaderText & " Like '%{0}%' " &
                                           vbCrLf & " Or " & DGVGrid.Columns.Item("Supplier").HeaderText & " Like '%{0}%' " &
                                           vbCrLf & " Or " & DGVGrid.Columns.Item("Account").HeaderText & " Like '%{0}%' " &
-                                          vbCrLf & " Or " & DGVGrid.Columns.Item("Kode_Bayar").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                          vbCrLf & " Or " & DGVGrid.Columns.Item("Kode_Bayar").HeaderText & " Like '%{0}%' ", QuoteSql(txtSearch.Text))
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strFilter, "No.AP")
             End If
 
@@ -827,7 +827,7 @@ Public Class frmTransAP
                 Dim intLast As Integer
                 Dim dt As DataTable = DirectCast(DGVGrid.DataSource, DataTable)
                 intLast = dt.Rows.Count - 1
-                If intLast = -1 Then intLast = 0
+                If intLast = -1 Then Exit Try
 
                 Dim myHash As New Hashtable(intLast)
 
@@ -964,7 +964,7 @@ Public Class frmTransAP
                         .Add("@Invoice_Num", SqlDbType.VarChar, 25).Value = DGVGridChild.Rows(i).Cells(2).Value.ToString
                         .Add("@No_Urut", SqlDbType.Int).Value = decPiutang
                         .Add("@Kd_Acc", SqlDbType.VarChar, 11).Value = txtNoACC.Text
-                        .Add("@Nama_Acc", SqlDbType.VarChar, 11).Value = txtNmACC.Text
+                        .Add("@Nama_Acc", SqlDbType.VarChar, 100).Value = txtNmACC.Text
 
 
                         .Add("@Tgl_Bayar", SqlDbType.DateTime).Value = dtTglBayar.Value
@@ -983,10 +983,10 @@ Public Class frmTransAP
         Catch exSql As SqlException
             ' Roll back, then rethrow so the caller shows the message and skips the grid refresh
             ' and reselect.
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw exSql
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             ' Closed in every case, so the next save opens a fresh connection through
