@@ -816,20 +816,23 @@ Public Class frmTransInvoice
                 Dim UpperBound As Integer
                 UpperBound = dt.Rows.Count - 1
                 If UpperBound = -1 Then UpperBound = 0
-                ' Maps invoice number to row index so the saved invoice can be selected again
-                ' after LoadGrid.
+                ' Maps invoice number and supplier to row index so the saved invoice can be
+                ' selected again after LoadGrid.
                 Dim ht As New Hashtable(UpperBound)
-                For i = 0 To UpperBound
-                    ht.Add(dt.Rows(i)("No.Invoice"), i)
+                For i = 0 To dt.Rows.Count - 1
+                    Dim strKey As String = "" & dt.Rows(i)("No.Invoice") & vbTab & dt.Rows(i)("Kd_Sup")
+                    ht.Add(strKey, i)
                 Next
-                If ht.ContainsKey(strKode) Then
-                    intX = ht(strKode)
+                If ht.ContainsKey(strKode & vbTab & txtSupplierID.Text) Then
+                    intX = ht(strKode & vbTab & txtSupplierID.Text)
                 End If
 
-                DGVGrid.CurrentCell = DGVGrid.Rows(intX).Cells(0)
-                DGVGrid.Rows(intX).Selected = True
-                ' Reloads the header, lines, DP and totals from the saved data.
-                ClickGridHeader()
+                If intX < DGVGrid.Rows.Count Then
+                    DGVGrid.CurrentCell = DGVGrid.Rows(intX).Cells(0)
+                    DGVGrid.Rows(intX).Selected = True
+                    ' Reloads the header, lines, DP and totals from the saved data.
+                    ClickGridHeader()
+                End If
 
             End If
 
@@ -1256,8 +1259,10 @@ Public Class frmTransInvoice
 
             End With
 
-            rptDocument.Close()
-            rptDocument.Dispose()
+            AddHandler frm.FormClosed, Sub(s, ev)
+                                           rptDocument.Close()
+                                           rptDocument.Dispose()
+                                       End Sub
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Error " & strNamaLaporan, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
