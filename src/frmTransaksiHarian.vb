@@ -93,7 +93,7 @@ Public Class frmTransaksiHarian
                 ' deposit results.
                 strFind = String.Format(DGVGrid.Columns("Nomor").HeaderText & " Like '%{0}%' " & vbCrLf &
                                         " Or " & DGVGrid.Columns("Pembayaran").HeaderText & " Like '%{0}%' " & vbCrLf &
-                                        " Or " & DGVGrid.Columns("POS").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                        " Or " & DGVGrid.Columns("POS").HeaderText & " Like '%{0}%' ", EscapeLikeValue(txtSearch.Text))
 
                 DGVGrid.DataSource = mdlFungsi.GetGridFilter(DGVGrid, strFind, "Nomor")
             End If
@@ -110,6 +110,21 @@ Public Class frmTransaksiHarian
         End Try
 
     End Sub
+
+    Private Function EscapeLikeValue(ByVal value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each c As Char In value
+            Select Case c
+                Case "["c, "]"c
+                    sb.Append("[").Append(c).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(c)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
 
     Private Sub LoadGridItem()
         Try
