@@ -61,7 +61,7 @@ Module mdlConnection
             result = False
             MessageBox.Show("Connection Not Valid, Please Setup!", "Pesan", MessageBoxButtons.OK, MessageBoxIcon.Information)
         Finally
-            If testConnection.State = ConnectionState.Open Then
+            If testConnection IsNot Nothing AndAlso testConnection.State = ConnectionState.Open Then
                 testConnection.Close()
             End If
         End Try
