@@ -84,6 +84,8 @@ Module mdlExcell
         Catch ex As System.Exception
             ' Any error returns False after the message; the Finally still stops the progress box.
             ExportToExcell = False
+            apxls.DisplayAlerts = False
+            apxls.Quit()
             MessageBox.Show(ex.ToString, "Error di SimpanGridkeTabelXls", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             mObjProgbar.StopMe(gParentForm)
@@ -153,6 +155,8 @@ Module mdlExcell
             ExportToExcellbyQuery = True
         Catch ex As System.Exception
             ExportToExcellbyQuery = False
+            apxls.DisplayAlerts = False
+            apxls.Quit()
             MessageBox.Show(ex.ToString, "Error di SimpanGridkeTabelXls", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
             mObjProgbar.StopMe(gParentForm)

@@ -5,6 +5,8 @@ Namespace Microsoft.Office.Interop.Excel
 
     Public Class Application
         Public ReadOnly Property Workbooks As New Workbooks
+        ''' <summary>Whether Quit would ask to save a changed workbook; the stand-in never asks.</summary>
+        Public Property DisplayAlerts As Boolean = True
 
         ''' <summary>A cell of the active sheet of the active (last added) workbook.</summary>
         Public Property Cells(row As Integer, column As Integer) As Object
