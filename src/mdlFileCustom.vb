@@ -52,7 +52,9 @@ Module mdlFileCustom
             ' The last argument is False, so the folder's contents sit at the archive root without
             ' the folder name. Any exception is discarded, so the caller gets no signal that the
             ' zip failed.
-            ZipFile.CreateFromDirectory(pstrPathTarget, strPathZIP, CompressionLevel.Optimal, False)
+            Dim strPathTemp As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
+            ZipFile.CreateFromDirectory(pstrPathTarget, strPathTemp, CompressionLevel.Optimal, False)
+            File.Move(strPathTemp, strPathZIP)
         Catch ex As Exception
 
         End Try
