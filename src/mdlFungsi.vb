@@ -170,7 +170,7 @@ Module mdlFungsi
         End Try
     End Function
 
-    Sub HarusAngka(ByVal KeyAscii As Integer)
+    Sub HarusAngka(ByRef KeyAscii As Integer)
         'Hanya Angka 0 - 9 & backspace
         If KeyAscii >= 48 And KeyAscii <= 57 Or KeyAscii = 8 Or KeyAscii = 46 Then
 
@@ -179,7 +179,7 @@ Module mdlFungsi
         End If
     End Sub
 
-    Sub InputHarga(ByVal KeyAscii As Integer)
+    Sub InputHarga(ByRef KeyAscii As Integer)
         '48-57 kode ascii angka 0 - 9 & backspace
         If KeyAscii >= 48 And KeyAscii <= 57 Or KeyAscii = 8 Then
 
@@ -188,7 +188,7 @@ Module mdlFungsi
         End If
     End Sub
 
-    Sub InputSaldo(ByVal KeyAscii As Integer)
+    Sub InputSaldo(ByRef KeyAscii As Integer)
         '48-57 kode ascii angka 0 - 9 & backspace
         If KeyAscii >= 48 And KeyAscii <= 57 Or KeyAscii = 8 Or KeyAscii = 45 Then
 
@@ -197,7 +197,7 @@ Module mdlFungsi
         End If
     End Sub
 
-    Sub TdkBlhKutip1(ByVal KeyAscii As Integer)
+    Sub TdkBlhKutip1(ByRef KeyAscii As Integer)
         'Mencegah tanda kutip 1
         Select Case Asc(UCase(Chr(KeyAscii)))
             Case 39
@@ -211,7 +211,7 @@ Module mdlFungsi
         End Select
     End Sub
 
-    Sub KetTdkBlhKutip1(ByVal KeyAscii As Integer)
+    Sub KetTdkBlhKutip1(ByRef KeyAscii As Integer)
         'Mencegah tanda kutip 1
         Select Case Asc(Chr(KeyAscii))
             Case 39
@@ -225,7 +225,7 @@ Module mdlFungsi
         End Select
     End Sub
 
-    Sub IsiMasterBrg(ByVal KeyAscii As Integer)
+    Sub IsiMasterBrg(ByRef KeyAscii As Integer)
         'Mencegah tanda kutip 1
         Select Case Asc(UCase(Chr(KeyAscii)))
             Case 39
@@ -347,8 +347,9 @@ Module mdlFungsi
 
             gObjDbReader.Close()
         Catch ex As Exception
-            gObjDbReader.Close()
+            If gObjDbReader IsNot Nothing Then gObjDbReader.Close()
             SQL_ExistData = False
+            Throw
         Finally
             KoneksiCustom_Tutup(strConn)
         End Try
@@ -372,8 +373,8 @@ Module mdlFungsi
             End If
 
         Catch ex As Exception
-            gObjDbReader.Close()
             SQL_UpdateData_Query = False
+            Throw
         Finally
             KoneksiCustom_Tutup(strConn)
         End Try
