@@ -134,7 +134,7 @@ Public Class frmCategoryItem
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw
         Finally
             gObjDbConnection.Close()

@@ -354,10 +354,10 @@ Public Class frmDaftarNamaKas
             gObjDbTransaction.Commit()
 
         Catch ex As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             gObjDbConnection.Close()

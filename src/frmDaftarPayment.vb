@@ -129,7 +129,7 @@ Public Class frmDaftarPayment
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw
         Finally
             gObjDbConnection.Close()

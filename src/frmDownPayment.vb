@@ -393,10 +393,10 @@ Public Class frmDownPayment
             gObjDbTransaction.Commit()
 
         Catch ex1 As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex1
         Catch ex2 As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex2
         Finally
             gObjDbConnection.Close()

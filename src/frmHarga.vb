@@ -281,10 +281,10 @@ Public Class frmHarga
             gObjDbTransaction.Commit()
 
         Catch Ex As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw Ex
         Catch Ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw Ex
         Finally
             gObjDbConnection.Close()

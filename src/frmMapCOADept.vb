@@ -637,12 +637,12 @@ Public Class frmMapCOADept
 
         Catch Ex As SqlClient.SqlException
             If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then
-                gObjDbTransaction.Rollback()
+                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             End If
             Throw Ex
         Catch Ex As Exception
             If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then
-                gObjDbTransaction.Rollback()
+                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             End If
             Throw Ex
         Finally

@@ -154,7 +154,7 @@ Public Class frmMasterBarang
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw
         Finally
             gObjDbConnection.Close()

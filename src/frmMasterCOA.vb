@@ -401,11 +401,11 @@ Public Class frmMasterCOA
             gObjDbTransaction.Commit()
 
         Catch ex As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             ' The error is rethrown so btnSave_Click shows it and skips the reload and reselect.
             Throw ex
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             gObjDbConnection.Close()

@@ -387,11 +387,11 @@ Public Class frmMasterMenu
 
         Catch sqlEx As SqlException
             '-----  apabila terjadi error maka proses akan di-UNDO
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw sqlEx
         Catch ex As Exception
             '-----  apabila terjadi error maka proses akan di-UNDO
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             '-----  menutup koneksi

@@ -270,10 +270,10 @@ Public Class frmOutlet
             ' of them and is rethrown to btnSave_Click, which shows the message.
             gObjDbTransaction.Commit()
         Catch ex As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Finally
             ' The shared connection is closed on every path, because ConnectionStandard opens it

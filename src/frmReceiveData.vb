@@ -438,10 +438,10 @@ Public Class frmReceiveData
                     LB.Items.Insert(0, " -----> Re-Calculate Jurnal: FAILED with error=(" & sqlException.ToString & ")")
                 End If
 
-                gObjDbTransaction.Rollback()
+                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
             Catch exception As Exception
-                gObjDbTransaction.Rollback()
+                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
                 LB.Items.Insert(0, " -----> Re-Calculate Jurnal: FAILED")
 
             Finally
@@ -1209,11 +1209,11 @@ Public Class frmReceiveData
                     End If
                     ' Rolls back this line only. The counters above have already recorded the
                     ' outcome.
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     ' Closed after every line and reopened by ConnectionStandard on the next one.
@@ -1350,11 +1350,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
                 Finally
                     gObjDbConnection.Close()
                 End Try
@@ -1425,11 +1425,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1500,11 +1500,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1578,11 +1578,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1726,11 +1726,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1893,12 +1893,12 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
 
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1980,7 +1980,7 @@ Public Class frmReceiveData
 
                 Catch exception As Exception
 
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2121,11 +2121,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2197,11 +2197,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2273,11 +2273,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2349,11 +2349,11 @@ Public Class frmReceiveData
                         intfailed += 1
 
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
 
@@ -2432,11 +2432,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2507,11 +2507,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2588,11 +2588,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
 
                 Finally
                     gObjDbConnection.Close()

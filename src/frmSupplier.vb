@@ -236,10 +236,10 @@ Public Class frmSupplier
         Catch ex As SqlException
             ' Roll back and rethrow so that btnSave_Click shows the message. The shared connection
             ' is closed in Finally on every path.
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex
         Catch err As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw err
         Finally
             gObjDbConnection.Close()

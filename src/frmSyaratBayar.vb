@@ -140,7 +140,7 @@ Public Class frmSyaratBayar
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw
         Finally
             gObjDbConnection.Close()

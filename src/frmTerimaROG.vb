@@ -198,7 +198,7 @@ Public Class frmTerimaROG
                     End Using
                     gObjDbTransaction.Commit()
                 Catch
-                    gObjDbTransaction.Rollback()
+                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
                     Throw
                 Finally
                     gObjDbConnection.Close()

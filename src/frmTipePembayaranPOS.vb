@@ -221,11 +221,11 @@ Public Class frmTipePembayaranPOS
 
             gObjDbTransaction.Commit()
         Catch ex1 As SqlException
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             ' Rethrowing makes btnSave_Click skip the success message and the form reset.
             Throw ex1
         Catch ex2 As Exception
-            gObjDbTransaction.Rollback()
+            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
             Throw ex2
         Finally
             gObjDbConnection.Close()
