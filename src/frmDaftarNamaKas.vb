@@ -145,7 +145,7 @@ Public Class frmDaftarNamaKas
                         ' Field names in the filter come from the column header text. This only
                         ' works while each header equals its column name.
                         vQuery = String.Format(DGVGrid.Columns("Nama").HeaderText & " Like '%{0}%' " &
-                                                      vbCrLf & " AND (Selisih_Fin <> 0 or Selisih_Opr <> 0) ", txtSearch.Text)
+                                                      vbCrLf & " AND (Selisih_Fin <> 0 or Selisih_Opr <> 0) ", txtSearch.Text.Replace("'", "''"))
                     Else
                         vQuery = String.Format(" (Selisih_Fin <> 0 or Selisih_Opr <> 0) ", txtSearch.Text)
                     End If
@@ -153,7 +153,7 @@ Public Class frmDaftarNamaKas
                 Else
                     vQuery = String.Format(DGVGrid.Columns("Nama").HeaderText & " Like '%{0}%' " &
                                       vbCrLf & " Or " & DGVGrid.Columns("Status_KasFin").HeaderText & " Like '%{0}%' " &
-                                      vbCrLf & " Or " & DGVGrid.Columns("Status_KasOpr").HeaderText & " Like '%{0}%' ", txtSearch.Text)
+                                      vbCrLf & " Or " & DGVGrid.Columns("Status_KasOpr").HeaderText & " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"))
 
                 End If
 

@@ -125,7 +125,7 @@ Public Class frmHarga
                          " Or " + DGVGrid.Columns("Nama_Barang").HeaderText + " Like '%{0}%' " & vbCrLf & _
                          " Or " + DGVGrid.Columns("Kd_Supl").HeaderText + " Like '%{0}%' " & vbCrLf & _
                          " Or " + DGVGrid.Columns("Nama_Supplier").HeaderText + " Like '%{0}%' " _
-                         , txtSearch.Text)
+                         , txtSearch.Text.Replace("'", "''"))
 
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, filterstring, "Kd_Brg")
 

@@ -294,7 +294,7 @@ Public Class frmTransInvoice
                         strFilter = String.Format("(" & DGVGrid.Columns("No.Invoice").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " & DGVGrid.Columns("Kd_Sup").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " &
                                                 DGVGrid.Columns("Supplier").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " & DGVGrid.Columns("Tanda_Terima").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " &
                                                 DGVGrid.Columns("Keterangan").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " & DGVGrid.Columns("PO_Num").HeaderText &
-                                                " Like '%{0}%') and Lunas = '{1}'", txtSearch.Text, cboLunas.Text)
+                                                " Like '%{0}%') and Lunas = '{1}'", txtSearch.Text.Replace("'", "''"), cboLunas.Text)
 
                     Else
                         ' Only placeholder {1} is used here. The search text argument is passed
@@ -307,7 +307,7 @@ Public Class frmTransInvoice
                     strFilter = String.Format(DGVGrid.Columns("No.Invoice").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " & DGVGrid.Columns("Kd_Sup").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " &
                                                 DGVGrid.Columns("Supplier").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " & DGVGrid.Columns("Tanda_Terima").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " &
                                                 DGVGrid.Columns("Keterangan").HeaderText & " Like '%{0}%' " & vbCrLf & " Or " & DGVGrid.Columns("PO_Num").HeaderText &
-                                                " Like '%{0}%' ", txtSearch.Text, cboLunas.Text)
+                                                " Like '%{0}%' ", txtSearch.Text.Replace("'", "''"), cboLunas.Text)
                 End If
 
                 ' The filtered result replaces the full list as the data source, so export and row

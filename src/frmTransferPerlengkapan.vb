@@ -305,7 +305,7 @@ Public Class frmTransferPerlengkapan
                                  " Or " & DGVGrid.Columns("NamaAsal").HeaderText & " Like '%{0}%' " & vbCrLf & _
                                  " Or " & DGVGrid.Columns("IDTujuan").HeaderText & " Like '%{0}%' " & vbCrLf & _
                                  " Or " & DGVGrid.Columns("NamaTujuan").HeaderText & " Like '%{0}%' ", _
-                                 txtSearch.Text)
+                                 txtSearch.Text.Replace("'", "''"))
 
                 DGVGrid.DataSource = GetGridFilter(DGVGrid, strWhere, "No")
             End If
