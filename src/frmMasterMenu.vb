@@ -291,7 +291,7 @@ Public Class frmMasterMenu
                 ' This maps each Kode to its row index so the saved item can be found after the
                 ' reload. Add throws on a duplicate Kode, and that error is shown as Failed Save.
                 Dim TblHashtable As New Hashtable(RowCount)
-                For i As Integer = 0 To RowCount
+                For i As Integer = 0 To dtTemp.Rows.Count - 1
                     TblHashtable.Add(dtTemp.Rows(i).Item("Kode"), i)
                 Next
 
@@ -302,12 +302,14 @@ Public Class frmMasterMenu
                     RowIndex = TblHashtable(txtKode.Text)
                 End If
 
-                DGVGrid.CurrentCell = DGVGrid.Rows(RowIndex).Cells(0)
-                DGVGrid.Rows(RowIndex).Selected = True
+                If DGVGrid.Rows.Count > 0 Then
+                    DGVGrid.CurrentCell = DGVGrid.Rows(RowIndex).Cells(0)
+                    DGVGrid.Rows(RowIndex).Selected = True
 
-                ' This refills the fields from the reselected row and puts the form back in show
-                ' mode.
-                ClickGridHeader()
+                    ' This refills the fields from the reselected row and puts the form back in show
+                    ' mode.
+                    ClickGridHeader()
+                End If
 
             End If
 

@@ -997,16 +997,18 @@ Public Class frmPO
             Dim rowCount As Integer = dt_Table.Rows.Count - 1
             If rowCount = -1 Then rowCount = 0
             Dim hash As New Hashtable(rowCount)
-            For intRow As Integer = 0 To rowCount
+            For intRow As Integer = 0 To dt_Table.Rows.Count - 1
                 hash.Add(dt_Table.Rows(intRow)("No_PO"), intRow)
             Next
 
             If hash.ContainsKey(pNoPO) Then
                 intIndexSelect = hash(pNoPO)
             End If
-            DGVGrid.CurrentCell = DGVGrid.Rows(intIndexSelect).Cells(0)
-            DGVGrid.Rows(intIndexSelect).Selected = True
-            Call ClickGridHeader()
+            If DGVGrid.Rows.Count > 0 Then
+                DGVGrid.CurrentCell = DGVGrid.Rows(intIndexSelect).Cells(0)
+                DGVGrid.Rows(intIndexSelect).Selected = True
+                Call ClickGridHeader()
+            End If
             ' ============ REGION KHUSUS FINDING POSITION DGVGRID
 
         Catch ex As SqlException
