@@ -794,13 +794,14 @@ Public Class frmTransInvoice
             Else
                 strTypeEksekusi = "UBAH"
             End If
-            ' SaveData starts its transaction on gObjDbConnection and closes it in its Finally
-            ' block, so the connection is prepared here before each save.
-            ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
 
             If MessageBox.Show("Yakin Invoice akan disimpan...?" & vbCrLf & "No.Invoice tidak bisa diubah kembali..!", "Konfirmasi", MessageBoxButtons.YesNo, MessageBoxIcon.Question) = System.Windows.Forms.DialogResult.Yes Then
 
                 Cursor = Cursors.WaitCursor
+
+                ' SaveData starts its transaction on gObjDbConnection and closes it in its Finally
+                ' block, so the connection is prepared here before each save.
+                ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
 
                 Dim intX As Integer
                 ' Fallback row to reselect if the saved invoice is not found after the reload.
