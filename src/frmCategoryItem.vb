@@ -187,7 +187,7 @@ Public Class frmCategoryItem
     End Sub
 
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
-        btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
     End Sub
 

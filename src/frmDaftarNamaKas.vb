@@ -453,7 +453,7 @@ Public Class frmDaftarNamaKas
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
         ' Resets to new mode first, so txtKode is "NEW" and the two history grids reload empty of
         ' the old selection.
-        btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
         LoadGridFin()
         LoadGridOpr()

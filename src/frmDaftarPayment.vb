@@ -181,7 +181,7 @@ Public Class frmDaftarPayment
     End Sub
 
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
-        btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
     End Sub
 

@@ -363,10 +363,9 @@ Public Class frmHarga
     End Sub
 
     Private Sub btnFilter_Click(ByVal sender As Object, ByVal e As EventArgs) Handles btnFilter.Click
-        ' Clicking New first puts the form back into INSERT mode with empty keys before reloading.
-        ' PerformClick does nothing while the button is hidden, so users with READ or EDIT access
-        ' keep their current selection.
-        btnNew.PerformClick()
+        ' Puts the form back into INSERT mode with empty keys before reloading, also for users
+        ' with READ or EDIT access, whose New button is hidden.
+        KosongkanData()
         LoadGrid()
     End Sub
 

@@ -215,7 +215,7 @@ Public Class frmMasterBarang
     End Sub
 
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
-        btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
     End Sub
 

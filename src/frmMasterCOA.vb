@@ -281,7 +281,7 @@ Public Class frmMasterCOA
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
         ' Filtering also resets the form to new-entry mode. With the code cleared, the balance and
         ' detail grids reload empty.
-        btnNew.PerformClick()
+        btnNew_Click(btnNew, EventArgs.Empty)
         LoadGrid()
     End Sub
 

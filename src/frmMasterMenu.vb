@@ -486,7 +486,7 @@ Public Class frmMasterMenu
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
         ' The form is reset to new mode before reloading, so it does not keep showing a row that
         ' the new filter may hide.
-        btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
     End Sub
 

@@ -863,7 +863,7 @@ Public Class frmMasterProduksi
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
         ' Resets the form first, so no detail grid keeps lines from a recipe that may drop out of
         ' the filtered list.
-        btnNew.PerformClick()
+        btnNew_Click(btnNew, EventArgs.Empty)
         LoadGrid()
     End Sub
 

@@ -362,7 +362,7 @@ Public Class frmOutlet
     Private Sub btnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFilter.Click
         ' The form is reset to new mode before reloading, so any unsaved edit on the form is
         ' discarded.
-        btnNew.PerformClick()
+        Call KosongkanData()
         LoadGrid()
     End Sub
 

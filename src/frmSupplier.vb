@@ -346,7 +346,7 @@ Public Class frmSupplier
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
         ' Filtering first resets the entry pane to new mode, which clears any record being shown
         ' or edited.
-        btnNew.PerformClick()
+        KosongkanData()
 
         LoadGrid()
     End Sub

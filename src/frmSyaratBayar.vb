@@ -194,7 +194,7 @@ Public Class frmSyaratBayar
     End Sub
 
     Private Sub btnFilter_Click(sender As Object, e As EventArgs) Handles btnFilter.Click
-        btnNew.PerformClick()
+        KosongkanData()
         LoadGrid()
     End Sub
 

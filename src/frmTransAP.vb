@@ -1047,7 +1047,7 @@ Public Class frmTransAP
     Private Sub btnFilter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFilter.Click
         ' Filtering first resets the form to a new entry, so any unsaved edits are discarded
         ' before the reload.
-        btnNewINV.PerformClick()
+        btnNewINV_Click(btnNewINV, EventArgs.Empty)
 
         LoadGrid()
         LoadGridItem()
