@@ -159,6 +159,7 @@ Public Class frmCategoryItem
 
     ''' <summary>Columns by position of vwCategoryItem: 0 code, 1 name, 2 status text.</summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Dim i As Integer = DGVGrid.CurrentRow.Index
             txtKode.Text = DGVGrid.Item(0, i).Value

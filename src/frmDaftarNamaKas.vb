@@ -384,11 +384,10 @@ Public Class frmDaftarNamaKas
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Dim vrow As Integer
 
         Try
-            ' With an empty grid CurrentRow is Nothing. The error lands in the Catch below and is
-            ' shown as a message.
             vrow = DGVGrid.CurrentRow.Index
             ' Fixed column positions follow the column order of vwDaftarNamaKas: 0 code, 1 name,
             ' 3–6 finance, 8–11 operations. Reordering the view breaks this mapping.

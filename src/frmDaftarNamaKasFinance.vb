@@ -177,11 +177,10 @@ Public Class frmDaftarNamaKasFinance
 
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
 
             Dim xRow As Integer
-            ' CurrentRow is Nothing when the grid has no rows. The resulting exception is shown by
-            ' the Catch below.
             xRow = DGVGrid.CurrentRow.Index
             ' Columns are read by position: 0 code, 1 name, 3 amount, 5 accounted, 7 difference.
             ' Reordering the view's columns shifts these reads.

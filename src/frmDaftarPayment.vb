@@ -154,6 +154,7 @@ Public Class frmDaftarPayment
 
     ''' <summary>Columns by position of vwDaftarPayment: 0 code, 1 name.</summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Dim i As Integer = DGVGrid.CurrentRow.Index
             txtKode.Text = DGVGrid.Item(0, i).Value

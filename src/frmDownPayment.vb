@@ -410,6 +410,7 @@ Public Class frmDownPayment
     ''' toward these positions.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
 
         Try
             Dim rowIndex As Integer = DGVGrid.CurrentRow.Index

@@ -311,6 +311,7 @@ Public Class frmHarga
 
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Dim iRow As Integer
 

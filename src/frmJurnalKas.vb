@@ -355,6 +355,7 @@ And LEFT(CONVERT(VARCHAR, Jurnal_DT, 120),10) <= @DateTo ", conn)
     ''' runs on key release, so arrow-key moves also reload the detail.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Cursor = Cursors.WaitCursor
 

@@ -365,6 +365,7 @@ Public Class frmJurnalUmum
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
 
         Try
             Me.Cursor = Cursors.WaitCursor

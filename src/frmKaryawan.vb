@@ -367,12 +367,12 @@ Public Class frmKaryawan
     End Sub
 
     Private Sub ClickGridHeader()
-
         Try
 
             Dim strStatus As String
 
             Call ClearAkses()
+            If DGVListUser.CurrentRow Is Nothing Then Exit Sub
 
             Dim index As Integer = DGVListUser.CurrentRow.Index
             txtLoginid.Text = DGVListUser(6, index).Value

@@ -154,6 +154,7 @@ Public Class frmListJurnal
         ClickGridHeader()
     End Sub
     Private Sub ClickGridHeader()
+        If Me.DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Cursor = Cursors.WaitCursor
 

@@ -295,6 +295,7 @@ Public Class frmMapCOADept
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
 
         Try
             Me.Cursor = Cursors.WaitCursor

@@ -182,6 +182,7 @@ Public Class frmMasterBarang
     ''' 5 Pembagi, 6 HPP, 7 status text.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Dim i As Integer = DGVGrid.CurrentRow.Index
             txtKode.Text = DGVGrid.Item(0, i).Value

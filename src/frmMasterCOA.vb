@@ -427,6 +427,7 @@ Public Class frmMasterCOA
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVCOA.CurrentRow Is Nothing Then Exit Sub
         Dim currentRow As Integer
         Try
             currentRow = DGVCOA.CurrentRow.Index

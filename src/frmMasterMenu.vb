@@ -420,6 +420,7 @@ Public Class frmMasterMenu
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         '---------------------------------------
         '   AMBIL DATA DARI GRID DAN TAMPILKAN
         '---------------------------------------

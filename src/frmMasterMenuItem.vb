@@ -362,10 +362,10 @@ Public Class frmMasterMenuItem
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Cursor = Cursors.WaitCursor
 
-            ' With an empty grid CurrentRow is Nothing, and the error is shown by the Catch.
             Dim RowNo As Integer = DGVGrid.CurrentRow.Index
 
             ' Reads code and name by column position, so the view's first two columns must stay in

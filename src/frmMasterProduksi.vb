@@ -237,6 +237,7 @@ Public Class frmMasterProduksi
     ''' the order ID, name, active flag, CK flag, remarks.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Dim i As Integer
             i = DGVGrid.CurrentRow.Index

@@ -297,6 +297,7 @@ Public Class frmOutlet
         Call ClickGridHeader()
     End Sub
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Dim intIndex As Integer
         Dim strStatus As String
         Try

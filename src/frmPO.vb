@@ -483,6 +483,7 @@ Public Class frmPO
     ''' load.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Cursor = Cursors.WaitCursor
             Dim intXRow As Integer = DGVGrid.CurrentRow.Index

@@ -528,6 +528,7 @@ Public Class frmRecipe
     ''' Runs on click and on key up, so moving with the arrow keys also loads the recipe.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
 

@@ -268,10 +268,10 @@ Public Class frmSupplier
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Dim strValue As String
         Dim i As Integer
         Try
-            ' When the grid has no current row this throws, and the catch shows the message.
             i = DGVGrid.CurrentRow.Index
 
 

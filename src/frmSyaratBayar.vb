@@ -165,6 +165,7 @@ Public Class frmSyaratBayar
 
     ''' <summary>Columns by position of vwSyaratBayar: 0 code, 1 name, 2 days, 3 status text.</summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Dim i As Integer = DGVGrid.CurrentRow.Index
             txtKode.Text = DGVGrid.Item(0, i).Value

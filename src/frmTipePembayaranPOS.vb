@@ -250,9 +250,9 @@ Public Class frmTipePembayaranPOS
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
 
         Try
-            ' CurrentRow is Nothing on an empty grid; the exception is caught and shown below.
             Dim i As Integer = DGVGrid.CurrentRow.Index
 
             ' Columns are read by position: 0 code, 1 name, 2 status text. Changing the column

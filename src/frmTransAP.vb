@@ -403,10 +403,10 @@ Public Class frmTransAP
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Cursor = Cursors.WaitCursor
 
-            ' With no current row this throws, and the Catch shows the message.
             Dim intCurrentRow As Integer = DGVGrid.CurrentRow.Index
 
             ' The column indexes below must follow the column order of vwTransaksiAP.

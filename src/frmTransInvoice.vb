@@ -436,6 +436,7 @@ Public Class frmTransInvoice
         ClickGridHeader()
     End Sub
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Dim intRow As Integer
 
         Try
@@ -443,8 +444,7 @@ Public Class frmTransInvoice
 
             ' Fixed column positions from vwInvoiceSupplier: 0 invoice, 1 supplier ID, 2 name, 3
             ' receipt number, 4 invoice date, 5 due date, 7 total, 9 Lunas, 10 remark, 11 PO, 12
-            ' discount, 13 beban, 14 editable flag. Reordering the view breaks this method. An
-            ' empty grid has no CurrentRow, and the resulting error is shown by the catch.
+            ' discount, 13 beban, 14 editable flag. Reordering the view breaks this method.
             intRow = DGVGrid.CurrentRow.Index
             txtNoINV.Text = DGVGrid.Item(0, intRow).Value
             txtSupplierID.Text = DGVGrid.Item(1, intRow).Value

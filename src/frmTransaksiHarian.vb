@@ -212,10 +212,10 @@ Public Class frmTransaksiHarian
     End Sub
 
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
-            ' Columns 0 and 1 must be the transaction number and terminal, in that order. On an
-            ' empty grid CurrentRow is Nothing, and the Catch shows the error.
+            ' Columns 0 and 1 must be the transaction number and terminal, in that order.
             Dim rowAktif As Int32 = DGVGrid.CurrentRow.Index
             txtNomor.Text = DGVGrid.Item(0, rowAktif).Value
             txtTerminal.Text = DGVGrid.Item(1, rowAktif).Value

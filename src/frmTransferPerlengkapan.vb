@@ -405,11 +405,11 @@ Public Class frmTransferPerlengkapan
     ''' enabled.
     ''' </summary>
     Private Sub ClickGridHeader()
+        If DGVGrid.CurrentRow Is Nothing Then Exit Sub
         Try
             Me.Cursor = Cursors.WaitCursor
 
-            ' With no current row this throws; the Catch shows it as a message. KeyUp also comes
-            ' here, so any key on the grid reloads the form.
+            ' KeyUp also comes here, so any key on the grid reloads the form.
             Dim LIntCurrRow1 As Integer = DGVGrid.CurrentRow.Index
 
             txtNoTI.Text = DGVGrid.Item(0, LIntCurrRow1).Value
