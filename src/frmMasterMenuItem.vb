@@ -616,10 +616,11 @@ Public Class frmMasterMenuItem
                 End With
 
                 If fSearchBox.bolPick = True Then
-                    txtKdMenuItem.Text = fSearchBox.strValue1
                     ' When the name matches a list entry, the combo selection changes and
-                    ' SelectedIndexChanged sets the code again from its own table.
+                    ' SelectedIndexChanged sets the code from its own table, so the picked code is
+                    ' set after it.
                     cboMenuItem.Text = fSearchBox.strValue2
+                    txtKdMenuItem.Text = fSearchBox.strValue1
                 End If
             End If
         Catch ex As Exception
