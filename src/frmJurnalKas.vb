@@ -922,6 +922,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
     Private Sub cboNamaAccount_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboNamaAccount.SelectedIndexChanged
         Dim iRow As Integer
         iRow = cboNamaAccount.SelectedIndex
+        If iRow < 0 Then Exit Sub
         ' The account code is read from the DataSet row at the same index as the combo selection.
         txtNoAccount.Text = ComboBarangDS.Tables(0).Rows(iRow).ItemArray(0).ToString
 

@@ -987,6 +987,7 @@ Public Class frmJurnalUmum
     Private Sub cboNamaAccount_SelectedIndexChanged(sender As Object, e As EventArgs) Handles cboNamaAccount.SelectedIndexChanged
 
         Dim intRow As Integer = cboNamaAccount.SelectedIndex
+        If intRow < 0 Then Exit Sub
 
         ' SelectedIndex is used as a row index into the same table bound to the combo. Index 0 is
         ' the blank row and gives an empty account number.
