@@ -194,7 +194,7 @@ Public Class frmBukuBesar
                 .SetParameterValue("@TglAwal", Me.dtFrom.Value.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 .SetParameterValue("@TglAkhir", Me.dtTo.Value.ToString("dd-MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
             End With
-            Me.CRV.ReportSource = rptDoc
+            GantiReport(Me.CRV, rptDoc)
             Me.CRV.Refresh()
             Cursor = Cursors.Default
             mObjProgbar.StopMe(gParentForm)

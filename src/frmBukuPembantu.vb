@@ -323,7 +323,7 @@ Public Class frmBukuPembantu
                                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd-MMM-yyyy", CultureInfo.InvariantCulture))
                                 .SetParameterValue("@NamaSubJurnal", sNamaSubJurnal)
                             End With
-                            CRV.ReportSource = report
+                            GantiReport(CRV, report)
                             CRV.Refresh()
                             Cursor = Cursors.Default
                             mObjProgbar.StopMe(gParentForm)

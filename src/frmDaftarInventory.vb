@@ -113,7 +113,7 @@ Public Class frmDaftarInventory
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
             End With
             SetMoreParameters(rpt)
-            CRV.ReportSource = rpt
+            GantiReport(CRV, rpt)
             CRV.Refresh()
             Cursor = Cursors.Default
             mObjProgbar.StopMe(gParentForm)

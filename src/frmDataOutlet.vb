@@ -129,7 +129,6 @@ Public Class frmDataOutlet
 
             Dim Adp As New SqlDataAdapter(Cmd)
             Adp.Fill(Dt)
-            Dim OldRpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
 
             If vReport = "Penerimaan" Then
                 Dim ObjRpt As New rptDOTerima
@@ -140,7 +139,7 @@ Public Class frmDataOutlet
                     .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
-                CRV.ReportSource = ObjRpt
+                GantiReport(CRV, ObjRpt)
                 CRV.Refresh()
             ElseIf vReport = "TransferOut" Then
                 Dim ObjRpt As New rptDOTransferOut
@@ -150,7 +149,7 @@ Public Class frmDataOutlet
                     .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
-                CRV.ReportSource = ObjRpt
+                GantiReport(CRV, ObjRpt)
                 CRV.Refresh()
             ElseIf vReport = "TransferIn" Then
                 Dim ObjRpt As New rptDOTransferIn
@@ -160,7 +159,7 @@ Public Class frmDataOutlet
                     .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
-                CRV.ReportSource = ObjRpt
+                GantiReport(CRV, ObjRpt)
                 CRV.Refresh()
             ElseIf vReport = "Produksi" Then
                 Dim ObjRpt As New rptDOProduksi
@@ -170,7 +169,7 @@ Public Class frmDataOutlet
                     .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
-                CRV.ReportSource = ObjRpt
+                GantiReport(CRV, ObjRpt)
                 CRV.Refresh()
             ElseIf vReport = "Waste" Then
                 Dim ObjRpt As New rptDOWaste
@@ -180,13 +179,9 @@ Public Class frmDataOutlet
                     .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                     .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
-                CRV.ReportSource = ObjRpt
+                GantiReport(CRV, ObjRpt)
                 CRV.Refresh()
             Else
-            End If
-            If OldRpt IsNot Nothing AndAlso OldRpt IsNot CRV.ReportSource Then
-                OldRpt.Close()
-                OldRpt.Dispose()
             End If
 
             Cursor = Cursors.Default

@@ -82,7 +82,7 @@ Public Class frmKartuStok
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
                 .SetParameterValue("@OutletName", txtNamaOut.Text)
             End With
-            CRV.ReportSource = rpt
+            GantiReport(CRV, rpt)
             CRV.Refresh()
             Cursor = Cursors.Default
             mObjProgbar.StopMe(gParentForm)

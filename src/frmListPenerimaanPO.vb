@@ -146,7 +146,7 @@ Public Class frmListPenerimaanPO
                 ' machine's culture is.
                 .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
-                CRV.ReportSource = crpReportDocument
+                GantiReport(CRV, crpReportDocument)
                 CRV.Refresh()
             End With
 

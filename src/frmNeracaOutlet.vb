@@ -102,7 +102,7 @@ Public Class frmNeracaOutlet
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd-MMM-yyyy", CultureInfo.InvariantCulture))
             End With
 
-            CRV.ReportSource = rpt
+            GantiReport(CRV, rpt)
             CRV.Refresh()
 
             Cursor = Cursors.Default

@@ -123,7 +123,7 @@ Public Class frmNeracaSaldo
                     .SetParameterValue("@TglAkhir", CDate(StrDateTo).ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
 
-                CRV.ReportSource = rpt
+                GantiReport(CRV, rpt)
                 CRV.Refresh()
             Else
                 Dim rpt As New rptNeracaBanding
@@ -134,7 +134,7 @@ Public Class frmNeracaSaldo
                     .SetParameterValue("@TglAkhir", dtToPerbandingan.Value.ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 End With
 
-                CRV.ReportSource = rpt
+                GantiReport(CRV, rpt)
                 CRV.Refresh()
             End If
 

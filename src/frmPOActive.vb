@@ -138,7 +138,7 @@ Public Class frmPOActive
                 .SetParameterValue("@StatusFinish", strStatusFlag)
             End With
 
-            CRV.ReportSource = rptDocument
+            GantiReport(CRV, rptDocument)
             CRV.Refresh()
 
             Me.Cursor = Cursors.Default

@@ -1,6 +1,5 @@
 Imports System.Data.SqlClient
 Imports System.Threading
-Imports CrystalDecisions.CrystalReports.Engine
 
 Public Class frmPenjualan
     Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -218,7 +217,7 @@ Public Class frmPenjualan
                         .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         .SetParameterValue("@OutletName", varOutName)
                     End With
-                    GantiReport(rptTrx)
+                    GantiReport(CRV, rptTrx)
                     CRV.Refresh()
 
 
@@ -249,7 +248,7 @@ Public Class frmPenjualan
                         .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         .SetParameterValue("@OutletName", varOutName)
                     End With
-                    GantiReport(rptMenu)
+                    GantiReport(CRV, rptMenu)
                     CRV.Refresh()
 
                 Case "Monthly"
@@ -279,7 +278,7 @@ Public Class frmPenjualan
                         .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", System.Globalization.CultureInfo.InvariantCulture))
                         .SetParameterValue("@OutletName", varOutName)
                     End With
-                    GantiReport(rptMenu)
+                    GantiReport(CRV, rptMenu)
                     CRV.Refresh()
 
                 Case Else
@@ -309,15 +308,6 @@ Public Class frmPenjualan
         txtIDOut.Text = ""
         txtNamaOut.Text = ""
         txtKetOut.Text = ""
-    End Sub
-
-    Private Sub GantiReport(ByVal rptBaru As ReportDocument)
-        Dim rptLama As ReportDocument = TryCast(CRV.ReportSource, ReportDocument)
-        CRV.ReportSource = rptBaru
-        If rptLama IsNot Nothing AndAlso rptLama IsNot rptBaru Then
-            rptLama.Close()
-            rptLama.Dispose()
-        End If
     End Sub
 
 End Class

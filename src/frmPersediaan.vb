@@ -146,12 +146,7 @@ Public Class frmPersediaan
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
                 .SetParameterValue("@NamaOut", txtNamaOut.Text)
             End With
-            Dim oldRpt As rptPersediaan = TryCast(CRV.ReportSource, rptPersediaan)
-            CRV.ReportSource = rpt
-            If oldRpt IsNot Nothing Then
-                oldRpt.Close()
-                oldRpt.Dispose()
-            End If
+            GantiReport(CRV, rpt)
             CRV.Refresh()
             Cursor = Cursors.Default
             ' The progress box is stopped before the success message. Finally stops it again on

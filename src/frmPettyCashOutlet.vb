@@ -143,7 +143,7 @@ Public Class frmPettyCashOutlet
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd MMM yyyy", CultureInfo.InvariantCulture))
             End With
 
-            CRV.ReportSource = oRpt
+            GantiReport(CRV, oRpt)
             CRV.Refresh()
             Me.Cursor = Cursors.Default
             mObjProgbar.StopMe(gParentForm)

@@ -123,7 +123,7 @@ Public Class frmRugiLaba
                 .SetParameterValue("@TglAwal", dtFrom.Value.ToString("dd-MMM-yyyy", CultureInfo.InvariantCulture))
                 .SetParameterValue("@TglAkhir", dtTo.Value.ToString("dd-MMM-yyyy", CultureInfo.InvariantCulture))
             End With
-            CRV.ReportSource = RepDok
+            GantiReport(CRV, RepDok)
             CRV.Refresh()
             Me.Cursor = Cursors.Default
 

@@ -108,7 +108,7 @@ Public Class frmRugiLabaCompare
                 .SetParameterValue("@TglAwal", dtFromPerbandingan.Value.ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
                 .SetParameterValue("@TglAkhir", dtToPerbandingan.Value.ToString("MMM-yyyy", System.Globalization.CultureInfo.InvariantCulture))
             End With
-            CRV.ReportSource = objRpt
+            GantiReport(CRV, objRpt)
             CRV.Refresh()
 
             Me.Cursor = Cursors.Default

@@ -1133,9 +1133,10 @@ Public Class frmTransferPerlengkapan
                 .Show()
             End With
 
-            'set object Report = Nothing
-            rptDoc.Close()
-            rptDoc.Dispose()
+            AddHandler objPrint.FormClosed, Sub(s, ev)
+                                                rptDoc.Close()
+                                                rptDoc.Dispose()
+                                            End Sub
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Error " & strRptName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally

@@ -250,6 +250,19 @@ Module mdlFungsi
         parObject.ShowParameterPanelButton = False
     End Sub
 
+    ''' <summary>
+    ''' Shows rptBaru in the viewer and closes the report that it showed before, so the report
+    ''' jobs of earlier prints do not pile up.
+    ''' </summary>
+    Public Sub GantiReport(ByVal CRV As CrystalDecisions.Windows.Forms.CrystalReportViewer, ByVal rptBaru As CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        Dim rptLama As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CRV.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        CRV.ReportSource = rptBaru
+        If rptLama IsNot Nothing AndAlso rptLama IsNot rptBaru Then
+            rptLama.Close()
+            rptLama.Dispose()
+        End If
+    End Sub
+
     Public Sub SetupGrid(ByVal parObject As Object, _
    ByVal parType As String)
 
