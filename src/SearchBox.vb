@@ -61,7 +61,8 @@ Public Class SearchBox
 
     ''' <summary>
     ''' Shows a SearchBox titled strJudul over strSQL (values bound to @p0, @p1, ...) and returns it
-    ''' once closed; Nothing when one is already open or the query fails (the error is shown).
+    ''' once closed and disposed, with its picked values; Nothing when one is already open or the
+    ''' query fails (the error is shown).
     ''' </summary>
     Public Shared Function Cari(ByVal strJudul As String, ByVal strSQL As String, ByVal ParamArray values() As Object) As SearchBox
         If Application.OpenForms.OfType(Of SearchBox)().Any() Then Return Nothing
@@ -74,6 +75,7 @@ Public Class SearchBox
                 .Refresh()
                 .BuildGrid(strSQL, values)
                 .ShowDialog()
+                .Dispose()
             End With
             Return myForm
         Catch ex As Exception

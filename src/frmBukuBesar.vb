@@ -47,6 +47,7 @@ Public Class frmBukuBesar
                     Me.txtNamaOut.Text = dlg.strValue2
                     Me.txtKetOut.Text = dlg.strValue3
                 End If
+                dlg.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show((ex.Message), "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -81,6 +82,7 @@ Public Class frmBukuBesar
                     Me.txtIDACC2.Text = ""
                     Me.txtNmACC2.Text = ""
                 End If
+                dlg.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show((ex.Message), "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -119,6 +121,7 @@ Public Class frmBukuBesar
                         Me.txtNmACC1.Text = dlg.strValue2
                     End If
                 End If
+                dlg.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show((ex.Message), "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -106,6 +106,7 @@ Public Class frmBukuPembantu
                     txtNamaOut.Text = objSearch.strValue2
                     txtKetOut.Text = objSearch.strValue3
                 End If
+                objSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -136,6 +137,7 @@ Public Class frmBukuPembantu
                     txtIDSub.Text = objSearch.strValue1
                     txtNamaSub.Text = objSearch.strValue2
                 End If
+                objSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -178,6 +180,7 @@ Public Class frmBukuPembantu
                     txtIDACC2.Text = ""
                     txtNmACC2.Text = ""
                 End If
+                objSearch.Dispose()
             End If
 
         Catch ex As Exception
@@ -222,6 +225,7 @@ Public Class frmBukuPembantu
                         txtNmACC1.Text = objSearch.strValue2
                     End If
                 End If
+                objSearch.Dispose()
             End If
 
         Catch ex As Exception

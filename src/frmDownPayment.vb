@@ -598,6 +598,7 @@ Public Class frmDownPayment
                 txtOutlet.Text = formSearch.strValue2
                 txtTotalPO.Text = formSearch.decValue4
             End If
+            formSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -641,6 +642,7 @@ Public Class frmDownPayment
                 txtOutlet.Text = ""
                 txtTotalPO.Text = 0
             End If
+            formSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -446,6 +446,7 @@ Public Class frmHarga
                     txtKdBarang.Text = iForm.strValue1
                     txtNamaBarang.Text = iForm.strValue2
                 End If
+                iForm.Dispose()
 
             End If
 
@@ -484,6 +485,7 @@ Public Class frmHarga
                     txtKdSupplier.Text = iForm.strValue1
                     txtNamaSupplier.Text = iForm.strValue2
                 End If
+                iForm.Dispose()
 
             End If
 

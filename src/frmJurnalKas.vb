@@ -984,6 +984,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
                     txtNoAccount.Text = IC.strValue1
                     cboNamaAccount.Text = IC.strValue2
                 End If
+                IC.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1012,6 +1013,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
                     ' Only the payment name is kept on the header, not its number.
                     txtPayment.Text = IC.strValue2
                 End If
+                IC.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1047,6 +1049,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
                     txtKdSubJurnal.Text = IC.strValue1
                     txtNmSubJurnal.Text = IC.strValue2
                 End If
+                IC.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

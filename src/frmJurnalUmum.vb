@@ -1064,6 +1064,7 @@ Public Class frmJurnalUmum
                 ' outlet state.
                 cboNamaAccount.Text = frmNew.strValue2
             End If
+            frmNew.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1100,6 +1101,7 @@ Public Class frmJurnalUmum
             If frmNew.bolPick Then
                 txtPayment.Text = frmNew.strValue2
             End If
+            frmNew.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1142,6 +1144,7 @@ Public Class frmJurnalUmum
                 txtKdSubJurnal.Text = frmNew.strValue1
                 txtNmSubJurnal.Text = frmNew.strValue2
             End If
+            frmNew.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -61,6 +61,7 @@ Public Class frmListPenerimaanPO
                 Else
                     Exit Sub
                 End If
+                objSearch.Dispose()
             End If
 
         Catch ex As Exception
@@ -200,6 +201,7 @@ Public Class frmListPenerimaanPO
                 Else
                     Exit Sub
                 End If
+                objSearch.Dispose()
             End If
 
         Catch ex As Exception
@@ -241,6 +243,7 @@ Public Class frmListPenerimaanPO
                 Else
                     Exit Sub
                 End If
+                objSearch.Dispose()
             End If
 
         Catch ex As Exception
@@ -278,6 +281,7 @@ order by Supplier_ID "
                 Else
                     Exit Sub
                 End If
+                objSearch.Dispose()
             End If
 
         Catch ex As Exception

@@ -754,6 +754,7 @@ Public Class frmMapCOADept
                     txtID_AccDef.Text = objForm.strValue1
                     txtNm_AccDef.Text = objForm.strValue2
                 End If
+                objForm.Dispose()
             End If
 
         Catch ex As Exception
@@ -794,6 +795,7 @@ Public Class frmMapCOADept
                     txtID_AccHPP.Text = objForm.strValue1
                     txtNm_AccHPP.Text = objForm.strValue2
                 End If
+                objForm.Dispose()
             End If
 
         Catch ex As Exception
@@ -834,6 +836,7 @@ Public Class frmMapCOADept
                     txtID_AccSJ.Text = objForm.strValue1
                     txtNm_AccSJ.Text = objForm.strValue2
                 End If
+                objForm.Dispose()
             End If
 
         Catch ex As Exception

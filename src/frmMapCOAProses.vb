@@ -444,6 +444,7 @@ Public Class frmMapCOAProses
                     txtNm_Debet1.Text = f.strValue2
 
                 End If
+                f.Dispose()
 
             End If
 
@@ -485,6 +486,7 @@ Public Class frmMapCOAProses
                     txtNm_Debet2.Text = f.strValue2
 
                 End If
+                f.Dispose()
 
             End If
 
@@ -526,6 +528,7 @@ Public Class frmMapCOAProses
                     txtNm_Kredit1.Text = f.strValue2
 
                 End If
+                f.Dispose()
 
             End If
 
@@ -567,6 +570,7 @@ Public Class frmMapCOAProses
                     txtNm_Kredit2.Text = f.strValue2
 
                 End If
+                f.Dispose()
 
             End If
 

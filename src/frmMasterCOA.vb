@@ -532,6 +532,7 @@ Public Class frmMasterCOA
                 txtkdHeader.Text = f.strValue1
                 txtNmHeader.Text = f.strValue2
             End If
+            f.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

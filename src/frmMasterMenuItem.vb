@@ -622,6 +622,7 @@ Public Class frmMasterMenuItem
                     cboMenuItem.Text = fSearchBox.strValue2
                     txtKdMenuItem.Text = fSearchBox.strValue1
                 End If
+                fSearchBox.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -632,6 +632,7 @@ Public Class frmMasterProduksi
                     txtNmBrgBahan.Text = diagSearch.strValue2
                     lblSatuanBahan.Text = diagSearch.strValue3
                 End If
+                diagSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -755,6 +756,7 @@ Public Class frmMasterProduksi
                     txtNmBrgHasil.Text = diagSearch.strValue2
                     lblSatuanHasil.Text = diagSearch.strValue3
                 End If
+                diagSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -44,6 +44,7 @@ Public Class frmNeracaOutlet
                     txtNamaOut.Text = objForm.strValue2
                     txtKetOut.Text = objForm.strValue3
                 End If
+                objForm.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -43,6 +43,7 @@ Public Class frmNeracaSaldo
                     txtKetOut.Text = f.strValue3
 
                 End If
+                f.Dispose()
 
 
             End If

@@ -425,6 +425,7 @@ Public Class frmOutlet
                 txtNoACC.Text = SForm.strValue1
                 txtNmACC.Text = SForm.strValue2
             End If
+            SForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally

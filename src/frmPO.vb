@@ -1141,6 +1141,7 @@ Public Class frmPO
                     txtHarga.Text = obj_SearchBox.decValue6
 
                 End If
+                obj_SearchBox.Dispose()
                 ' Runs even when the search was cancelled, recomputing from whatever the fields
                 ' hold.
                 Call HitungTotalBarang()
@@ -1182,6 +1183,7 @@ Public Class frmPO
                     LoadGridItem()
                     btnNew.PerformClick()
                 End If
+                obj_SearchBox.Dispose()
             End If
 
         Catch ex As Exception
@@ -1240,6 +1242,7 @@ Public Class frmPO
                     ShowHeader()
                     LoadGridItem()
                 End If
+                obj_SearchBox.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -57,6 +57,7 @@ Public Class frmPOActive
                 txtNamaOut.Text = ObjTmp.strValue2
                 txtKetOut.Text = ObjTmp.strValue3
             End If
+            ObjTmp.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
@@ -184,6 +185,7 @@ Public Class frmPOActive
                 txtIDSup.Text = ObjTmp.strValue1
                 txtNamaSup.Text = ObjTmp.strValue2
             End If
+            ObjTmp.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally

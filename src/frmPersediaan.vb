@@ -54,6 +54,7 @@ Public Class frmPersediaan
                 txtNamaOut.Text = myForm.strValue2
                 txtKetOut.Text = myForm.strValue3
             End If
+            myForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally
@@ -195,6 +196,7 @@ Public Class frmPersediaan
                 txtKdBarangAkhir.Text = ""
                 txtNamaBarangAkhir.Text = ""
             End If
+            myForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally
@@ -234,6 +236,7 @@ Public Class frmPersediaan
                 End If
 
             End If
+            myForm.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Stop)
         Finally

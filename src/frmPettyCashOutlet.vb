@@ -55,6 +55,7 @@ Public Class frmPettyCashOutlet
                     txtKetOut.Text = AboutBox.strValue3
 
                 End If
+                AboutBox.Dispose()
             End If
 
         Catch ex As Exception
@@ -197,6 +198,7 @@ Public Class frmPettyCashOutlet
                     txtKdBarangAkhir.Text = ""
                     txtNamaBarangAkhir.Text = ""
                 End If
+                AboutBox.Dispose()
             End If
 
         Catch ex As Exception
@@ -244,6 +246,7 @@ Public Class frmPettyCashOutlet
                         txtNamaBarangAwal.Text = AboutBox.strValue2
                     End If
                 End If
+                AboutBox.Dispose()
             End If
 
         Catch ex As Exception

@@ -39,6 +39,7 @@ Public Class frmProsesDataSales
                         txtKetOut.Text = .strValue3
 
                     End If
+                    .Dispose()
                 End With
             End If
         Catch ex As Exception

@@ -815,6 +815,7 @@ Public Class frmRecipe
                 txtKdBarang.Text = frmSearchBox.strValue1
                 txtSatuan.Text = frmSearchBox.strValue3
             End If
+            frmSearchBox.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -853,6 +854,7 @@ Public Class frmRecipe
                 ' matching this name.
                 cboCopyMenu.Text = frmSearchBox.strValue2
             End If
+            frmSearchBox.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -49,6 +49,7 @@ Public Class frmRugiLabaCompare
                 If sb.bolPick = True Then
                     txtIDOut.Text = sb.strValue1 : txtNamaOut.Text = sb.strValue2 : txtKetOut.Text = sb.strValue3
                 End If
+                sb.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -569,6 +569,7 @@ Public Class frmSendData
                 DGVGrid.DataSource = Nothing
                 DGVGrid.Refresh()
             End If
+            frmCari.Dispose()
 
         Catch ex As Exception
             DGVGrid.DataSource = Nothing

@@ -548,6 +548,7 @@ Public Class frmTransAP
                 txtOutletID.Text = frmSearch.strValue1
                 txtOutletName.Text = frmSearch.strValue2
             End If
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1112,6 +1113,7 @@ Public Class frmTransAP
                 ' supplier are dropped.
                 LoadGridItem()
             End If
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1163,6 +1165,7 @@ Public Class frmTransAP
                 txtTagihan.Text = frmSearch.decValue5
                 txtSisaBayar.Text = frmSearch.decValue6
             End If
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1209,6 +1212,7 @@ Public Class frmTransAP
                 End If
 
             End If
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -1084,6 +1084,7 @@ Public Class frmTransInvoice
                 LoadGridDP()
 
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1125,6 +1126,7 @@ Public Class frmTransInvoice
                 txtNilaiROG.Text = 0
 
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1163,6 +1165,7 @@ Public Class frmTransInvoice
                 txtNilaiROG.Text = frm.decValue6
 
             End If
+            frm.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

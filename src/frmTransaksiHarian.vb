@@ -53,6 +53,7 @@ Public Class frmTransaksiHarian
                 txtKetOut.Text = searchNoCol.strValue3
 
             End If
+            searchNoCol.Dispose()
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally

@@ -1003,6 +1003,7 @@ Public Class frmTransferPerlengkapan
                     ' stock in unit 3.
                     decStockSaatIni = frmSearch.decValue6
                 End If
+                frmSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1039,6 +1040,7 @@ Public Class frmTransferPerlengkapan
                     ShowHeader()
                     LoadGridItem()
                 End If
+                frmSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1071,6 +1073,7 @@ Public Class frmTransferPerlengkapan
                     ShowHeader()
                     LoadGridItem()
                 End If
+                frmSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
