@@ -21,6 +21,7 @@ Public Class frmCategoryItem
                 btnEdit.Visible = False
             Case "EDIT"
                 btnNew.Visible = False
+                btnSave.Enabled = False
         End Select
     End Sub
 
@@ -83,6 +84,8 @@ Public Class frmCategoryItem
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
+
         If txtNama.Text = "" Then
             MessageBox.Show("Data Belum Lengkap!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtNama.Focus()

@@ -54,6 +54,7 @@ Public Class frmDaftarNamaKas
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
             Case "FULL"
                 btnNew.Visible = True
                 btnEdit.Visible = True
@@ -277,6 +278,7 @@ Public Class frmDaftarNamaKas
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
 
         '-- Validasi Input
         If txtKode.Text = "" Or txtNama.Text = "" Then

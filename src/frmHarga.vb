@@ -41,6 +41,7 @@ Public Class frmHarga
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
             Case "FULL"
                 btnNew.Visible = True
                 btnEdit.Visible = True
@@ -197,6 +198,7 @@ Public Class frmHarga
 
 
     Private Sub btnSave_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
 
         If txtKdBarang.Text = "" Or txtNamaBarang.Text = "" Or _
             txtKdSupplier.Text = "" Or txtNamaSupplier.Text = "" Or _

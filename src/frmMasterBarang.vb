@@ -25,6 +25,7 @@ Public Class frmMasterBarang
                 btnEdit.Visible = False
             Case "EDIT"
                 btnNew.Visible = False
+                btnSave.Enabled = False
         End Select
     End Sub
 
@@ -99,6 +100,8 @@ Public Class frmMasterBarang
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
+
         If txtKode.Text = "" Or txtNama.Text = "" Or txtSatuan1.Text = "" Or txtSatuan3.Text = "" Or txtPembagi.Text = "" Or txtHPP.Text = "" Then
             MessageBox.Show("Data Belum Lengkap!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtKode.Focus()

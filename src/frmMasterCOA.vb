@@ -42,6 +42,7 @@ Public Class frmMasterCOA
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
 
             Case "FULL"
                 btnNew.Visible = True
@@ -291,6 +292,8 @@ Public Class frmMasterCOA
         LoadGridChild()
     End Sub
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
+
         Dim strKodeAcc As String
         Dim intCurrentRowIndex As Integer
 

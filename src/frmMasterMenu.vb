@@ -38,6 +38,7 @@ Public Class frmMasterMenu
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
             Case "FULL"
                 btnNew.Visible = True
                 btnEdit.Visible = True
@@ -244,6 +245,8 @@ Public Class frmMasterMenu
     End Sub
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
+
         '-------------------------------------
         '   SIMPAN DATA
         '-------------------------------------

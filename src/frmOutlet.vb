@@ -37,6 +37,7 @@ Public Class frmOutlet
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
             Case "FULL"
                 btnNew.Visible = True
                 btnEdit.Visible = True
@@ -177,6 +178,8 @@ Public Class frmOutlet
     End Function
 
     Private Sub btnSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
+
         ' This blocks the blank category, because its text is empty.
         If txtKode.Text = "" Or txtNama.Text = "" Or txtKeterangan.Text = "" Or txtAlamat.Text = "" Or cboKategori.Text = "" Then
             MessageBox.Show("Data Belum Lengkap!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -22,6 +22,7 @@ Public Class frmSyaratBayar
                 btnEdit.Visible = False
             Case "EDIT"
                 btnNew.Visible = False
+                btnSave.Enabled = False
         End Select
     End Sub
 
@@ -88,6 +89,8 @@ Public Class frmSyaratBayar
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
+
         If txtNama.Text = "" Or txtHari.Text = "" Then
             MessageBox.Show("Data Belum Lengkap!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
             txtNama.Focus()

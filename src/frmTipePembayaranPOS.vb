@@ -40,6 +40,7 @@ Public Class frmTipePembayaranPOS
                 btnNew.Visible = False
                 btnEdit.Visible = True
                 btnSave.Visible = True
+                btnSave.Enabled = False
             Case "FULL"
                 btnNew.Visible = True
                 btnEdit.Visible = True
@@ -142,6 +143,7 @@ Public Class frmTipePembayaranPOS
     End Function
 
     Private Sub btnSave_Click(sender As Object, e As EventArgs) Handles btnSave.Click
+        If strTypeEksekusi = "INSERT" AndAlso Not btnNew.Visible Then Exit Sub
 
         If txtKode.Text = "" Or txtNama.Text = "" Then
             MessageBox.Show("Data Belum Lengkap!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
