@@ -88,6 +88,19 @@ Public Class MastersTests
             f.Show()
             Assert.False(f.btnSave.Visible OrElse f.btnNew.Visible OrElse f.btnEdit.Visible)
         End Using
+        ' With EDIT access it edits suppliers but adds none.
+        Sql("update Addition_DataKaryawan_Akses set txtAkses = 'EDIT' where intID_Karyawan = 951 and txtAplikasi = 'frmSupplier'")
+        Using f As New frmSupplier
+            f.Show()
+            f.txtKode.Text = "T9S3"
+            f.txtNama.Text = "UJI9 PEMASOK"
+            f.txtAlamat.Text = "Jl. Uji 3"
+            f.txtTelpFax.Text = "021-555"
+            f.txtCP.Text = "Budi"
+            f.txtSaldo.Text = "0"
+            Assert.Empty(Drive(Sub() f.btnSave.PerformClick()))
+            Assert.Empty(Sql("select 1 from Master_Supplier where Supplier_ID = 'T9S3'").Rows)
+        End Using
     End Sub
 
     <Fact>

@@ -33,7 +33,7 @@ Public Class PurchasingTests
         Sql("delete from TerimaROG_Header where Kd_Outlet = 'TPA'")
         Sql("delete from PO_Detail where PO_Num in " & po)
         For Each table In {"TransAP_Detail", "TransAP_Header", "Invoice_Detail", "Invoice_Header", "Down_Payment", "PO_Header", "Master_Harga", "Master_Supplier"}
-            Sql("delete from " & table & " where Supplier_ID = 'T13'")
+            Sql("delete from " & table & " where Supplier_ID in ('T13', 'T13B')")
         Next
         Sql("delete from Master_Barang where Kd_Barang like 'TPB0_'")
         Sql("delete from Master_Outlet where Kd_Outlet = 'TPA'")
@@ -172,7 +172,9 @@ Public Class PurchasingTests
             Assert.Contains("@Terima_Num = " & noROG, header)
             Assert.Equal({"TPB01 60000.00"}, note.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kd_Barang") & " " & r("Nilai"))))
 
-            ' Invoice Supplier: the receipt (1 BOX at 60000) is invoiced, and printed.
+            ' Invoice Supplier: the receipt (1 BOX at 60000) is invoiced, and printed. Another
+            ' supplier's invoice has the same number.
+            Sql("insert into Invoice_Header (Invoice_Num, Supplier_ID, Tgl_Invoice, Tgl_JatuhTempo, Total_Invoice) values ('INV-T13-01', 'T13B', curdate() - interval 3 day, curdate(), 1)")
             Dim inv As frmTransInvoice = Nothing
             msgs = Drive(Sub()
                              menu.InvoiceSupplierToolStripMenuItem.PerformClick()

@@ -45,6 +45,11 @@ Public Class StartTests
                 Dim msgs = Drive(Sub() menu.ChangePasswordToolStripMenuItem.PerformClick(),
                                  Sub(f)
                                      Dim dlg As frmGantiPass = f
+                                     ' A password of 32 characters would be stored cut short.
+                                     dlg.txtOld.Text = "admin"
+                                     dlg.txtNew.Text = New String("x"c, 32)
+                                     dlg.txtNewRetype.Text = dlg.txtNew.Text
+                                     dlg.Button1.PerformClick()
                                      dlg.txtOld.Text = "wrong"
                                      dlg.txtNew.Text = "rahasia"
                                      dlg.txtNewRetype.Text = "rahasia"
@@ -52,7 +57,7 @@ Public Class StartTests
                                      dlg.txtOld.Text = "admin"
                                      dlg.Button1.PerformClick()
                                  End Sub)
-                Assert.Equal({"Password Lama Salah!", "Yakin Password akan diubah...?", "Password berhasil diubah"}, msgs)
+                Assert.Equal({"Password Baru Terlalu Panjang!", "Password Lama Salah!", "Yakin Password akan diubah...?", "Password berhasil diubah"}, msgs)
             End Using
             Using loginForm As New frmLogin
                 loginForm.Show()
