@@ -1,4 +1,4 @@
--- Master screens (1): users and their access (frmKaryawan), COA, Daftar Nama Kas, Harga, Supplier,
+-- Master screens: users and their access (frmKaryawan), COA, Daftar Nama Kas, Harga, Supplier,
 -- Tipe Pembayaran POS and Outlet with its account balances.
 -- Re-runnable: loaded on every start. Views list their columns in the order the forms read them
 -- by index; inside procedure bodies every column is qualified (a bare name that matches a

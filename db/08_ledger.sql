@@ -1,6 +1,6 @@
 -- Ledger reports: Buku Besar, Buku Pembantu, Neraca Saldo (period and comparison), Neraca Outlet,
 -- Rugi Laba and its comparison, all computed from the posted journals (Jurnal_Header / Jurnal_Detail),
--- and the account lookup of the ledger screens (their sub-journal lookup spAccountSubJurnal is issue 12's, db/06).
+-- and the account lookup of the ledger screens (their sub-journal lookup spAccountSubJurnal is in db/06_journals.sql).
 -- Re-runnable: loaded on every start.
 -- Balances are debit minus credit, turned to the account's own side (Master_COA.Cat_Acc) where a
 -- report shows one figure. Accounts 1xx-3xx are the balance sheet, 4xx and above profit and loss.

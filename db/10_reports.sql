@@ -1,6 +1,6 @@
 -- Outlet and inventory reports (Laporan > Persediaan, Inventory, Sales): the report procedures over
 -- the head office's stock tables (02_inventory.sql) and the outlet data that Receive Data loads
--- (09_sync.sql).
+-- (05_sync.sql).
 DELIMITER //
 
 -- Persediaan: per item of a code range, the outlet's stock over a period (Persediaan, written by the

@@ -48,7 +48,7 @@ Public Module TdsTypes
             Case &H28 ' DATEN
                 If r.ReadByte() = 0 Then Return DBNull.Value
                 Dim b() As Byte = r.ReadBytes(3)
-                Return New DateTime(1, 1, 1).AddDays(b(0) Or (CInt(b(1)) << 8) Or (CInt(b(2)) << 16))
+                Return DateTime.MinValue.AddDays(b(0) Or (CInt(b(1)) << 8) Or (CInt(b(2)) << 16))
             Case &HA7, &HAF, &HE7, &HEF, &HA5, &HAD ' varchar char nvarchar nchar varbinary binary
                 Dim max As Integer = r.ReadUInt16()
                 If t <> &HA5 AndAlso t <> &HAD Then r.ReadBytes(5)
@@ -176,7 +176,7 @@ Public Module TdsTypes
                 w.Write(CByte(17)) : w.Write(CByte(If(d < 0, 0, 1)))
                 w.Write(bits(0)) : w.Write(bits(1)) : w.Write(bits(2)) : w.Write(0)
             Case &H28
-                Dim days As Integer = CDate(v).Subtract(New DateTime(1, 1, 1)).Days
+                Dim days As Integer = CDate(v).Subtract(DateTime.MinValue).Days
                 w.Write(CByte(3)) : w.Write(CByte(days And 255)) : w.Write(CByte((days >> 8) And 255)) : w.Write(CByte(days >> 16))
             Case &H6F
                 Dim dt As DateTime = CDate(v)

@@ -18,7 +18,7 @@ Public Class InputValidationTests
         Assert.False(Refused(ValidationType.Only_Decimal, "12", sep))
         Assert.True(Refused(ValidationType.Only_Decimal, "12" & sep & "5", sep))
         Assert.True(Refused(ValidationType.Only_Decimal, "12", "a"c))
-        Assert.False(Refused(ValidationType.Only_Decimal, "12", ChrW(8)))
+        Assert.False(Refused(ValidationType.Only_Decimal, "12", ControlChars.Back))
     End Sub
 
     <Fact>
