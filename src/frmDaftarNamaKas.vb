@@ -4,7 +4,7 @@ Imports ClassLibrary1
 Public Class frmDaftarNamaKas
     Dim strTypeEksekusi As String
 
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDaftarNamaKas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim DBServerDesc As String
 
         If gStrDBServerName = "." Then

@@ -4,7 +4,7 @@ Public Class frmDaftarNamaKasFinance
 
     Dim strTypeEksekusi As String
 
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDaftarNamaKasFinance_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim serverName As String
         If (gStrDBServerName = ".") Then

@@ -7,7 +7,7 @@ Imports BrotherLib.FileDirs
 ''' one report type.
 ''' </summary>
 Public Class frmDataOutlet
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmDataOutlet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim vServer As String
         If gStrDBServerName = "." Then vServer = "(local)" Else vServer = gStrDBServerName
 

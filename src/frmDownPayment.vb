@@ -8,7 +8,7 @@ Imports System.Globalization
 Public Class frmDownPayment
     Dim strTypeEksekusi As String
 
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmDownPayment_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim strDBServerName As String
         If gStrDBServerName = "." Then
             strDBServerName = "(local)"

@@ -5,7 +5,7 @@ Public Class frmHarga
 
     Dim strTypeEksekusi, strNilai As String
 
-    Private Sub frmKFStrukAddUser_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmHarga_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim srvname As String
 
@@ -339,7 +339,7 @@ Public Class frmHarga
         End Try
     End Sub
 
-    Private Sub txtNama_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKdBarang.KeyPress
+    Private Sub txtKdBarang_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtKdBarang.KeyPress
         e.KeyChar = Char.ToUpper(e.KeyChar)
     End Sub
 

@@ -5,7 +5,7 @@ Public Class frmKaryawan
 
     Private strTypeEksekusi As String
 
-    Private Sub frmKFStrukAddUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmKaryawan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim strServerName As String
 

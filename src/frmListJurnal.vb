@@ -10,7 +10,7 @@ Public Class frmListJurnal
     Dim strAplikasi As String
     Dim ComboBarangDS As New DataSet
     Dim bolChangeDetail As Boolean = False
-    Private Sub frmJurnalUmum_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmListJurnal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strPart As String
         If gStrDBServerName = "." Then
             strPart = "(local)"

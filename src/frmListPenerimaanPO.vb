@@ -10,7 +10,7 @@ Imports System.Threading
 ''' period.
 ''' </summary>
 Public Class frmListPenerimaanPO
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmListPenerimaanPO_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim servername As String
 
         If gStrDBServerName = "." Then

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Public Class frmMasterMenu
     Dim strTypeEksekusi As String  ''' <<<<-------( INSERT / UPDATE / SHOW DATA )   .....!!!!!
 
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMasterMenu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strDBServerNameConn As String
 
         If gStrDBServerName = "." Then

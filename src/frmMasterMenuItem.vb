@@ -16,7 +16,7 @@ Public Class frmMasterMenuItem
     Dim ComboItemDS As DataSet = New DataSet
 
 #Region "LOAD DATA"
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmMasterMenuItem_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim StrServer As String
 
         If gStrDBServerName = "." Then

@@ -4,7 +4,7 @@ Imports System.Globalization
 
 Public Class frmNeracaOutlet
 
-    Private Sub frmBukuBesar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmNeracaOutlet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim strServerName As String
 
         If gStrDBServerName = "." Then

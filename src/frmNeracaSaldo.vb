@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Threading
 
 Public Class frmNeracaSaldo
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmNeracaSaldo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strServerName As String
         If gStrDBServerName = "." Then
             strServerName = "(local)"

@@ -6,7 +6,7 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmOutlet
     Dim strTypeEksekusi As String
-    Private Sub frmKFStrukAddUser_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
+    Private Sub frmOutlet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
         Dim StrServer As String
 
         If gStrDBServerName = "." Then

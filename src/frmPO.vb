@@ -27,7 +27,7 @@ Public Class frmPO
     ''' Order matters here. btnNewPO resets the header to "NEW ID" before the item grid loads, and
     ''' the date range must be set before LoadGrid reads it.
     ''' </summary>
-    Private Sub frmJurnalKas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmPO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim server As String
         If gStrDBServerName = "." Then
             server = "(local)"

@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 Imports System.Threading
 
 Public Class frmPenjualan
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPenjualan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim serverName As String
         If gStrDBServerName = "." Then serverName = "(local)" Else serverName = gStrDBServerName
         ' DateAdd clamps the day to the end of the shorter month. For example, the 31st minus one

@@ -3,7 +3,7 @@ Imports System.Data.SqlClient
 Imports System.Threading
 Public Class frmPersediaan
 
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles Me.Load
+    Private Sub frmPersediaan_Load(sender As Object, e As EventArgs) Handles Me.Load
         Dim strServer As String
 
         If gStrDBServerName = "." Then

@@ -7,7 +7,7 @@ Imports System.Globalization
 ''' </summary>
 Public Class frmRecipe
     ''' <summary>
-    ''' Holds the editor mode. btnSave_Click_1 only tests for "INSERT", and every other value
+    ''' Holds the editor mode. btnSave_Click only tests for "INSERT", and every other value
     ''' replaces the current row.
     ''' </summary>
     Private strTypeEksekusi As String
@@ -17,7 +17,7 @@ Public Class frmRecipe
     ''' </summary>
     Private ComboBarangDS As DataSet = New DataSet
 
-    Private Sub frmKFStrukAddUser_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmRecipe_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
         Dim strServerName As String
 
         If gStrDBServerName = "." Then
@@ -38,7 +38,7 @@ Public Class frmRecipe
         Dim col As Integer
 
         ' Sorting is turned off on every item column so appended rows stay at the bottom, where
-        ' btnSave_Click_1 picks them up.
+        ' btnSave_Click picks them up.
         For Each i In DGVGridChild.Columns
             DGVGridChild.Columns(col).SortMode = DataGridViewColumnSortMode.NotSortable
             col = col + 1
@@ -387,7 +387,7 @@ Public Class frmRecipe
         End Try
     End Sub
 
-    Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveRecipe.Click
+    Private Sub btnSaveRecipe_Click(sender As System.Object, e As System.EventArgs) Handles btnSaveRecipe.Click
         ' A recipe with no rows is refused, so this screen never saves an empty recipe.
         If DGVGridChild.Rows.Count <= 0 Then
             MessageBox.Show("Recipe belum ditambahkan!", "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -649,12 +649,12 @@ Public Class frmRecipe
 
         ' Rows of ComboBarangDS.Tables(0) line up with the combo items because that table is the
         ' combo's data source. Index 0 is the NULL row and gives an empty code, which
-        ' btnSave_Click_1 rejects.
+        ' btnSave_Click rejects.
         txtKdBarang.Text = ComboBarangDS.Tables(0).Rows(cbIndex).ItemArray(0).ToString
         txtSatuan.Text = ComboBarangDS.Tables(0).Rows(cbIndex).ItemArray(2).ToString
     End Sub
 
-    Private Sub btnSave_Click_1(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
+    Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
         If txtKdBarang.Text = "" Or txtQty.Text = "" Then
             MessageBox.Show("Barang belum lengkap!", "Failed Add Item", MessageBoxButtons.OK, MessageBoxIcon.Information)
             txtQty.Focus()

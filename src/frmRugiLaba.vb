@@ -8,7 +8,7 @@ Imports System.Threading.Thread
 
 
 Public Class frmRugiLaba
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRugiLaba_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strServer As String
 
         If gStrDBServerName = "." Then

@@ -7,7 +7,7 @@ Imports System.Globalization
 
 Public Class frmRugiLabaCompare
 
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmRugiLabaCompare_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strServerName As String
         If gStrDBServerName = "." Then
             strServerName = "(local)"
@@ -28,7 +28,7 @@ Public Class frmRugiLabaCompare
     ''' Changing the first month always overwrites the second, so the second month must be picked
     ''' last.
     ''' </summary>
-    Private Sub dtFrom_ValueChanged(sender As Object, e As EventArgs) Handles dtFromPerbandingan.ValueChanged
+    Private Sub dtFromPerbandingan_ValueChanged(sender As Object, e As EventArgs) Handles dtFromPerbandingan.ValueChanged
         dtToPerbandingan.Value = dtFromPerbandingan.Value
     End Sub
 

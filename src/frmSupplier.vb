@@ -2,7 +2,7 @@ Imports System.Data.SqlClient
 
 Public Class frmSupplier
     Private strTypeEksekusi As String
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim StrServer As String
 
         If gStrDBServerName = "." Then StrServer = "(local)" Else StrServer = gStrDBServerName

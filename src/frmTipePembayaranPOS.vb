@@ -8,7 +8,7 @@ Public Class frmTipePembayaranPOS
 
     Dim strTypeEksekusi As String
 
-    Private Sub frmKFStrukAddUser_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTipePembayaranPOS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim STRDBSERVERX As String
 

@@ -22,7 +22,7 @@ Public Class frmTransAP
     ''' Order matters: validators first, then a new blank entry, the date range, the grid loads, and
     ''' finally the access-based button visibility.
     ''' </summary>
-    Private Sub frmJurnalKas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmTransAP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
         Dim strServerName As String
         If gStrDBServerName = "." Then
@@ -1015,7 +1015,7 @@ Public Class frmTransAP
         End If
     End Sub
 
-    Private Sub txtNoINV_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNoAP.KeyPress
+    Private Sub txtNoAP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtNoAP.KeyPress
         e.KeyChar = Char.ToUpper(e.KeyChar)
     End Sub
 
@@ -1023,7 +1023,7 @@ Public Class frmTransAP
         e.KeyChar = Char.ToUpper(e.KeyChar)
     End Sub
 
-    Private Sub txtKetROG_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKeterangan.KeyPress
+    Private Sub txtKeterangan_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKeterangan.KeyPress
         ' Enter is swallowed so the multiline remarks box gets no line breaks; other keys are
         ' uppercased.
         If Asc(e.KeyChar) = 13 Then
@@ -1224,7 +1224,7 @@ Public Class frmTransAP
     ''' <summary>
     ''' The Save button's colour follows its enabled state: green when enabled, red when disabled.
     ''' </summary>
-    Private Sub btnSaveINV_EnabledChanged(sender As Object, e As EventArgs) Handles btnSaveAP.EnabledChanged
+    Private Sub btnSaveAP_EnabledChanged(sender As Object, e As EventArgs) Handles btnSaveAP.EnabledChanged
         If btnSaveAP.Enabled Then
             btnSaveAP.BackColor = Color.Green
         Else

@@ -35,7 +35,7 @@ Public Class frmTransInvoice
     Private strPO As String = ""
 
 
-    Private Sub frmJurnalKas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTransInvoice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strServerName As String
 
         If gStrDBServerName = "." Then
@@ -967,7 +967,7 @@ Public Class frmTransInvoice
         e.KeyChar = Char.ToUpper(e.KeyChar)
     End Sub
 
-    Private Sub txtKetROG_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKeterangan.KeyPress
+    Private Sub txtKeterangan_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKeterangan.KeyPress
         ' Enter is swallowed so the multiline remark never gets a line break. Other keys are
         ' uppercased.
         If Asc(e.KeyChar) = 13 Then
@@ -1032,7 +1032,7 @@ Public Class frmTransInvoice
         HitungTotalInvoice()
 
     End Sub
-    Private Sub txtbeban_Leave(sender As Object, e As EventArgs) Handles txtBeban.Leave
+    Private Sub txtBeban_Leave(sender As Object, e As EventArgs) Handles txtBeban.Leave
         txtBeban.Text = FormatCurrency(txtBeban.Text)
         HitungTotalInvoice()
 
@@ -1175,7 +1175,7 @@ Public Class frmTransInvoice
 
     End Sub
 
-    Private Sub btnSaveROG_EnabledChanged(sender As Object, e As EventArgs) Handles btnSaveINV.EnabledChanged
+    Private Sub btnSaveINV_EnabledChanged(sender As Object, e As EventArgs) Handles btnSaveINV.EnabledChanged
         ' Green or red shows at a glance whether saving is possible.
         If btnSaveINV.Enabled = True Then
             btnSaveINV.BackColor = System.Drawing.Color.Green

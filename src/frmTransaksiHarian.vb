@@ -1,7 +1,7 @@
 Imports System.Data.SqlClient
 
 Public Class frmTransaksiHarian
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTransaksiHarian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strServerName As String
         If gStrDBServerName = "." Then
             strServerName = "(local)"

@@ -33,7 +33,7 @@ Public Class frmTransferPerlengkapan
     Dim cmdPersediaanDetail As New SqlCommand
     Dim cmdJurnalDetail As New SqlCommand
 
-    Private Sub frmJurnalKas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmTransferPerlengkapan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strServer As String = ""
         If gStrDBServerName = "." Then
             strServer = "(local)"
@@ -924,7 +924,7 @@ Public Class frmTransferPerlengkapan
     ''' <summary>
     ''' Enter is swallowed so the note gets no line breaks from the keyboard.
     ''' </summary>
-    Private Sub txtKetPO_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKetTI.KeyPress
+    Private Sub txtKetTI_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKetTI.KeyPress
         If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
@@ -1082,7 +1082,7 @@ Public Class frmTransferPerlengkapan
         End Try
     End Sub
 
-    Private Sub btnSavePO_EnabledChanged(sender As Object, e As EventArgs) Handles btnSaveAll.EnabledChanged
+    Private Sub btnSaveAll_EnabledChanged(sender As Object, e As EventArgs) Handles btnSaveAll.EnabledChanged
         If btnSaveAll.Enabled = True Then
             btnSaveAll.BackColor = Color.Green
         Else
