@@ -494,7 +494,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
         bolChangeDetail = True
     End Sub
 
-    Private Sub btnSave_Click_1(sender As Object, e As EventArgs) Handles btnAdd.Click
+    Private Sub btnAdd_Click(sender As Object, e As EventArgs) Handles btnAdd.Click
         Try
             If txtNoAccount.Text = "" Then
                 MessageBox.Show("Account belum diisi!", "Failed Add Item", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -971,8 +971,8 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
             ' A second search box is not opened while one is already shown.
             If Application.OpenForms.OfType(Of SearchBox)().Any() Then
             Else
-                Dim IC As SearchBox = New SearchBox
-                With IC
+                Dim frmSearch As SearchBox = New SearchBox
+                With frmSearch
                     .Text = "Search Account"
                     .ShowIcon = True
                     .Refresh()
@@ -980,11 +980,11 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
                     .ShowDialog()
                 End With
 
-                If IC.bolPick = True Then
-                    txtNoAccount.Text = IC.strValue1
-                    cboNamaAccount.Text = IC.strValue2
+                If frmSearch.bolPick = True Then
+                    txtNoAccount.Text = frmSearch.strValue1
+                    cboNamaAccount.Text = frmSearch.strValue2
                 End If
-                IC.Dispose()
+                frmSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1000,8 +1000,8 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
 
             If Application.OpenForms.OfType(Of SearchBox)().Any() Then
             Else
-                Dim IC As SearchBox = New SearchBox
-                With IC
+                Dim frmSearch As SearchBox = New SearchBox
+                With frmSearch
                     .Text = "Search Payment"
                     .ShowIcon = True
                     .Refresh()
@@ -1009,11 +1009,11 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
                     .ShowDialog()
                 End With
 
-                If IC.bolPick = True Then
+                If frmSearch.bolPick = True Then
                     ' Only the payment name is kept on the header, not its number.
-                    txtPayment.Text = IC.strValue2
+                    txtPayment.Text = frmSearch.strValue2
                 End If
-                IC.Dispose()
+                frmSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1036,8 +1036,8 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
 
             If Application.OpenForms.OfType(Of SearchBox)().Any() Then
             Else
-                Dim IC As SearchBox = New SearchBox
-                With IC
+                Dim frmSearch As SearchBox = New SearchBox
+                With frmSearch
                     .Text = "Search Sub Jurnal"
                     .ShowIcon = True
                     .Refresh()
@@ -1045,11 +1045,11 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
                     .ShowDialog()
                 End With
 
-                If IC.bolPick = True Then
-                    txtKdSubJurnal.Text = IC.strValue1
-                    txtNmSubJurnal.Text = IC.strValue2
+                If frmSearch.bolPick = True Then
+                    txtKdSubJurnal.Text = frmSearch.strValue1
+                    txtNmSubJurnal.Text = frmSearch.strValue2
                 End If
-                IC.Dispose()
+                frmSearch.Dispose()
             End If
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1087,9 +1087,9 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
             ' afterwards.
             daReport.Fill(dtReport)
 
-            Dim IC As frmPrint
-            IC = New frmPrint
-            With IC
+            Dim objPrint As frmPrint
+            objPrint = New frmPrint
+            With objPrint
                 .MdiParent = Me.ParentForm
                 .Text = .Text & " - Report " & strDescReport
                 .Label1.Text = "Report " & strDescReport
@@ -1127,9 +1127,9 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
             Dim daReport = New SqlDataAdapter(CmdReport)
             daReport.Fill(dtReport)
 
-            Dim IC As frmPrint
-            IC = New frmPrint
-            With IC
+            Dim objPrint As frmPrint
+            objPrint = New frmPrint
+            With objPrint
                 .MdiParent = Me.ParentForm
                 .Text = .Text & " - Report " & strDescReport
                 .Label1.Text = "Report " & strDescReport

@@ -1048,8 +1048,8 @@ Public Class frmJurnalUmum
                 Exit Try
             End If
 
-            Dim frmNew As New SearchBox
-            With frmNew
+            Dim frmSearch As New SearchBox
+            With frmSearch
                 .Text = "Search Account"
                 .ShowIcon = True
                 .Refresh()
@@ -1057,14 +1057,14 @@ Public Class frmJurnalUmum
                 .ShowDialog()
             End With
 
-            If frmNew.bolPick Then
-                txtNoAccount.Text = frmNew.strValue1
+            If frmSearch.bolPick Then
+                txtNoAccount.Text = frmSearch.strValue1
                 ' Setting the combo text to a listed name selects that item, which runs
                 ' cboNamaAccount_SelectedIndexChanged again to set the account number and the
                 ' outlet state.
-                cboNamaAccount.Text = frmNew.strValue2
+                cboNamaAccount.Text = frmSearch.strValue2
             End If
-            frmNew.Dispose()
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1089,8 +1089,8 @@ Public Class frmJurnalUmum
                 Exit Try
             End If
 
-            Dim frmNew As New SearchBox
-            With frmNew
+            Dim frmSearch As New SearchBox
+            With frmSearch
                 .Text = "Search Payment"
                 .ShowIcon = True
                 .Refresh()
@@ -1098,10 +1098,10 @@ Public Class frmJurnalUmum
                 .ShowDialog()
             End With
 
-            If frmNew.bolPick Then
-                txtPayment.Text = frmNew.strValue2
+            If frmSearch.bolPick Then
+                txtPayment.Text = frmSearch.strValue2
             End If
-            frmNew.Dispose()
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -1131,8 +1131,8 @@ Public Class frmJurnalUmum
                 Exit Try
             End If
 
-            Dim frmNew As New SearchBox
-            With frmNew
+            Dim frmSearch As New SearchBox
+            With frmSearch
                 .Text = "Search Sub Jurnal"
                 .ShowIcon = True
                 .Refresh()
@@ -1140,11 +1140,11 @@ Public Class frmJurnalUmum
                 .ShowDialog()
             End With
 
-            If frmNew.bolPick Then
-                txtKdSubJurnal.Text = frmNew.strValue1
-                txtNmSubJurnal.Text = frmNew.strValue2
+            If frmSearch.bolPick Then
+                txtKdSubJurnal.Text = frmSearch.strValue1
+                txtNmSubJurnal.Text = frmSearch.strValue2
             End If
-            frmNew.Dispose()
+            frmSearch.Dispose()
 
         Catch ex As Exception
             MessageBox.Show(ex.Message, "Error Click", MessageBoxButtons.OK, MessageBoxIcon.Error)

@@ -3,7 +3,7 @@ Imports System.IO.Compression
 Imports System.Threading
 Imports System.Globalization
 Public Class frmPettyCashOutlet
-    Private Sub frmBukuBesar_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub frmPettyCashOutlet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         Dim strSvr As String
         If gStrDBServerName = "." Then
             strSvr = "(local)"
@@ -36,9 +36,9 @@ Public Class frmPettyCashOutlet
 
             Else
 
-                Dim AboutBox As SearchBox = New SearchBox
+                Dim frmSearch As SearchBox = New SearchBox
 
-                With AboutBox
+                With frmSearch
                     .Text = "Search Outlet"
                     .ShowIcon = True
                     .Refresh()
@@ -49,13 +49,13 @@ Public Class frmPettyCashOutlet
                 End With
 
 
-                If AboutBox.bolPick = True Then
-                    txtIDOut.Text = AboutBox.strValue1
-                    txtNamaOut.Text = AboutBox.strValue2
-                    txtKetOut.Text = AboutBox.strValue3
+                If frmSearch.bolPick = True Then
+                    txtIDOut.Text = frmSearch.strValue1
+                    txtNamaOut.Text = frmSearch.strValue2
+                    txtKetOut.Text = frmSearch.strValue3
 
                 End If
-                AboutBox.Dispose()
+                frmSearch.Dispose()
             End If
 
         Catch ex As Exception
@@ -177,9 +177,9 @@ Public Class frmPettyCashOutlet
 
             Else
 
-                Dim AboutBox As SearchBox = New SearchBox
+                Dim frmSearch As SearchBox = New SearchBox
 
-                With AboutBox
+                With frmSearch
                     .Text = "Search Barang"
                     .ShowIcon = True
                     .Refresh()
@@ -190,15 +190,15 @@ Public Class frmPettyCashOutlet
                 End With
 
 
-                If AboutBox.bolPick = True Then
-                    txtKdBarangAwal.Text = AboutBox.strValue1
-                    txtNamaBarangAwal.Text = AboutBox.strValue2
+                If frmSearch.bolPick = True Then
+                    txtKdBarangAwal.Text = frmSearch.strValue1
+                    txtNamaBarangAwal.Text = frmSearch.strValue2
                     ' A new start item clears the end item, because the end search only lists
                     ' codes at or above the chosen start.
                     txtKdBarangAkhir.Text = ""
                     txtNamaBarangAkhir.Text = ""
                 End If
-                AboutBox.Dispose()
+                frmSearch.Dispose()
             End If
 
         Catch ex As Exception
@@ -223,9 +223,9 @@ Public Class frmPettyCashOutlet
 
             Else
 
-                Dim AboutBox As SearchBox = New SearchBox
+                Dim frmSearch As SearchBox = New SearchBox
 
-                With AboutBox
+                With frmSearch
                     .Text = "Search Barang"
                     .ShowIcon = True
                     .Refresh()
@@ -236,17 +236,17 @@ Public Class frmPettyCashOutlet
                 End With
 
 
-                If AboutBox.bolPick = True Then
-                    txtKdBarangAkhir.Text = AboutBox.strValue1
-                    txtNamaBarangAkhir.Text = AboutBox.strValue2
+                If frmSearch.bolPick = True Then
+                    txtKdBarangAkhir.Text = frmSearch.strValue1
+                    txtNamaBarangAkhir.Text = frmSearch.strValue2
                     ' If no start item was chosen, the picked end item also becomes the start,
                     ' giving a one-item range.
                     If txtKdBarangAwal.Text = "" Then
-                        txtKdBarangAwal.Text = AboutBox.strValue1
-                        txtNamaBarangAwal.Text = AboutBox.strValue2
+                        txtKdBarangAwal.Text = frmSearch.strValue1
+                        txtNamaBarangAwal.Text = frmSearch.strValue2
                     End If
                 End If
-                AboutBox.Dispose()
+                frmSearch.Dispose()
             End If
 
         Catch ex As Exception

@@ -9,7 +9,6 @@ Imports System.Data.SqlClient
 ''' validation is the only input the save step reads.
 ''' </summary>
 Public Class frmReceiveData
-    Dim mDsMain As DataSet
     ''' <summary>
     ''' Working copy under the application folder. It is deleted and rebuilt on every folder pick,
     ''' and deleted again after a save run that finishes.
@@ -40,7 +39,7 @@ Public Class frmReceiveData
     ''' Replaced by each NyalainProgressBOX run. StopMe is called on whatever box this field holds
     ''' at that moment.
     ''' </summary>
-    Dim Progressbar As New ProgressBox
+    Dim objProgressBox As New ProgressBox
 
     ''' <summary>
     ''' Filled by GetTotalNewData from the first seven columns of spINS_Detail_Total, in this order.
@@ -59,8 +58,8 @@ Public Class frmReceiveData
     ''' thread busy until their work ends.
     ''' </summary>
     Private Sub NyalainProgressBOX()
-        Progressbar = New ProgressBox
-        Progressbar.ShowMe()
+        objProgressBox = New ProgressBox
+        objProgressBox.ShowMe()
     End Sub
 
     Private Sub frm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
@@ -229,8 +228,8 @@ Public Class frmReceiveData
                     InsertFileName(DGVGrid.Rows(i).Cells(3).Value & ".zip")
 
 
-                    Dim tenger As String = "Proses Data ke " & Format(i + 1, "#,###") & " dari " & Format(RowCount, "#,###")
-                    Progressbar.ProgressText(tenger & vbCrLf & strNama_Outlet & " - " & strNamaFile)
+                    Dim strProgress As String = "Proses Data ke " & Format(i + 1, "#,###") & " dari " & Format(RowCount, "#,###")
+                    objProgressBox.ProgressText(strProgress & vbCrLf & strNama_Outlet & " - " & strNamaFile)
 
                     timeAwal = DateTime.Now
 
@@ -319,7 +318,7 @@ Public Class frmReceiveData
 
                 Next
 
-                Progressbar.StopMe(gParentForm)
+                objProgressBox.StopMe(gParentForm)
                 MessageBox.Show("Data selesai diproses", "Finished", MessageBoxButtons.OK, MessageBoxIcon.Information)
                 btnValidasi.Enabled = False
                 btnProses.Enabled = False
@@ -334,12 +333,12 @@ Public Class frmReceiveData
             ' A file-level error ends the run at the current row. Later rows are skipped,
             ' pathinduk is kept, and Save to HO stays enabled. Pressing it again starts from the
             ' first row.
-            Progressbar.StopMe(gParentForm)
+            objProgressBox.StopMe(gParentForm)
             MessageBox.Show(sqlException.Message, "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
 
         Catch exception As Exception
 
-            Progressbar.StopMe(gParentForm)
+            objProgressBox.StopMe(gParentForm)
             LB.Items.Insert(0, " -----> Error in Row " & strNama_Outlet & " - " & strNamaFile)
 
             MessageBox.Show(exception.Message, "Failed Save", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -449,7 +448,7 @@ Public Class frmReceiveData
                 Me.Cursor = Cursors.Default
             End Try
 
-            Progressbar.StopMe(gParentForm)
+            objProgressBox.StopMe(gParentForm)
             LB.Items.Insert(0, Now.ToString() & " -----> Re-Calculate Jurnal tanggal " & dtJurnal.Value.ToString("dd MMM yyyy") & " : FINISH")
             MessageBox.Show("Re-Calculate Jurnal selesai diproses", "Finished", MessageBoxButtons.OK, MessageBoxIcon.Information)
         End If
@@ -638,12 +637,12 @@ Public Class frmReceiveData
         Dim aryFi As IO.FileInfo()
         Dim fi As IO.FileInfo
         Dim i As Integer = 0
-        Dim seksis As Integer = 0
+        Dim intJumlahData As Integer = 0
 
         Dim kodestore As String
         Dim namastore As String
-        Dim namafile As String = ""
-        Dim jmlTable As String = ""
+        Dim strTipe As String = ""
+        Dim strTable As String = ""
         Dim Hasil As String
         Dim intHeader As Integer = 0
         Dim intDetail As Integer = 0
@@ -670,32 +669,32 @@ Public Class frmReceiveData
                         i = i + 1  'Jumlah file otomatis
                         ' One line per record. btnProses_Click copies this count into the failed
                         ' counter for files with an unknown prefix.
-                        seksis = seksis + System.IO.File.ReadAllLines(pathOutlet & "\" & fi.Name.ToString).Length 'Banyak Data
+                        intJumlahData = intJumlahData + System.IO.File.ReadAllLines(pathOutlet & "\" & fi.Name.ToString).Length 'Banyak Data
 
                         ' The first three characters of the file name choose the table. A prefix
                         ' GetTable lacks gives "Not Found".
-                        jmlTable = fi.Name.ToString.Substring(0, 3)
-                        jmlTable = GetTable(jmlTable)
+                        strTable = fi.Name.ToString.Substring(0, 3)
+                        strTable = GetTable(strTable)
 
                         ' Header and Detail are matched as substrings of the GetTable name. Every
                         ' other name, "Not Found" included, is typed ALONE and does not count
                         ' toward the balance check.
-                        If jmlTable Like "*Header*" Then
+                        If strTable Like "*Header*" Then
                             intHeader = intHeader + 1
-                            namafile = "HEADER"
-                        ElseIf jmlTable Like "*Detail*" Then
+                            strTipe = "HEADER"
+                        ElseIf strTable Like "*Detail*" Then
                             intDetail = intDetail + 1
-                            namafile = "DETAIL"
+                            strTipe = "DETAIL"
                         Else
-                            namafile = "ALONE"
+                            strTipe = "ALONE"
                         End If
 
                         ' Column order must match the cell indexes read in btnProses_Click.
-                        DGVGrid.Rows.Add(i, kodestore, namastore, diOutlet.Name, fi.Name.ToString, jmlTable, seksis, namafile, "")
+                        DGVGrid.Rows.Add(i, kodestore, namastore, diOutlet.Name, fi.Name.ToString, strTable, intJumlahData, strTipe, "")
                     End If
 
                     ' Reset after every file, .tho or not, so each row holds its own line count.
-                    seksis = 0 'Banyak data di reset
+                    intJumlahData = 0 'Banyak data di reset
                 Next
             Next
 

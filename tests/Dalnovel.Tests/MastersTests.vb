@@ -50,7 +50,7 @@ Public Class MastersTests
     End Sub
 
     Private Const Confirm As String = "Yakin Data akan disimpan...?"
-    Private Const Empty As String = "Data Belum Lengkap!"
+    Private Const Incomplete As String = "Data Belum Lengkap!"
 
     <Fact>
     Public Sub PegawaiAddsUserWithScreensAtNoAndAccessSetHereIsEnforced()
@@ -74,7 +74,7 @@ Public Class MastersTests
                                  f.cboAkses.SelectedItem = "READ"
                                  f.btnPerbarui.PerformClick()
                              End Sub)
-            Assert.Equal({Empty, "Password Berbeda!", Confirm, "Karyawan Berhasil Ditambahkan", "Yakin Perbarui Akses..?", "Akses berhasil diubah"}, msgs)
+            Assert.Equal({Incomplete, "Password Berbeda!", Confirm, "Karyawan Berhasil Ditambahkan", "Yakin Perbarui Akses..?", "Akses berhasil diubah"}, msgs)
             Assert.Equal(AES_Encrypt("rahasia", Global.Dalnovel.My.MySettings.Default.KeyLogin), Sql("select PasswordEncrypt from Addition_PassKaryawan where ID_Karyawan = 951").Rows(0)(0))
             Assert.Equal("rahasia", f.txtPass.Text)
             Assert.Equal("READ", GetAksesUser("951", "frmHarga"))
@@ -128,7 +128,7 @@ Public Class MastersTests
                                  f.btnAcc.PerformClick()
                                  f.btnSave.PerformClick()
                              End Sub, Pick("999.900.000"))
-            Assert.Equal({Empty, Confirm, "COA Berhasil Ditambahkan", Confirm, "COA Berhasil Ditambahkan"}, msgs)
+            Assert.Equal({Incomplete, Confirm, "COA Berhasil Ditambahkan", Confirm, "COA Berhasil Ditambahkan"}, msgs)
             Assert.Equal("HEADER 1 1250000.00|DETAIL 2 0.00", String.Join("|", Sql("select concat(TypeAccount, ' ', `Level`, ' ', SaldoAwal) from vwListCOA where KodeAccount like '999.9%' order by 1 desc").
                                                                     Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0)))))
             Assert.Equal("999.900.000 UJI9 PIUTANG OUTLET", f.txtkdHeader.Text & " " & f.txtNmHeader.Text)
@@ -156,7 +156,7 @@ Public Class MastersTests
                                  f.txtNama.Text = "UJI9 KAS B"
                                  f.btnSave.PerformClick()
                              End Sub)
-            Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Ditambahkan"}, msgs)
+            Assert.Equal({Incomplete, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Ditambahkan"}, msgs)
             Dim kas = Sql("select No_Kas, Nama_Kas from Daftar_NmKas where Nama_Kas like 'UJI9%' order by No_Kas")
             Assert.Equal("UJI9 KAS B", kas.Rows(1)(1))
             Assert.Equal(CInt(kas.Rows(0)(0)) + 1, CInt(kas.Rows(1)(0)))
@@ -200,7 +200,7 @@ Public Class MastersTests
                                  Fill(f.txtHarga, "17500")
                                  f.btnSave.PerformClick()
                              End Sub, Pick("TH901", "T9S1"))
-            Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan", "Harga tidak berubah!", Confirm, "Data Berhasil Diubah"}, msgs)
+            Assert.Equal({Incomplete, Confirm, "Data Berhasil Ditambahkan", "Harga tidak berubah!", Confirm, "Data Berhasil Diubah"}, msgs)
             Assert.Equal("Uji Kopi UJI9 SUPPLIER", f.txtNamaBarang.Text & " " & f.txtNamaSupplier.Text)
             Assert.Equal(17500D, CDec(Sql("select Harga from Master_Harga where Kd_Barang = 'TH901' and Supplier_ID = 'T9S1'").Rows(0)(0)))
             Assert.Equal({15000D, 17500D}, f.DGVHistori.Rows.Cast(Of DataGridViewRow).Select(Function(r) CDec(r.Cells("Harga").Value)).OrderBy(Function(v) v))
@@ -236,7 +236,7 @@ Public Class MastersTests
                                           shown = box.DGVGrid.Rows.Count
                                           Pick("9901")(d)
                                       End Sub)
-            Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Diubah"}, msgs)
+            Assert.Equal({Incomplete, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Diubah"}, msgs)
             Assert.Equal(1, shown)
             Assert.Equal("UJI9 TEMPO 14 9901 250000.00 N", String.Join(" ", Sql("select TermPayment, TermJml, Kd_Bayar, Saldo, ActiveYN from Master_Supplier where Supplier_ID = 'T9S2'").Rows(0).ItemArray))
             Assert.Contains("T9S2 250000.00", Sql("exec spGetSaldoCOA_Type @p0, @p1", "210.100.000", "SUPPLIER").Rows.Cast(Of DataRow).Select(Function(r) CStr(r(0) & " " & r(3))))
@@ -260,7 +260,7 @@ Public Class MastersTests
                                  f.chkStatus.Checked = False
                                  f.btnSave.PerformClick()
                              End Sub)
-            Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Diubah"}, msgs)
+            Assert.Equal({Incomplete, Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Ditambahkan", Confirm, "Data Berhasil Diubah"}, msgs)
             Dim rows = Sql("select Payment_Code, ActiveYN from Payment_Type where Payment_Name like 'UJI9%' order by Payment_Code")
             Assert.Equal(CInt(rows.Rows(0)(0)) + 1, CInt(rows.Rows(1)(0)))
             Assert.Equal("N Y", rows.Rows(0)(1) & " " & rows.Rows(1)(1))
@@ -282,7 +282,7 @@ Public Class MastersTests
                                  f.cboKategori.SelectedItem = "Premium"
                                  f.btnSave.PerformClick()
                              End Sub)
-            Assert.Equal({Empty, Confirm, "Data Berhasil Ditambahkan"}, msgs)
+            Assert.Equal({Incomplete, Confirm, "Data Berhasil Ditambahkan"}, msgs)
             Dim code As String = Sql("select Kd_Outlet from Master_Outlet where Nama_Outlet = 'UJI9A'").Rows(0)(0)
             Assert.Matches("^[0-9]{3}$", code)
             msgs = Drive(Sub()
