@@ -8,13 +8,6 @@ Imports System.Data.SqlClient
 ''' </summary>
 Public Class frmBukuBesar
     Private Sub frmBukuBesar_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         SetupReport(Me.CRV)
         CheckForIllegalCrossThreadCalls = False
     End Sub

@@ -6,13 +6,6 @@ Imports CrystalDecisions.Shared
 
 Public Class frmBukuPembantu
     Private Sub frmBukuPembantu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim gstrSQL As String
-        If gStrDBServerName = "." Then
-            gstrSQL = "(local)"
-        Else
-            gstrSQL = gStrDBServerName
-        End If
-
         IsiComboBox()
         ' Setting the index raises SelectedIndexChanged, so CekTypeSaldo runs once and the buttons
         ' start in the HO state. This must follow IsiComboBox, because index 0 needs the items.

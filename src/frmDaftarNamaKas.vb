@@ -5,14 +5,6 @@ Public Class frmDaftarNamaKas
     Dim strTypeEksekusi As String
 
     Private Sub frmDaftarNamaKas_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim DBServerDesc As String
-
-        If gStrDBServerName = "." Then
-            DBServerDesc = "(local)"
-        Else
-            DBServerDesc = gStrDBServerName
-        End If
-
         AssignValidation(txtJmlFin, ValidationType.Only_Decimal)
         AssignValidation(txtPtgFin, ValidationType.Only_Decimal)
         AssignValidation(txtSelisihFin, ValidationType.Only_Decimal)

@@ -8,9 +8,6 @@ Imports BrotherLib.FileDirs
 ''' </summary>
 Public Class frmDataOutlet
     Private Sub frmDataOutlet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim vServer As String
-        If gStrDBServerName = "." Then vServer = "(local)" Else vServer = gStrDBServerName
-
         ' DateAdd keeps the day of the month where it can, and otherwise uses the last day, e.g.
         ' 31 Mar gives 28 or 29 Feb.
         dtFrom.Value = DateAdd("m", -1, Date.Now)

@@ -9,13 +9,6 @@ Public Class frmDownPayment
     Dim strTypeEksekusi As String
 
     Private Sub frmDownPayment_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim strDBServerName As String
-        If gStrDBServerName = "." Then
-            strDBServerName = "(local)"
-        Else
-            strDBServerName = gStrDBServerName
-        End If
-
         '== Text churency numeric ==
         AssignValidation(txtDP, ValidationType.Only_Decimal)
         AssignValidation(txtTotalPO, ValidationType.Only_Decimal)

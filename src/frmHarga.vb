@@ -7,14 +7,6 @@ Public Class frmHarga
 
     Private Sub frmHarga_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim srvname As String
-
-        If gStrDBServerName = "." Then
-            srvname = "(local)"
-        Else
-            srvname = gStrDBServerName
-        End If
-
         AssignValidation(txtHarga, ValidationType.Only_Decimal)
 
         LoadGrid()

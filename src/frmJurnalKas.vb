@@ -8,13 +8,6 @@ Public Class frmJurnalKas
     Dim bolChangeDetail As Boolean = False
 
     Private Sub frmJurnalKas_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim strServerName As String
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         AssignValidation(txtNilai, ValidationType.Only_Decimal)
 
         ' Both combos must be filled before ClearHeader/ShowHeader, because ClearDetail sets

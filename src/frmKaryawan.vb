@@ -7,14 +7,6 @@ Public Class frmKaryawan
 
     Private Sub frmKaryawan_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim strServerName As String
-
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         AssignValidation(txtLoginid, mdlInputValidation.ValidationType.Only_Decimal)
 
         LoadDept()

@@ -11,12 +11,6 @@ Public Class frmListJurnal
     Dim ComboBarangDS As New DataSet
     Dim bolChangeDetail As Boolean = False
     Private Sub frmListJurnal_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strPart As String
-        If gStrDBServerName = "." Then
-            strPart = "(local)"
-        Else
-            strPart = gStrDBServerName
-        End If
         Me.dtFrom.Value = Date.Now
         Me.dtTo.Value = Date.Now
 

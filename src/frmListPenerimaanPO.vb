@@ -11,14 +11,6 @@ Imports System.Threading
 ''' </summary>
 Public Class frmListPenerimaanPO
     Private Sub frmListPenerimaanPO_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim servername As String
-
-        If gStrDBServerName = "." Then
-            servername = "(local)"
-        Else
-            servername = gStrDBServerName
-        End If
-
         ' This must run before dtTo is set, because changing dtFrom copies its value into dtTo;
         ' setting dtTo second keeps today as the end date.
         dtFrom.Value = DateAdd("m", -1, Date.Now)

@@ -12,13 +12,6 @@ Public Class frmMapCOADept
     ''' </summary>
     Dim bolChangeDetail As Boolean = False
     Private Sub Form_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim aServerName As String = ""
-        If gStrDBServerName = "." Then
-            aServerName = "(local)"
-        Else
-            aServerName = gStrDBServerName
-        End If
-
         ' NewDept binds the detail grid to an empty result that still has the view's columns.
         ' btnAdd needs a bound DataTable there to add rows to, even before a department is chosen.
         NewDept()

@@ -15,11 +15,6 @@ Public Class frmMapCOAProses
     ''' and Edit is pressed.
     ''' </summary>
     Private Sub Form_Load(sender As Object, e As System.EventArgs) Handles MyBase.Load
-        Dim gStrDBServer As String = gStrDBServerName
-        If gStrDBServerName = "." Then
-            gStrDBServer = "(local)"
-        End If
-
         Me.btnNewMapping.Enabled = False
         Me.btnEditMapping.Enabled = False
         Me.btnSaveMapping.Enabled = False

@@ -9,13 +9,6 @@ Public Class frmMasterCOA
 
     Private Sub frmMasterCOA_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim strServer As String
-        If gStrDBServerName = "." Then
-            strServer = "(local)"
-        Else
-            strServer = gStrDBServerName
-        End If
-
         AssignValidation(txtSaldo, ValidationType.Only_Decimal)
         AssignValidation(txtKodeCOA, ValidationType.Only_COA)
 

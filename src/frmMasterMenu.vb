@@ -3,14 +3,6 @@ Public Class frmMasterMenu
     Dim strTypeEksekusi As String  ''' <<<<-------( INSERT / UPDATE / SHOW DATA )   .....!!!!!
 
     Private Sub frmMasterMenu_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strDBServerNameConn As String
-
-        If gStrDBServerName = "." Then
-            strDBServerNameConn = "(local)"
-        Else
-            strDBServerNameConn = gStrDBServerName
-        End If
-
         AssignValidation(txtPremium, ValidationType.Only_Decimal)
         AssignValidation(txtRegular, ValidationType.Only_Decimal)
 

@@ -17,14 +17,6 @@ Public Class frmMasterMenuItem
 
 #Region "LOAD DATA"
     Private Sub frmMasterMenuItem_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim StrServer As String
-
-        If gStrDBServerName = "." Then
-            StrServer = "(local)"
-        Else
-            StrServer = gStrDBServerName
-        End If
-
         LoadMenuItem()
         LoadGrid()
         ' txtKode is still empty here, so GetListGridItem sends "KOSONG" and DGVItem gets its

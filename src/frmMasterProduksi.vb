@@ -19,12 +19,6 @@ Public Class frmMasterProduksi
     Dim bitEditHasil As Boolean
 
     Private Sub frm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strSQLServer As String
-        If gStrDBServerName = "." Then
-            strSQLServer = "(local)"
-        Else
-            strSQLServer = gStrDBServerName
-        End If
         AssignValidation(txtQtyBahan, ValidationType.Only_Decimal)
         AssignValidation(txtQtyHasil, ValidationType.Only_Decimal)
         LoadGrid()

@@ -5,14 +5,6 @@ Imports System.Globalization
 Public Class frmNeracaOutlet
 
     Private Sub frmNeracaOutlet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         ' The picker only accepts dates from 2020 through 2100.
         dtTo.Value = DateTime.Now
         SetupReport(CRV)

@@ -3,13 +3,6 @@ Imports System.Threading
 
 Public Class frmNeracaSaldo
     Private Sub frmNeracaSaldo_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         dtFromPerbandingan.Value = DateTime.Now
         dtToPerbandingan.Value = DateTime.Now
         dtFromPeriode.Value = DateTime.Now

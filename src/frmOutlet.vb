@@ -7,14 +7,6 @@ Imports System.Data.SqlClient
 Public Class frmOutlet
     Dim strTypeEksekusi As String
     Private Sub frmOutlet_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.Load
-        Dim StrServer As String
-
-        If gStrDBServerName = "." Then
-            StrServer = "(local)"
-        Else
-            StrServer = gStrDBServerName
-        End If
-
         Call LoadGrid()
         Call IsiComboBox()
         Call KosongkanData()

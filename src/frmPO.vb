@@ -28,12 +28,6 @@ Public Class frmPO
     ''' the date range must be set before LoadGrid reads it.
     ''' </summary>
     Private Sub frmPO_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim server As String
-        If gStrDBServerName = "." Then
-            server = "(local)"
-        Else
-            server = gStrDBServerName
-        End If
         AssignValidation(txtHarga, ValidationType.Only_Decimal)
         AssignValidation(txtTotalBarang, ValidationType.Only_Decimal)
         AssignValidation(txtTotalHarga, ValidationType.Only_Decimal)

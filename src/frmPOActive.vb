@@ -2,15 +2,6 @@ Imports System.Data.SqlClient
 Public Class frmPOActive
 
     Private Sub frmPOActive_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServer As String
-
-        If gStrDBServerName = "." Then
-            strServer = "(local)"
-        Else
-            strServer = gStrDBServerName
-
-        End If
-
         ' dtFrom is set before dtTo because changing dtFrom copies its value into dtTo; reversing
         ' the order would leave both at today.
         dtFrom.Value = DateAdd("m", -1, Date.Now)

@@ -3,8 +3,6 @@ Imports System.Threading
 
 Public Class frmPenjualan
     Private Sub frmPenjualan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim serverName As String
-        If gStrDBServerName = "." Then serverName = "(local)" Else serverName = gStrDBServerName
         ' DateAdd clamps the day to the end of the shorter month. For example, the 31st minus one
         ' month gives the 30th, or the last day of February.
         dtFrom.Value = DateAdd("m", -1, DateTime.Now)

@@ -4,14 +4,6 @@ Imports System.Threading
 Public Class frmPersediaan
 
     Private Sub frmPersediaan_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim strServer As String
-
-        If gStrDBServerName = "." Then
-            strServer = "(local)"
-        Else
-            strServer = gStrDBServerName
-        End If
-
         dtFrom.Value = DateAdd("m", -1, Date.Now)
         ' This must follow the dtFrom assignment, because setting dtFrom copies its value into
         ' dtTo through ValueChanged.

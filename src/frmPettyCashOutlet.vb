@@ -4,12 +4,6 @@ Imports System.Threading
 Imports System.Globalization
 Public Class frmPettyCashOutlet
     Private Sub frmPettyCashOutlet_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strSvr As String
-        If gStrDBServerName = "." Then
-            strSvr = "(local)"
-        Else
-            strSvr = gStrDBServerName
-        End If
         ' This must run before dtTo is set, because setting dtFrom fires dtFrom_ValueChanged,
         ' which overwrites dtTo.
         dtFrom.Value = DateAdd("m", -1, Date.Now)

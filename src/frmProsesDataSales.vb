@@ -5,13 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Public Class frmProsesDataSales
 
     Private Sub frm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim ServerName As String
-        If gStrDBServerName = "." Then
-            ServerName = "(local)"
-        Else
-            ServerName = gStrDBServerName
-        End If
-
 
         ' Throws if the clock is outside the picker's MinDate to MaxDate range.
         dtSales.Value = DateTime.Now

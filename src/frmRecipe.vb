@@ -18,14 +18,6 @@ Public Class frmRecipe
     Private ComboBarangDS As DataSet = New DataSet
 
     Private Sub frmRecipe_Load(sender As System.Object, e As System.EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
 
         ' Qty accepts decimal input only.
         AssignValidation(txtQty, ValidationType.Only_Decimal)

@@ -9,14 +9,6 @@ Imports System.Threading.Thread
 
 Public Class frmRugiLaba
     Private Sub frmRugiLaba_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServer As String
-
-        If gStrDBServerName = "." Then
-            strServer = "(local)"
-        Else
-            strServer = gStrDBServerName
-        End If
-
         Me.dtFrom.Value = DateAdd("m", -1, Date.Now)
         ' Set after dtFrom, because changing dtFrom copies its value into dtTo.
         Me.dtTo.Value = Date.Now()

@@ -8,13 +8,6 @@ Imports System.Globalization
 Public Class frmRugiLabaCompare
 
     Private Sub frmRugiLabaCompare_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         dtFromPerbandingan.Value = DateTime.Now
         dtToPerbandingan.Value = DateTime.Now
 

@@ -20,14 +20,6 @@ Public Class frmSendData
     Private namafoldersave As String = "\ERROR"
 
     Private Sub frm_Load(sender As Object, e As EventArgs) Handles Me.Load
-        Dim pStrServerName As String
-
-        If gStrDBServerName = "." Then
-            pStrServerName = "(local)"
-        Else
-            pStrServerName = gStrDBServerName
-        End If
-
         GroupBox3.ForeColor = Color.White
 
         CheckForIllegalCrossThreadCalls = False

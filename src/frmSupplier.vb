@@ -3,10 +3,6 @@ Imports System.Data.SqlClient
 Public Class frmSupplier
     Private strTypeEksekusi As String
     Private Sub frmSupplier_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim StrServer As String
-
-        If gStrDBServerName = "." Then StrServer = "(local)" Else StrServer = gStrDBServerName
-
         LoadGrid()
         ' Loading happens before the pane is reset, so the form opens in new mode.
         KosongkanData()

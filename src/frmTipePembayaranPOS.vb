@@ -10,14 +10,6 @@ Public Class frmTipePembayaranPOS
 
     Private Sub frmTipePembayaranPOS_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim STRDBSERVERX As String
-
-        If gStrDBServerName = "." Then
-            STRDBSERVERX = "(local)"
-        Else
-            STRDBSERVERX = gStrDBServerName
-        End If
-
         LoadGrid()
         KosongkanData()
         Control.CheckForIllegalCrossThreadCalls = False

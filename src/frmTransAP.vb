@@ -24,13 +24,6 @@ Public Class frmTransAP
     ''' </summary>
     Private Sub frmTransAP_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        Dim strServerName As String
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         AssignValidation(txtNilaiBayar, ValidationType.Only_Decimal)
         AssignValidation(txtTagihan, ValidationType.Only_Decimal)
         AssignValidation(txtDP, ValidationType.Only_Decimal)

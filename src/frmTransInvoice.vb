@@ -36,14 +36,6 @@ Public Class frmTransInvoice
 
 
     Private Sub frmTransInvoice_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         AssignValidation(txtNilaiROG, ValidationType.Only_Decimal)
         AssignValidation(txtTotalROG, ValidationType.Only_Decimal)
         AssignValidation(txtTotalDP, ValidationType.Only_Decimal)

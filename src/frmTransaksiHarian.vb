@@ -2,13 +2,6 @@ Imports System.Data.SqlClient
 
 Public Class frmTransaksiHarian
     Private Sub frmTransaksiHarian_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServerName As String
-        If gStrDBServerName = "." Then
-            strServerName = "(local)"
-        Else
-            strServerName = gStrDBServerName
-        End If
-
         ' Setting dtFrom fires its ValueChanged handler, which overwrites dtTo, so dtTo must be
         ' assigned after this line or the range collapses to one day.
         dtFrom.Value = DateAdd("m", -1, Now)

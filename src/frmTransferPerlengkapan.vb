@@ -34,13 +34,6 @@ Public Class frmTransferPerlengkapan
     Dim cmdJurnalDetail As New SqlCommand
 
     Private Sub frmTransferPerlengkapan_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim strServer As String = ""
-        If gStrDBServerName = "." Then
-            strServer = "(local)"
-        Else
-            strServer = gStrDBServerName
-        End If
-
         AssignValidation(txtQty1, ValidationType.Only_Decimal)
         AssignValidation(txtQty3, ValidationType.Only_Decimal)
 
