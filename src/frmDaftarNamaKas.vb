@@ -427,7 +427,7 @@ Public Class frmDaftarNamaKas
         e.KeyChar = Char.ToUpper(e.KeyChar)
 
         ' Enter (13) runs the filter. Handled stops the key from going any further.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else

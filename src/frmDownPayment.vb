@@ -486,7 +486,7 @@ Public Class frmDownPayment
     Private Sub txtSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearch.KeyPress
         e.KeyChar = Char.ToUpper(e.KeyChar)
 
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             Me.btnFilter.PerformClick()
         Else

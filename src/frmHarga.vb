@@ -341,7 +341,7 @@ Public Class frmHarga
         e.KeyChar = Char.ToUpper(e.KeyChar)
         KeyAscii = Asc(e.KeyChar)
         ' Enter runs the filter. Handled stops the key from reaching the text box.
-        If KeyAscii = 13 Then
+        If KeyAscii = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else

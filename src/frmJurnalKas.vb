@@ -858,7 +858,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
         e.KeyChar = Char.ToUpper(e.KeyChar)
 
         ' Enter runs the filter instead of inserting a character.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else
@@ -869,7 +869,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
     Private Sub txtKetJurnal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKetJurnal.KeyPress
         ' Enter is swallowed in the multi-line description boxes, so descriptions contain no line
         ' breaks.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False
@@ -877,7 +877,7 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
     End Sub
 
     Private Sub txtKetItem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKetItem.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False

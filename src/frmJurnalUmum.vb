@@ -929,7 +929,7 @@ Public Class frmJurnalUmum
         e.KeyChar = Char.ToUpper(e.KeyChar)
         ' Keys are upper-cased first, so search text is always typed in capitals. Enter runs the
         ' filter instead of being typed.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else
@@ -939,7 +939,7 @@ Public Class frmJurnalUmum
 
     Private Sub txtKetJurnal_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKetJurnal.KeyPress
         ' Enter is swallowed so the multiline remark never gets line breaks from the keyboard.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False
@@ -947,7 +947,7 @@ Public Class frmJurnalUmum
     End Sub
 
     Private Sub txtKetItem_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKetItem.KeyPress
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False

@@ -211,7 +211,7 @@ Public Class frmListJurnal
         ' Typed characters are uppercased as they arrive. Pasted text is not.
         e.KeyChar = Char.ToUpper(e.KeyChar)
 
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             ' Enter is consumed here and runs the same reload as the Filter button.
             e.Handled = True
             btnFilter.PerformClick()

@@ -660,7 +660,7 @@ Public Class frmMapCOADept
         ' Search text is uppercased as it is typed. Enter runs the filter instead of being
         ' inserted.
         e.KeyChar = Char.ToUpper(e.KeyChar)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else

@@ -257,7 +257,7 @@ Public Class frmMasterCOA
         ' Only typed characters are uppercased. Pasted text keeps its case.
         e.KeyChar = Char.ToUpper(e.KeyChar)
         ' Enter (13) is consumed so it is not typed into the box, and it runs the filter instead.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else

@@ -462,7 +462,7 @@ Public Class frmMasterMenu
     Private Sub txtSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearch.KeyPress
         e.KeyChar = Char.ToUpper(e.KeyChar)
 
-        If Asc(e.KeyChar) = 13 Then       '----- enter
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             ' Enter runs the filter. Setting Handled suppresses the key in the box.
             btnFilter.PerformClick()

@@ -840,7 +840,7 @@ Public Class frmMasterProduksi
         e.KeyChar = Char.ToUpper(e.KeyChar)
         ' Enter (13) runs the filter and is marked handled, so the key goes no further into the
         ' box.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else

@@ -1027,7 +1027,7 @@ Public Class frmPO
     Private Sub txtSearch_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearch.KeyPress
         ' Typed search text is forced to upper case. Enter runs the filter instead of being typed.
         e.KeyChar = Char.ToUpper(e.KeyChar)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else
@@ -1037,7 +1037,7 @@ Public Class frmPO
 
     Private Sub txtKetPO_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtKetPO.KeyPress
         ' Enter is swallowed so the multiline note stays on one line.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False
@@ -1046,7 +1046,7 @@ Public Class frmPO
 
     Private Sub txtKetItem_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtKetItem.KeyPress
         ' Enter is swallowed so the multiline item note stays on one line.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False

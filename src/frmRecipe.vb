@@ -595,7 +595,7 @@ Public Class frmRecipe
     Private Sub txtSearch_KeyPress(sender As System.Object, e As System.Windows.Forms.KeyPressEventArgs) Handles txtSearch.KeyPress
         e.KeyChar = Char.ToUpper(e.KeyChar)
         ' Enter runs the filter, and Handled stops the key from reaching the text box.
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             e.Handled = True
 
             btnFilter.PerformClick()

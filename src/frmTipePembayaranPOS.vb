@@ -281,7 +281,7 @@ Public Class frmTipePembayaranPOS
         e.KeyChar = Char.ToUpper(e.KeyChar)
 
         ' 13 is Enter. Marking it handled keeps it out of the text box.
-        If (Asc(e.KeyChar) = 13) Then
+        If (Asc(e.KeyChar) = Keys.Enter) Then
             e.Handled = True
             btnFilter.PerformClick()
         Else

@@ -1000,7 +1000,7 @@ Public Class frmTransAP
 
         e.KeyChar = Char.ToUpper(e.KeyChar)
         ' Enter runs the filter; other keys are uppercased as typed.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else
@@ -1019,7 +1019,7 @@ Public Class frmTransAP
     Private Sub txtKeterangan_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKeterangan.KeyPress
         ' Enter is swallowed so the multiline remarks box gets no line breaks; other keys are
         ' uppercased.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
         Else
             e.Handled = False

@@ -942,7 +942,7 @@ Public Class frmTransInvoice
         ' Search input is uppercased as it is typed. Enter runs the filter instead of being
         ' inserted.
         e.KeyChar = Char.ToUpper(e.KeyChar)
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
 
@@ -962,7 +962,7 @@ Public Class frmTransInvoice
     Private Sub txtKeterangan_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtKeterangan.KeyPress
         ' Enter is swallowed so the multiline remark never gets a line break. Other keys are
         ' uppercased.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
 
         Else

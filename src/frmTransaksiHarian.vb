@@ -225,7 +225,7 @@ Public Class frmTransaksiHarian
     Private Sub txtSearch_KeyPress(sender As Object, e As KeyPressEventArgs) Handles txtSearch.KeyPress
         e.KeyChar = Char.ToUpper(e.KeyChar)
         ' Enter runs the filter. Handled keeps the key out of the text box.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             e.Handled = True
             btnFilter.PerformClick()
         Else
