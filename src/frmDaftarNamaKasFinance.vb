@@ -208,25 +208,6 @@ Public Class frmDaftarNamaKasFinance
         e.KeyChar = Char.ToUpper(e.KeyChar)
     End Sub
 
-    ''' <summary>
-    ''' This escapes the value for a RowFilter LIKE pattern. "*", "%" and the brackets are wrapped
-    ''' in brackets, and a quote is doubled. "50%" becomes "50[%]" and "O'NEIL" becomes "O''NEIL".
-    ''' </summary>
-    Private Function EscapeLikeValue(value As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each ch As Char In value
-            Select Case ch
-                Case "["c, "]"c, "*"c, "%"c
-                    sb.Append("[").Append(ch).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(ch)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub txtSearch_KeyUp(sender As Object, e As KeyEventArgs) Handles txtSearch.KeyUp
         ' With one character or none, the filter matches every name and still follows the
         ' Outstanding box.

@@ -105,21 +105,6 @@ Public Class frmTransaksiHarian
 
     End Sub
 
-    Private Function EscapeLikeValue(ByVal value As String) As String
-        Dim sb As New System.Text.StringBuilder()
-        For Each c As Char In value
-            Select Case c
-                Case "["c, "]"c
-                    sb.Append("[").Append(c).Append("]")
-                Case "'"c
-                    sb.Append("''")
-                Case Else
-                    sb.Append(c)
-            End Select
-        Next
-        Return sb.ToString()
-    End Function
-
     Private Sub LoadGridItem()
         Try
             ' Only sales have line items; deposits leave the detail grid empty.

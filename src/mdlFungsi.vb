@@ -251,6 +251,25 @@ Module mdlFungsi
     End Sub
 
     ''' <summary>
+    ''' This escapes the value for a RowFilter LIKE pattern. "*", "%" and the brackets are wrapped
+    ''' in brackets, and a quote is doubled. "50%" becomes "50[%]" and "O'NEIL" becomes "O''NEIL".
+    ''' </summary>
+    Public Function EscapeLikeValue(value As String) As String
+        Dim sb As New System.Text.StringBuilder()
+        For Each ch As Char In value
+            Select Case ch
+                Case "["c, "]"c, "*"c, "%"c
+                    sb.Append("[").Append(ch).Append("]")
+                Case "'"c
+                    sb.Append("''")
+                Case Else
+                    sb.Append(ch)
+            End Select
+        Next
+        Return sb.ToString()
+    End Function
+
+    ''' <summary>
     ''' Shows rptBaru in the viewer and closes the report that it showed before, so the report
     ''' jobs of earlier prints do not pile up.
     ''' </summary>
