@@ -30,7 +30,13 @@ Public Class ProgressBox
             AddHandler mFrmBox.Shown, AddressOf BoxShown
         End SyncLock
         job.Token.Register(AddressOf CloseBox)
-        Application.Run(mFrmBox)
+        Try
+            Application.Run(mFrmBox)
+        Catch ex As Exception
+            ' Mono's X11 driver keeps one window table for every UI thread, and a race with the UI
+            ' thread can throw in this loop. The box then ends early; the job and the program go on.
+            mFrmBox.Dispose()
+        End Try
     End Sub
 
     Private Sub BoxShown(sender As Object, e As EventArgs)
