@@ -295,7 +295,7 @@ BEGIN
 END //
 
 CREATE OR REPLACE PROCEDURE spRptPOMulti(IN PO_Num0 VARCHAR(15), IN PO_Num1 VARCHAR(15), IN PO_Num2 VARCHAR(15),
-  IN PO_Num3 VARCHAR(15), IN PO_Num4 VARCHAR(15))
+  IN PO_Num3 VARCHAR(15), IN PO_Num4 VARCHAR(15), IN PO_Num5 VARCHAR(15), IN PO_Num6 VARCHAR(15))
 BEGIN
   SELECT h.PO_Num, h.Tgl_PO, h.PO_DelDate, h.Supplier_ID, COALESCE(s.Supplier_Name, '') AS Supplier_Name,
          COALESCE(s.Alamat, '') AS Alamat_Supplier, h.Kd_Outlet, COALESCE(o.Nama_Outlet, '') AS Nama_Outlet,
@@ -303,7 +303,7 @@ BEGIN
   FROM PO_Header h
   LEFT JOIN Master_Supplier s ON s.Supplier_ID = h.Supplier_ID
   LEFT JOIN Master_Outlet o ON o.Kd_Outlet = h.Kd_Outlet
-  WHERE h.PO_Num IN (PO_Num0, PO_Num1, PO_Num2, PO_Num3, PO_Num4)
+  WHERE h.PO_Num IN (PO_Num0, PO_Num1, PO_Num2, PO_Num3, PO_Num4, PO_Num5, PO_Num6)
   ORDER BY h.PO_Num;
 END //
 

@@ -775,6 +775,8 @@ Public Class frmJurnalUmum
 
                 If HtGrid.ContainsKey(strKode) Then
                     intRow = HtGrid.Item(strKode)
+                ElseIf intRow > intLastRow Then
+                    intRow = intLastRow
                 End If
 
                 DGVGrid.CurrentCell = DGVGrid.Rows(intRow).Cells(0)

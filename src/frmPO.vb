@@ -1375,13 +1375,15 @@ Public Class frmPO
                         .CommandTimeout = 480
                         With .Parameters
                             .Clear()
-                            ' The header procedure gets the first five numbers and the detail
-                            ' procedure all ten. Slots past the ticked count stay Nothing.
+                            ' The header procedure gets the seven numbers that can be ticked and
+                            ' the detail procedure all ten. Slots past the ticked count stay Nothing.
                             .Add("@PO_Num0", SqlDbType.VarChar, 15).Value = strTampil(0, 0)
                             .Add("@PO_Num1", SqlDbType.VarChar, 15).Value = strTampil(1, 0)
                             .Add("@PO_Num2", SqlDbType.VarChar, 15).Value = strTampil(2, 0)
                             .Add("@PO_Num3", SqlDbType.VarChar, 15).Value = strTampil(3, 0)
                             .Add("@PO_Num4", SqlDbType.VarChar, 15).Value = strTampil(4, 0)
+                            .Add("@PO_Num5", SqlDbType.VarChar, 15).Value = strTampil(5, 0)
+                            .Add("@PO_Num6", SqlDbType.VarChar, 15).Value = strTampil(6, 0)
                         End With
                     End With
                     Dim da As New SqlDataAdapter(sqlCmdHeader)
@@ -1409,8 +1411,8 @@ Public Class frmPO
                     Dim da_det As New SqlDataAdapter(sqlCmdDetail)
                     da_det.Fill(tblDetail)
 
-                    ' Sums the totals in the first five slots; slots left Nothing convert to 0.
-                    Dim tot_hrg As Integer = CInt(strTampil(0, 1)) + CInt(strTampil(1, 1)) + CInt(strTampil(2, 1)) + CInt(strTampil(3, 1)) + CInt(strTampil(4, 1))
+                    ' Sums the totals in the seven slots; slots left Nothing convert to 0.
+                    Dim tot_hrg As Integer = CInt(strTampil(0, 1)) + CInt(strTampil(1, 1)) + CInt(strTampil(2, 1)) + CInt(strTampil(3, 1)) + CInt(strTampil(4, 1)) + CInt(strTampil(5, 1)) + CInt(strTampil(6, 1))
                     Dim rptHeader As New rptPOMulti
                     With rptHeader
                         .SetDataSource(tblHeader)

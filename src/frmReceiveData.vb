@@ -389,13 +389,12 @@ Public Class frmReceiveData
             LB.Items.Insert(0, Now.ToString() & " -----> Re-Calculate Jurnal tanggal " & dtJurnal.Value.ToString("dd MMM yyyy") & " : START")
 
 
-            ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
-
-            ' All work in spINS_Jurnal_ALL runs inside this transaction. Rollback in the catches
-            ' undoes everything it did.
-            gObjDbTransaction = gObjDbConnection.BeginTransaction()
-
             Try
+                ConnectionStandard(gStrDBServerName, gStrDBName, gStrDBUserID, gStrDBUserPwd)
+
+                ' All work in spINS_Jurnal_ALL runs inside this transaction. Rollback in the catches
+                ' undoes everything it did.
+                gObjDbTransaction = gObjDbConnection.BeginTransaction()
 
                 Dim t As New System.Threading.Thread(AddressOf NyalainProgressBOX)
                 t.Start()
@@ -633,7 +632,7 @@ Public Class frmReceiveData
         Dim diFolder As New IO.DirectoryInfo(pathinduk)
         Dim diOutlet As IO.DirectoryInfo
         ' Each folder here came from one zip, or from a subfolder copied with the source.
-        Dim aryOutlet As IO.DirectoryInfo() = diFolder.GetDirectories()
+        Dim aryOutlet As IO.DirectoryInfo()
         Dim aryFi As IO.FileInfo()
         Dim fi As IO.FileInfo
         Dim i As Integer = 0
@@ -648,6 +647,7 @@ Public Class frmReceiveData
         Dim intDetail As Integer = 0
 
         Try
+            aryOutlet = diFolder.GetDirectories()
             For Each diOutlet In aryOutlet
                 ' A folder name shorter than three characters throws here. The catch then reports
                 ' the whole validation as failed.

@@ -17,8 +17,8 @@ Public NotInheritable Class frmSplashScreen
         Application.DoEvents()
         Call System.Threading.Thread.Sleep(3000)
         Me.Close()
-        ' Login opens modally after the three-second pause, so Load returns only after login
-        ' closes.
+        ' Login opens modally after the three-second pause, so this Shown handler returns only
+        ' after login closes.
         Dim User_Login As New frmLogin
         User_Login.ShowDialog()
     End Sub

@@ -2,8 +2,8 @@ Imports System.IO
 Imports System.IO.Compression
 
 ''' <summary>
-''' Helpers for local text files and for zipping a folder. Errors go to a message box or are
-''' dropped; none are rethrown.
+''' Helpers for local text files and for zipping a folder. Errors go to a message box; none are
+''' rethrown.
 ''' </summary>
 Module mdlFileCustom
 
@@ -50,13 +50,12 @@ Module mdlFileCustom
         Dim strPathZIP As String = pstrPathTarget & "\" & pstrNamaTarget & ".zip"
         Try
             ' The last argument is False, so the folder's contents sit at the archive root without
-            ' the folder name. Any exception is discarded, so the caller gets no signal that the
-            ' zip failed.
+            ' the folder name.
             Dim strPathTemp As String = Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())
             ZipFile.CreateFromDirectory(pstrPathTarget, strPathTemp, CompressionLevel.Optimal, False)
             File.Move(strPathTemp, strPathZIP)
         Catch ex As Exception
-
+            MessageBox.Show(ex.ToString, "Gagal GenerateZIPFile", MessageBoxButtons.OK)
         End Try
 
     End Sub

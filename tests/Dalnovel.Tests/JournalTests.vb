@@ -176,6 +176,29 @@ Public Class JournalTests
             Assert.Equal({Confirm, Saved}, msgs)
             Assert.Equal(1, Sql("select count(*) from Jurnal_Header where Ket_Jurnal = 'UJI12 di luar daftar'").Rows(0)(0))
             Assert.False(f.btnSaveAll.Enabled)
+
+            ' An edited journal moved to another day of its month leaves the listed day: the list is now one row shorter.
+            msgs = Drive(Sub()
+                             f.dtFrom.Value = Date.Now
+                             f.txtSearch.Text = "UJI12 "
+                             f.btnFilter.PerformClick()
+                             f.txtKetJurnal.Text = "UJI12 pindah hari"
+                             f.btnNew.PerformClick()
+                             For Each tipe In {f.rbDebet, f.rbKredit}
+                                 f.btnAcc.PerformClick()
+                                 tipe.Checked = True
+                                 Fill(f.txtNilai, "2000")
+                                 f.btnAdd.PerformClick()
+                             Next
+                             f.btnSaveAll.PerformClick()
+                             ClickRow(f.DGVGrid, f.DGVGrid.Rows.Count - 1)
+                             Assert.Equal("UJI12 pindah hari", f.txtKetJurnal.Text)
+                             f.btnEditAll.PerformClick()
+                             f.dtTglJurnal.Value = Date.Now.AddDays(If(Date.Now.Day = 1, 1, -1))
+                             f.btnSaveAll.PerformClick()
+                         End Sub, Answer(Nothing, "", "612.900.901", "612.900.901"))
+            Assert.Equal({Confirm, Saved, Confirm, Saved}, msgs)
+            Assert.Equal({"UJI12 di luar daftar"}, f.DGVGrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) CStr(r.Cells("Ket_Jurnal").Value)))
         End Using
     End Sub
 

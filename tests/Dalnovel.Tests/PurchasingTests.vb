@@ -331,6 +331,8 @@ Public Class PurchasingTests
         Using menu = NewMenu()
             Dim first As String = NewPO(menu, "TPB01", "1")
             Dim second As String = NewPO(menu, "TPB02", "2")
+            ' Seven may be ticked together; six of them here.
+            Dim six As String() = {first, second}.Concat(Enumerable.Range(0, 4).Select(Function(i) NewPO(menu, "TPB02", "1")).ToArray()).ToArray()
             Dim po As frmPO = menu.MdiChildren.OfType(Of frmPO).Single()
             Dim tick = Sub(ByVal nos As String())
                            For Each r As DataGridViewRow In po.DGVGrid.Rows
@@ -340,7 +342,7 @@ Public Class PurchasingTests
             Drive(Sub()
                       tick({first})
                       po.btnPrint.PerformClick()
-                      tick({first, second})
+                      tick(six)
                       po.btnPrint.PerformClick()
                   End Sub, Answer())
             Dim prints = menu.MdiChildren.OfType(Of frmPrint).ToArray()
@@ -351,7 +353,8 @@ Public Class PurchasingTests
             Assert.Equal({"TPB01"}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Kd_Barang"))))
             header = Shown(prints(1).CrystalReportViewer1, rows)
             Assert.Equal("rptPOMulti", header(0))
-            Assert.Equal({first, second}, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PO_Num"))))
+            Assert.Equal(six, rows.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("PO_Num"))))
+            Assert.Contains("@Terbilang = ## " & KonversiNilai(150000) & " Rupiah ##", header)
         End Using
     End Sub
 

@@ -89,6 +89,33 @@ Public Class SyncReceiveTests
     End Sub
 
     <Fact>
+    Public Sub ValidationWithoutAFolderAndJournalWithoutTheDatabaseFailInTheLog()
+        Using menu As New frmMainMenu
+            menu.Show()
+            Dim f As frmReceiveData = Nothing
+            Drive(Sub()
+                      menu.ReceiveDataToolStripMenuItem.PerformClick()
+                      f = menu.MdiChildren.OfType(Of frmReceiveData).Single()
+                  End Sub)
+            GetType(frmReceiveData).GetField("pathinduk", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(f, Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "ReceiveDataBelumAda"))
+            f.btnValidasi.PerformClick()
+            Assert.Contains(" -----> Check File: FAILED", f.LB.Items.Cast(Of String))
+            Assert.False(f.btnProses.Enabled)
+
+            Dim conString As String = gObjDbConString
+            gObjDbConString = conString.Replace(gStrDBServerName & ";", gStrDBServerName & ",1;")
+            Try
+                Assert.Equal({"Yakin akan Re-Calculate Jurnal pada tanggal " & f.dtJurnal.Value.ToString("dd MMM yyyy") & "..?", "Re-Calculate Jurnal selesai diproses"},
+                             Drive(Sub() f.btnJurnal.PerformClick()))
+            Finally
+                gObjDbConString = conString
+            End Try
+            Assert.Contains(f.LB.Items.Cast(Of String), Function(l) l.StartsWith(" -----> Re-Calculate Jurnal: FAILED"))
+            Assert.Equal(Cursors.Default, f.Cursor)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub JournalRefreshOfTheDayMovesStockJournalsWasteAndClearsOutstanding()
         Using menu As New frmMainMenu
             menu.Show()
