@@ -178,7 +178,7 @@ Public Class frmAdjStok
                     End Using
                     gObjDbTransaction.Commit()
                 Catch
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
                     Throw
                 Finally
                     gObjDbConnection.Close()

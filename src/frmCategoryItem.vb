@@ -137,7 +137,7 @@ Public Class frmCategoryItem
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw
         Finally
             gObjDbConnection.Close()

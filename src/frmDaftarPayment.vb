@@ -132,7 +132,7 @@ Public Class frmDaftarPayment
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw
         Finally
             gObjDbConnection.Close()

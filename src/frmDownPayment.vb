@@ -386,10 +386,10 @@ Public Class frmDownPayment
             gObjDbTransaction.Commit()
 
         Catch ex1 As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex1
         Catch ex2 As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex2
         Finally
             gObjDbConnection.Close()

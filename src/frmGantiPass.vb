@@ -93,10 +93,10 @@ where a.ID_Karyawan = @param1 and b.PasswordEncrypt = @param2"
         Catch ex As SqlException
             ' Undo the change on any failure and rethrow, so the caller shows the error and keeps
             ' the dialog open.
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             '----- Close Connection -----

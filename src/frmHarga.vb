@@ -275,10 +275,10 @@ Public Class frmHarga
             gObjDbTransaction.Commit()
 
         Catch Ex As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw Ex
         Catch Ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw Ex
         Finally
             gObjDbConnection.Close()

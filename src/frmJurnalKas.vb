@@ -811,10 +811,10 @@ and Kd_Acc not like '111.300.%' and Kd_Acc not like '111.500.%' and Kd_Acc not l
         Catch ex As SqlException
             ' The exception is rethrown after rollback so btnSaveAll_Click shows it and skips its
             ' success path.
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             gObjDbConnection.Close()

@@ -630,14 +630,10 @@ Public Class frmMapCOADept
             bolChangeDetail = False
 
         Catch Ex As SqlClient.SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then
-                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
-            End If
+            ConnectionRollback()
             Throw Ex
         Catch Ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then
-                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
-            End If
+            ConnectionRollback()
             Throw Ex
         Finally
             ' The shared connection is closed after every save, whether it committed or rolled

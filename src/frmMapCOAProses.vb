@@ -347,11 +347,11 @@ Public Class frmMapCOAProses
             bolChangeDetail = False
 
         Catch ex As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
 
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
 
         Finally

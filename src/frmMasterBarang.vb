@@ -157,7 +157,7 @@ Public Class frmMasterBarang
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw
         Finally
             gObjDbConnection.Close()

@@ -397,11 +397,11 @@ Public Class frmMasterCOA
             gObjDbTransaction.Commit()
 
         Catch ex As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             ' The error is rethrown so btnSave_Click shows it and skips the reload and reselect.
             Throw ex
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             gObjDbConnection.Close()

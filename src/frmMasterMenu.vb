@@ -384,11 +384,11 @@ Public Class frmMasterMenu
 
         Catch sqlEx As SqlException
             '-----  apabila terjadi error maka proses akan di-UNDO
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw sqlEx
         Catch ex As Exception
             '-----  apabila terjadi error maka proses akan di-UNDO
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             '-----  menutup koneksi

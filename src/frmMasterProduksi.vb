@@ -475,11 +475,11 @@ Public Class frmMasterProduksi
             ' Commits only after the header and all detail rows have executed.
             gObjDbTransaction.Commit()
         Catch exSQL As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             ' Rethrown after the rollback so the caller reports the error.
             Throw exSQL
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             ' Runs after commit or rollback alike, so the shared connection never stays open.

@@ -265,10 +265,10 @@ Public Class frmOutlet
             ' of them and is rethrown to btnSave_Click, which shows the message.
             gObjDbTransaction.Commit()
         Catch ex As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             ' The shared connection is closed on every path, because ConnectionStandard opens it

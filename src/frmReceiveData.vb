@@ -436,10 +436,10 @@ Public Class frmReceiveData
                     LB.Items.Insert(0, " -----> Re-Calculate Jurnal: FAILED with error=(" & sqlException.ToString & ")")
                 End If
 
-                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                ConnectionRollback()
 
             Catch exception As Exception
-                If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                ConnectionRollback()
                 LB.Items.Insert(0, " -----> Re-Calculate Jurnal: FAILED")
 
             Finally
@@ -1208,11 +1208,11 @@ Public Class frmReceiveData
                     End If
                     ' Rolls back this line only. The counters above have already recorded the
                     ' outcome.
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     ' Closed after every line and reopened by ConnectionStandard on the next one.
@@ -1349,11 +1349,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
                 Finally
                     gObjDbConnection.Close()
                 End Try
@@ -1424,11 +1424,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1499,11 +1499,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1577,11 +1577,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1725,11 +1725,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1892,12 +1892,12 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
 
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -1979,7 +1979,7 @@ Public Class frmReceiveData
 
                 Catch exception As Exception
 
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2120,11 +2120,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2196,11 +2196,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2272,11 +2272,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2348,11 +2348,11 @@ Public Class frmReceiveData
                         intfailed += 1
 
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
 
@@ -2431,11 +2431,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2506,11 +2506,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()
@@ -2587,11 +2587,11 @@ Public Class frmReceiveData
                     Else
                         intfailed += 1
                     End If
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Catch exception As Exception
                     intfailed += 1
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
 
                 Finally
                     gObjDbConnection.Close()

@@ -232,10 +232,10 @@ Public Class frmSupplier
         Catch ex As SqlException
             ' Roll back and rethrow so that btnSave_Click shows the message. The shared connection
             ' is closed in Finally on every path.
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Catch err As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw err
         Finally
             gObjDbConnection.Close()

@@ -143,7 +143,7 @@ Public Class frmSyaratBayar
 
             gObjDbTransaction.Commit()
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw
         Finally
             gObjDbConnection.Close()

@@ -198,7 +198,7 @@ Public Class frmTerimaROG
                     End Using
                     gObjDbTransaction.Commit()
                 Catch
-                    If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+                    ConnectionRollback()
                     Throw
                 Finally
                     gObjDbConnection.Close()

@@ -215,11 +215,11 @@ Public Class frmTipePembayaranPOS
 
             gObjDbTransaction.Commit()
         Catch ex1 As SqlException
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             ' Rethrowing makes btnSave_Click skip the success message and the form reset.
             Throw ex1
         Catch ex2 As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex2
         Finally
             gObjDbConnection.Close()

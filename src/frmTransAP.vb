@@ -977,10 +977,10 @@ Public Class frmTransAP
         Catch exSql As SqlException
             ' Roll back, then rethrow so the caller shows the message and skips the grid refresh
             ' and reselect.
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw exSql
         Catch ex As Exception
-            If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+            ConnectionRollback()
             Throw ex
         Finally
             ' Closed in every case, so the next save opens a fresh connection through

@@ -42,6 +42,14 @@ Module mdlConnection
     End Sub
 
     ''' <summary>
+    ''' Rolls back gObjDbTransaction if it is still pending; a committed or rolled-back transaction
+    ''' has no Connection and is left alone.
+    ''' </summary>
+    Public Sub ConnectionRollback()
+        If gObjDbTransaction IsNot Nothing AndAlso gObjDbTransaction.Connection IsNot Nothing Then gObjDbTransaction.Rollback()
+    End Sub
+
+    ''' <summary>
     ''' Test-opens a separate connection on gObjDbConString and closes it again; only SqlException
     ''' gives False with a message, and other exceptions propagate.
     ''' </summary>
