@@ -1363,10 +1363,6 @@ Public Class frmPO
                         .CrystalReportViewer1.Refresh()
                         .Show()
                     End With
-                    AddHandler MyReport.FormClosed, Sub(s As Object, a As FormClosedEventArgs)
-                                                        rptHeader.Close()
-                                                        rptHeader.Dispose()
-                                                    End Sub
                 Else
                     With sqlCmdHeader
                         .Connection = gObjDbConnection
@@ -1435,10 +1431,6 @@ Public Class frmPO
                         .CrystalReportViewer1.Refresh()
                         .Show()
                     End With
-                    AddHandler MyReport.FormClosed, Sub(s As Object, a As FormClosedEventArgs)
-                                                        rptHeader.Close()
-                                                        rptHeader.Dispose()
-                                                    End Sub
                 End If
             End If
         Catch ex As Exception

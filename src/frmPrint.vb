@@ -9,6 +9,15 @@ Public Class frmPrint
         SetupReport(CrystalReportViewer1)
     End Sub
 
+    ''' <summary>Closes the report shown here when the window closes; every caller gives it a report of its own.</summary>
+    Private Sub frmPrint_FormClosed(sender As Object, e As FormClosedEventArgs) Handles MyBase.FormClosed
+        Dim rpt As CrystalDecisions.CrystalReports.Engine.ReportDocument = TryCast(CrystalReportViewer1.ReportSource, CrystalDecisions.CrystalReports.Engine.ReportDocument)
+        If rpt IsNot Nothing Then
+            rpt.Close()
+            rpt.Dispose()
+        End If
+    End Sub
+
     ''' <summary>General journal (rptJurnalUmum); the journal number fills both KdJurnal and Kd_Jurnal.</summary>
     Public Sub SetReportGL(ByVal dt As DataTable, ByVal noJurnal As String, ByVal ketJurnal As String, ByVal debet As String, ByVal kredit As String, ByVal tglJurnal As String)
         ShowJurnal(New rptJurnalUmum, dt, noJurnal, ketJurnal, debet, kredit, tglJurnal)

@@ -1254,11 +1254,6 @@ Public Class frmTransInvoice
                 .Show()
 
             End With
-
-            AddHandler frm.FormClosed, Sub(s, ev)
-                                           rptDocument.Close()
-                                           rptDocument.Dispose()
-                                       End Sub
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Error " & strNamaLaporan, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally

@@ -1128,11 +1128,6 @@ Public Class frmTransferPerlengkapan
                 .CrystalReportViewer1.Refresh()
                 .Show()
             End With
-
-            AddHandler objPrint.FormClosed, Sub(s, ev)
-                                                rptDoc.Close()
-                                                rptDoc.Dispose()
-                                            End Sub
         Catch ex As Exception
             MessageBox.Show(ex.ToString, "Error " & strRptName, MessageBoxButtons.OK, MessageBoxIcon.Error)
         Finally
